@@ -1,0 +1,63 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbRelay4OutputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbOpto2OutputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbOpto3OutputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbOpto1OutputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbAnalog2InputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbBatteryTempSensorConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbAnalog1InputConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbShunt2ConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents tbShunt1ConfDiag As System.Windows.Forms.TextBox
+    Friend WithEvents pnlWiringDiagramPictureConfig As System.Windows.Forms.Panel
+    Friend WithEvents btnPrintWiringDiagramConfig As System.Windows.Forms.Button
+    Friend WithEvents tbUserAccessPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblUserAccessPasswordAstrix As System.Windows.Forms.Label
+    Friend WithEvents lblUserAccessPassword As System.Windows.Forms.Label
+    Friend WithEvents gbUserPassword As System.Windows.Forms.GroupBox
+    Friend WithEvents tbNewPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblNewUserPassword As System.Windows.Forms.Label
+    Friend WithEvents btnSetLoginPassword As System.Windows.Forms.Button
+    Friend WithEvents lblNewUserPasswordRange As System.Windows.Forms.Label
+    Friend WithEvents nudMaxDaysBetweenPeriodicRecharge As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblMaxDaysBetweenPeriodicRecharge As System.Windows.Forms.Label
+    Friend WithEvents lblPeriodicRecharge As System.Windows.Forms.Label
+    Friend WithEvents lblMaxDaysBetweenPeriodicRechargeRange As System.Windows.Forms.Label
+    Friend WithEvents tbDaysSinceRecharge As System.Windows.Forms.TextBox
+    Friend WithEvents lblDaysSinceRecharge As System.Windows.Forms.Label
+    Friend WithEvents tbDaystoRecharge As System.Windows.Forms.TextBox
+    Friend WithEvents lblDaystoRecharge As System.Windows.Forms.Label
+    Friend WithEvents lblExpansionCardType As System.Windows.Forms.Label
+    Friend WithEvents tbACVMin As System.Windows.Forms.TextBox
+    Friend WithEvents nudPreSynchGeneratorWarmUp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblPreSynchGeneratorWarmUp As System.Windows.Forms.Label
+    Friend WithEvents lblPreSyncGeneratorWarmUpRange As System.Windows.Forms.Label
+    Friend WithEvents lblGridFailBeeper As System.Windows.Forms.Label
+    Friend WithEvents gbPowerUpMode As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPowerUpMode As System.Windows.Forms.Label
+    Friend WithEvents btnChangeExpansionCardType As System.Windows.Forms.Button
+    Friend WithEvents btnChangeCardType As System.Windows.Forms.Button
+    Friend WithEvents gbKacoMode As System.Windows.Forms.GroupBox
+    Friend WithEvents lblKacoPort As System.Windows.Forms.Label
+    Friend WithEvents gbMultipleChargers As System.Windows.Forms.GroupBox
+    Friend WithEvents lblMultipleChargers As System.Windows.Forms.Label
+    Friend WithEvents gbMultiplePhase As System.Windows.Forms.GroupBox
+    Friend WithEvents lblMultiplePhase As System.Windows.Forms.Label
+    Friend WithEvents lblVersionNumberInRD As System.Windows.Forms.Label
+    Friend WithEvents tbVersionNumberInRD As System.Windows.Forms.TextBox
+    Friend WithEvents lblPhaseLabel As System.Windows.Forms.Label
+    Friend WithEvents gbAcCoupledInverterControl As System.Windows.Forms.GroupBox
+    Friend WithEvents lblAcCoupledInverterControl As System.Windows.Forms.Label
+    Friend WithEvents gbKaco_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents tbTechDataDcCurrentKaco1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechDataDcCurrentKaco1 As System.Windows.Forms.Label
+    Friend WithEvents tbTechDataDcVoltsKaco1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechDataDcVoltsKaco1 As System.Windows.Forms.Label
+    Friend WithEvents tbTechDataDcPowerKaco1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechDataDcPowerKaco1 As System.Windows.Forms.Label
+    Friend WithEvents tbTechDataAcCurrentKaco1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechDataAcCurrentKaco1 As System.Windows.Forms.Label
+    Friend WithEvents tbTechDataAcVoltsKaco1 As System.Windows.Forms.TextBox
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbPort2Baudrate As AntiScrollComboBox
+    Friend WithEvents cbPort2DTRDCD As AntiScrollComboBox
+    Friend WithEvents cbPort1Baudrate As AntiScrollComboBox
+    Friend WithEvents cbPort1DTRDCD As AntiScrollComboBox
+    Friend WithEvents cbSoCRenewPrefferedPeriod As AntiScrollComboBox
+    Friend WithEvents cbSoCNightAssistPeriod As AntiScrollComboBox
+    Friend WithEvents cbBattMidPointStartGenerator As AntiScrollComboBox
+    Friend WithEvents cbSoCMonitor As AntiScrollComboBox
+    Friend WithEvents cbStateOfChargeShutdown As AntiScrollComboBox
+    Friend WithEvents cbEcono As AntiScrollComboBox
+    Friend WithEvents cbInverterLockOutSchedule1 As AntiScrollComboBox
+    Friend WithEvents cbGeneratorAvailableInput As AntiScrollComboBox
+    Friend WithEvents cbGeneratorLowFuelInput As AntiScrollComboBox
+    Friend WithEvents cbGeneratorFaultInput As AntiScrollComboBox
+    Friend WithEvents cbGeneratorNoFuelInput As AntiScrollComboBox
+    Friend WithEvents cbAnalogControlInput As AntiScrollComboBox
+    Friend WithEvents cbAcInputPowerLevelInput As AntiScrollComboBox
+    Friend WithEvents cbLowBattShdwnOverrride As AntiScrollComboBox
+    Friend WithEvents cbDigitalControlInput As AntiScrollComboBox
+    Friend WithEvents cbDigitalControlState As AntiScrollComboBox
+    Friend WithEvents cbOveridePartialSoCStop As AntiScrollComboBox
+    Friend WithEvents cbOffset As AntiScrollComboBox
+    Friend WithEvents cbNominalFrequency As AntiScrollComboBox
+    Friend WithEvents cbSoCRenewAssistPeriod As AntiScrollComboBox
+    Friend WithEvents cbRemoteAcInputContactor As AntiScrollComboBox
+    Friend WithEvents cbGeneratorFaultInputEdge As AntiScrollComboBox
+    Friend WithEvents cbAcInputPowerLevelInputEdge As AntiScrollComboBox
+    Friend WithEvents cbDigitalControlInputEdge As AntiScrollComboBox
+    Friend WithEvents cbGeneratorAvailableInputEdge As AntiScrollComboBox
+    Friend WithEvents cbGeneratorNoFuelInputEdge As AntiScrollComboBox
+    Friend WithEvents cbGeneratorLowFuelInputEdge As AntiScrollComboBox
+    Friend WithEvents cbLowBattShdwnOverrrideEdge As AntiScrollComboBox
+    Friend WithEvents cbGeneratorRemoteStartEdge As AntiScrollComboBox
+    Friend WithEvents cbACInputDisconnection As AntiScrollComboBox
+    Friend WithEvents cb15MinAveBatteryPowerToStartGen As AntiScrollComboBox
+    Friend WithEvents cb5MinAveBatteryPowerToStartGen As AntiScrollComboBox
+    Friend WithEvents cbNewExpansionCardEnabled As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule4Day As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule4 As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule3Day As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule3 As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule2Day As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule2 As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule1Day As AntiScrollComboBox
+    Friend WithEvents cbShutdownTimeSchedule1 As AntiScrollComboBox
+    Friend WithEvents cbGeneratorSchedule4StopTime As AntiScrollComboBox
+    Friend WithEvents cbGeneratorSchedule3StopTime As AntiScrollComboBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbSystemSchedule8InvDcChargeCapacityUnits As SP_LINK.AntiScrollComboBox
+    Friend WithEvents gbDigitalControlSysSched8 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule8DigitalInputEdge As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8DigitalInputEdge As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule8DigitalOutput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8DigitalOutput As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule8DigitalInput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8DigitalInput As AntiScrollComboBox
+    Friend WithEvents cbSystemSchedule8Day As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule8Day As System.Windows.Forms.Label
+    Friend WithEvents dtpSystemSchedule8StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule8StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule8Enable As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StartTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StartTime As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8Enable As AntiScrollComboBox
+    Friend WithEvents gbACSourcePowerControlSysSched8 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule8AcExportCapacityRange As System.Windows.Forms.Label
+    Friend WithEvents nudSystemSchedule8AcExportCapacity As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSystemSchedule8AcExportCapacity As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8AcExportCapacityUnits As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule8AcInputCapacityRange As System.Windows.Forms.Label
+    Friend WithEvents nudSystemSchedule8AcInputCapacity As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSystemSchedule8AcInputCapacity As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8AcInputCapacityUnits As SP_LINK.AntiScrollComboBox
+    Friend WithEvents gbNow_SystemRegulationStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents tbSysRegSourceDisconnectStatus As TextBox
+    Friend WithEvents lblSysRegSourceDisconnectStatus As Label
+    Friend WithEvents tbSysRegInverterLockoutStatus As TextBox
+    Friend WithEvents lblSysRegInverterLockoutStatus As Label
+    Friend WithEvents tbSysRegChargerStatus As TextBox
+    Friend WithEvents lblSysRegActiveSchedule As Label
+    Friend WithEvents lblSysRegChargerStatus As Label
+    Friend WithEvents lblSysRegChargePowerLimit As Label
+    Friend WithEvents tbSysRegInputPowerLimit As TextBox
+    Friend WithEvents lblSysRegSupportPowerLimit As Label
+    Friend WithEvents lblSysRegInputPowerLimit As Label
+    Friend WithEvents tbSysRegChargePowerLimit As TextBox
+    Friend WithEvents tbSysRegSupportPowerLimit As TextBox
+    Friend WithEvents tbSysRegExportPowerLimit As TextBox
+    Friend WithEvents tbSysRegActiveSchedule As TextBox
+    Friend WithEvents lblSysRegExportPowerLimit As Label
+    Friend WithEvents tbSysRegExportOnDemandTarget As TextBox
+    Friend WithEvents lblSysRegExportOnDemandTarget As Label
+End Class

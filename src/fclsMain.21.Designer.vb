@@ -1,0 +1,49 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbDateControlSysSched7 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpSystemSchedule7StopDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule7StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule7StartDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule7StopDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule7StopDate As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule7StartDate As System.Windows.Forms.Label
+    Friend WithEvents gbDateControlSysSched8 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpSystemSchedule8StopDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule8StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule8StartDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StopDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StopDate As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule8StartDate As System.Windows.Forms.Label
+    Friend WithEvents cbShowLegacySettings As System.Windows.Forms.CheckBox
+    Friend WithEvents gbActivationSysSched1 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbDigitalControlSysSched1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule1DigitalInputEdge As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalInputEdge As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1DigitalOutput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalOutput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1DigitalInput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalInput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents gbDateControlSysSched1 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpSystemSchedule1StopDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule1StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule1StartDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StopDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StopDate As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StartDate As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1Day As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1Day As System.Windows.Forms.Label
+    Friend WithEvents dtpSystemSchedule1StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule1StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule1Enable As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StartTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule1StartTime As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1Enable As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1InvDcChargeCapacityViaSoCRange As System.Windows.Forms.Label
+    Friend WithEvents nudSystemSchedule1InvDcChargeCapacityViaSoC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSystemSchedule1InvDcChargeCapacityViaSoC As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1InvDcChargeCapacityViaSoCUnits As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1InvDcChargeCapacityRange As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSystemSchedule3DigitalOutput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3DigitalOutput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule3DigitalInput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3DigitalInput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents cbSystemSchedule3Day As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule3Day As System.Windows.Forms.Label
+    Friend WithEvents dtpSystemSchedule3StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule3StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule3Enable As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule3StartTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule3StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule3StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule3StartTime As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3Enable As SP_LINK.AntiScrollComboBox
+    Friend WithEvents gbActivationSysSched4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbDateControlSysSched4 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpSystemSchedule4StopDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule4StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule4StartDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StopDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StopDate As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StartDate As System.Windows.Forms.Label
+    Friend WithEvents gbDigitalControlSysSched4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule4DigitalInputEdge As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4DigitalInputEdge As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule4DigitalOutput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4DigitalOutput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule4DigitalInput As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4DigitalInput As SP_LINK.AntiScrollComboBox
+    Friend WithEvents cbSystemSchedule4Day As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule4Day As System.Windows.Forms.Label
+    Friend WithEvents dtpSystemSchedule4StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule4StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule4Enable As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StartTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule4StartTime As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4Enable As SP_LINK.AntiScrollComboBox
+    Friend WithEvents gbActivationSysSched5 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbDateControlSysSched5 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpSystemSchedule5StopDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpSystemSchedule5StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblSystemSchedule5StartDateRange As System.Windows.Forms.Label
+    Friend WithEvents lblSystemSchedule5StopDateRange As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbAcCoupledAlarmOutput As AntiScrollComboBox
+    Friend WithEvents cbSystemSchedule1ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule2ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule2ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule3ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule4ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule5ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule5ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule6ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule6ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule7ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule7ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule8ChargeOverrideACSource As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule8ChargeOverrideACSource As System.Windows.Forms.Label
+    Friend WithEvents lblBatteryCellCount As System.Windows.Forms.Label
+    Friend WithEvents cbSoftBattery As AntiScrollComboBox
+    Friend WithEvents lblSoftBattery As System.Windows.Forms.Label
+    Friend WithEvents picServiceWarning As System.Windows.Forms.PictureBox
+    Friend WithEvents chkAutoConnect As System.Windows.Forms.CheckBox
+    Friend WithEvents cbSynchOverloadShutdownCountTrips As AntiScrollComboBox
+    Friend WithEvents gbMovePrioritySysSched3 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbMovePrioritySysSched5 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblChargeSettingsWarning As System.Windows.Forms.Label
+    Friend WithEvents lblInverterServiceSettingsVersion As System.Windows.Forms.Label
+    Friend WithEvents tbInverterServiceSettingsVersion As System.Windows.Forms.TextBox
+    Friend WithEvents lblOutputModeStatusBar As System.Windows.Forms.Label
+    Friend WithEvents picOutputStatus As System.Windows.Forms.PictureBox
+    Friend WithEvents nudResyncDelay As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblResyncDelay As System.Windows.Forms.Label
+    Friend WithEvents lblResyncDelayRange As System.Windows.Forms.Label
+    Friend WithEvents picACScourceStatus As System.Windows.Forms.PictureBox
+    Friend WithEvents nudVacBatteryCharging100Percent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVacBatteryCharging0Percent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblVacBatteryCharging100Percent As System.Windows.Forms.Label
+    Friend WithEvents lblVacBatteryCharging0Percent As System.Windows.Forms.Label
+    Friend WithEvents lblVacBatteryCharging100PercentRange As System.Windows.Forms.Label
+    Friend WithEvents lblVacBatteryCharging0PercentRange As System.Windows.Forms.Label
+    Friend WithEvents gbResetSchedule As System.Windows.Forms.GroupBox
+    Friend WithEvents lblResetSchedulePresent As System.Windows.Forms.Label
+    Friend WithEvents tbPresentResetSchedule As System.Windows.Forms.TextBox
+    Friend WithEvents lblResetScheduleNew As System.Windows.Forms.Label
+    Friend WithEvents btnResetSchedule As System.Windows.Forms.Button
+    Friend WithEvents lblResetScheduleNewRange As System.Windows.Forms.Label
+    Friend WithEvents dtpResetSchedule As System.Windows.Forms.DateTimePicker
+    Friend WithEvents nudExportRampTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblExportRampTime As System.Windows.Forms.Label
+End Class

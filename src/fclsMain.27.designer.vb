@@ -1,0 +1,65 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbDigitalInStatus1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblDigitalInStatus1 As System.Windows.Forms.Label
+    Friend WithEvents gbTechData_FactorySettings As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCountryCode As System.Windows.Forms.Label
+    Friend WithEvents tbDisableSPLINKLoginPassword As System.Windows.Forms.TextBox
+    Friend WithEvents lblDisableSPLINKLoginPassword As System.Windows.Forms.Label
+    Friend WithEvents tbCountryCode As System.Windows.Forms.TextBox
+    Friend WithEvents lblPowerControlModeEnabled As System.Windows.Forms.Label
+    Friend WithEvents tbPowerControlModeEnabled As System.Windows.Forms.TextBox
+    Friend WithEvents gbTechData_Inverter As System.Windows.Forms.GroupBox
+    Friend WithEvents lblStringInverterSupport As System.Windows.Forms.Label
+    Friend WithEvents lblGridSoftwareVersion As System.Windows.Forms.Label
+    Friend WithEvents tbStringInverterSupport As System.Windows.Forms.TextBox
+    Friend WithEvents tbGridSoftwareVersion As System.Windows.Forms.TextBox
+    Friend WithEvents tbInverterRunHrsTotalAcc As System.Windows.Forms.TextBox
+    Friend WithEvents tbUnitModelRatings As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitModelRatings As System.Windows.Forms.Label
+    Friend WithEvents lblControlPCARevNumber As System.Windows.Forms.Label
+    Friend WithEvents tbControlPCARevNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblInverterRunHrsTotalAcc As System.Windows.Forms.Label
+    Friend WithEvents tbUnitModStatus As System.Windows.Forms.TextBox
+    Friend WithEvents tbControlPCAModStatus As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitModStatus As System.Windows.Forms.Label
+    Friend WithEvents lblControlPCAModStatus As System.Windows.Forms.Label
+    Friend WithEvents tbUnitRevNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitRevNumber As System.Windows.Forms.Label
+    Friend WithEvents tbUnitSerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitSerialNumber As System.Windows.Forms.Label
+    Friend WithEvents tbUnitModelNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblUnitModelNumber As System.Windows.Forms.Label
+    Friend WithEvents lblPM2ModStatus As System.Windows.Forms.Label
+    Friend WithEvents tbPM2ModStatus As System.Windows.Forms.TextBox
+    Friend WithEvents lblPM2RevNumber As System.Windows.Forms.Label
+    Friend WithEvents lblVersionNumber As System.Windows.Forms.Label
+    Friend WithEvents tbPM2RevNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblPM2SerialNumber As System.Windows.Forms.Label
+    Friend WithEvents tbPM2SerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblPM1ModStatus As System.Windows.Forms.Label
+    Friend WithEvents tbVersionNumber As System.Windows.Forms.TextBox
+    Friend WithEvents tbPM1ModStatus As System.Windows.Forms.TextBox
+    Friend WithEvents lblPM1RevNumber As System.Windows.Forms.Label
+    Friend WithEvents tbPM1RevNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblPM1SerialNumber As System.Windows.Forms.Label
+    Friend WithEvents tbPM1SerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lblControlPCASerialNumber As System.Windows.Forms.Label
+    Friend WithEvents tbControlPCASerialNumber As System.Windows.Forms.TextBox
+    Friend WithEvents gbTechData_ComponentLife As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCapacitorLifeConsumedPM2 As System.Windows.Forms.Label
+    Friend WithEvents tbCapacitorLifeConsumedPM2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label413 As System.Windows.Forms.Label
+    Friend WithEvents lblCapacitorLifeConsumedPM1 As System.Windows.Forms.Label
+    Friend WithEvents lblFanLife As System.Windows.Forms.Label
+    Friend WithEvents tbCapacitorLifeConsumedPM1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbFanLife As System.Windows.Forms.TextBox
+    Friend WithEvents lblLiveDataRefreshRate As System.Windows.Forms.Label
+    Friend WithEvents nudLiveReadingsRefreshRate As System.Windows.Forms.NumericUpDown
+    Friend WithEvents tabBMS As System.Windows.Forms.TabPage
+    Friend WithEvents gbBmsStatus As System.Windows.Forms.GroupBox
+    Friend WithEvents gbBmsSelect As System.Windows.Forms.GroupBox
+    Friend WithEvents btnBmsDisplaySelect10 As System.Windows.Forms.Button
+
+End Class

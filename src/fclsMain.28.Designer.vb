@@ -1,0 +1,51 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblMultiAcCoupledPercentL1 As System.Windows.Forms.Label
+    Friend WithEvents tbMultiBatteryVoltage As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcCoupledPercentL1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiBatteryChargerStage As System.Windows.Forms.TextBox
+    Friend WithEvents lblMultiBatteryChargerStage As System.Windows.Forms.Label
+    Friend WithEvents lblMultiBatterySoC As System.Windows.Forms.Label
+    Friend WithEvents lblMultiLoadPowerL1 As System.Windows.Forms.Label
+    Friend WithEvents tbMultiLoadPowerL1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiBatteryCurrentL4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiBatteryCurrentL3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiBatteryCurrentL2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcInverterPowerL4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcInverterPowerL3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcInverterPowerL2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcSourcePowerL4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcSourcePowerL3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiAcSourcePowerL2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiACInverterPowerL1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMultiBatteryCurrentL1 As System.Windows.Forms.Label
+    Friend WithEvents tbMultiBatteryCurrentL1 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiLoadPowerL4 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMultiACSourcePowerL1 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiLoadPowerL3 As System.Windows.Forms.Label
+    Friend WithEvents tbMultiLoadPowerL3 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMultiLoadPowerL2 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiLoadPowerL4 As System.Windows.Forms.Label
+    Friend WithEvents tbMultiLoadPowerL2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbMultiACSourcePowerL1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMultiBatteryCurrentL3 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcInverterPowerL4 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcInverterPowerL3 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcInverterPowerL2 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcSourcePowerL4 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcSourcePowerL3 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiAcSourcePowerL2 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiACInverterPowerL1 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiBatteryCurrentL4 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiBatteryCurrentL2 As System.Windows.Forms.Label
+    Friend WithEvents TabMulti As System.Windows.Forms.TabPage
+    Friend WithEvents ListBoxMultiPhaseDetected As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxMasterL2 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxMasterL4 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxMasterL3 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxMasterL1 As System.Windows.Forms.ListBox
+    Friend WithEvents lblMultiL4 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiL3 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiL2 As System.Windows.Forms.Label
+End Class

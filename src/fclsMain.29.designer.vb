@@ -1,0 +1,49 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblMultiL1 As System.Windows.Forms.Label
+    Friend WithEvents lblMultiPhaseFollowers As System.Windows.Forms.Label
+    Friend WithEvents lblMultiPhaseControllers As System.Windows.Forms.Label
+    Friend WithEvents ListBoxSlaveL2 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxSlaveL4 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxSlaveL3 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBoxSlaveL1 As System.Windows.Forms.ListBox
+    Friend WithEvents btnMultiPhaseScan As System.Windows.Forms.Button
+    Friend WithEvents lblMultiUnassigned As System.Windows.Forms.Label
+    Friend WithEvents lblMultiInverterPlan As System.Windows.Forms.Label
+    Friend WithEvents btnMultiPhaseSave As System.Windows.Forms.Button
+    Friend WithEvents lblMultiDragDrop As System.Windows.Forms.Label
+    Friend WithEvents lblMultiSave As System.Windows.Forms.Label
+    Friend WithEvents lblMultiPhaseError As System.Windows.Forms.Label
+    Friend WithEvents PanelACISM As System.Windows.Forms.Panel
+    Friend WithEvents cbAdvancedMultiPhasePhase_L1 As AntiScrollComboBox
+    Friend WithEvents cbAdvancedMultiPhaseStructure As AntiScrollComboBox
+    Friend WithEvents lblZeroPercentAcCoupledOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblZeroPercentAcCoupledOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblZeroPercentAcCoupledOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbZeroPercentAcCoupledOutput_L4 As AntiScrollComboBox
+    Friend WithEvents cbZeroPercentAcCoupledOutput_L3 As AntiScrollComboBox
+    Friend WithEvents cbZeroPercentAcCoupledOutput_L2 As AntiScrollComboBox
+    Friend WithEvents gbStringInverterL1 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbStringInverter_L4 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbStringInverter_L3 As System.Windows.Forms.GroupBox
+    Friend WithEvents gbStringInverter_L2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblKacoPort_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbKacoPort_L4 As AntiScrollComboBox
+    Friend WithEvents cbKacoFallback_L4 As AntiScrollComboBox
+    Friend WithEvents nudNumberOfKacosConnected_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblNumberOfKacosConnected_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblKacoFallback_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblNumberOfKacocsConnectedRange_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblKacoPort_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbKacoPort_L3 As AntiScrollComboBox
+    Friend WithEvents nudNumberOfKacosConnected_L3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblKacoFallback_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblNumberOfKacocsConnectedRange_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblNumberOfKacosConnected_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbKacoFallback_L3 As AntiScrollComboBox
+    Friend WithEvents lblKacoPort_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbKacoPort_L2 As AntiScrollComboBox
+    Friend WithEvents lblKacoFallback_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblNumberOfKacosConnected_L2 As System.Windows.Forms.Label
+End Class

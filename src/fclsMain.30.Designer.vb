@@ -1,0 +1,55 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblScalingShunt2MaxVoltage_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblShunt2Name_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbShunt2Name_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblScalingShunt2MaxCurrentRange_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt2MaxVoltageRange_L2 As System.Windows.Forms.Label
+    Friend WithEvents gbShunt1_L4 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudScalingShunt1MaxCurrent_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxCurrent_L4 As System.Windows.Forms.Label
+    Friend WithEvents nudScalingShunt1MaxVoltage_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxVoltage_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblShunt1Name_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbShunt1Name_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblScalingShunt1MaxCurrentRange_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt1MaxVoltageRange_L4 As System.Windows.Forms.Label
+    Friend WithEvents gbShunt1_L3 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudScalingShunt1MaxCurrent_L3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxCurrent_L3 As System.Windows.Forms.Label
+    Friend WithEvents nudScalingShunt1MaxVoltage_L3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxVoltage_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblShunt1Name_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbShunt1Name_L3 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblScalingShunt1MaxCurrentRange_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt1MaxVoltageRange_L3 As System.Windows.Forms.Label
+    Friend WithEvents gbShunt1_L2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudScalingShunt1MaxCurrent_L2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxCurrent_L2 As System.Windows.Forms.Label
+    Friend WithEvents nudScalingShunt1MaxVoltage_L2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxVoltage_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblShunt1Name_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbShunt1Name_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblScalingShunt1MaxCurrentRange_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt1MaxVoltageRange_L2 As System.Windows.Forms.Label
+    Friend WithEvents gbFactoryMulti As System.Windows.Forms.GroupBox
+    Friend WithEvents cbAdvancedMultiPhasePhase_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents cbAdvancedMultiPhasePhase_L3 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents cbAdvancedMultiPhasePhase_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblAcCoupledAlarmOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblAcCoupledAlarmOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbAcCoupledAlarmOutput_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblAcCoupledAlarmOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbAcCoupledAlarmOutput_L3 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents cbAcCoupledAlarmOutput_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ListBoxMultiPhaseNoResponse As System.Windows.Forms.ListBox
+    Friend WithEvents ContextMenuMultiPhaseSelection As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItemL1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemL2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemL3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemL4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabcontIO As System.Windows.Forms.TabControl
+    Friend WithEvents tabIoControl As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,51 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudAnalogControlAssertLevel_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAnalogControlInput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbAnalogControlInput_L4 As AntiScrollComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents nudAnalogControlDeassertLevel_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlAssertLevel_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlDeassertLevel_L4 As System.Windows.Forms.Label
+    Friend WithEvents gbAnalogControl_L3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblAnalogControlOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbAnalogControlOutput_L3 As AntiScrollComboBox
+    Friend WithEvents nudAnalogControlAssertLevel_L3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAnalogControlInput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbAnalogControlInput_L3 As AntiScrollComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents nudAnalogControlDeassertLevel_L3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlAssertLevel_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlDeassertLevel_L3 As System.Windows.Forms.Label
+    Friend WithEvents gbAnalogControl_L2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblAnalogControlOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbAnalogControlOutput_L2 As AntiScrollComboBox
+    Friend WithEvents nudAnalogControlAssertLevel_L2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAnalogControlInput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbAnalogControlInput_L2 As AntiScrollComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents nudAnalogControlDeassertLevel_L2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlAssertLevel_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalogControlDeassertLevel_L2 As System.Windows.Forms.Label
+    Friend WithEvents gbABBGroundFault As System.Windows.Forms.GroupBox
+    Friend WithEvents lblAcSourceInToleranceOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblAcSourceInToleranceOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblAcSourceInToleranceOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbAcSourceInToleranceOutput_L4 As AntiScrollComboBox
+    Friend WithEvents cbAcSourceInToleranceOutput_L3 As AntiScrollComboBox
+    Friend WithEvents cbAcSourceInToleranceOutput_L2 As AntiScrollComboBox
+    Friend WithEvents gbACLoadOutputs_L4 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudAcLoadKwhCtrlAssertThreshold_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAcLoadKwhCtrlAssertThreshold_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblAcLoadKwCtrlOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbAcLoadKwCtrlOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblAcLoadKwhCtrlOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbAcLoadKwhCtrlOutput_L4 As AntiScrollComboBox
+    Friend WithEvents nudAcLoadKwCtrlAssertThreshold_L4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAcLoadKwCtrlAssertThreshold_L4 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbTimeSchedule1Day_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule1Day_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule1_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule1_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule3DeassertTime_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3AssertTime_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule3Day_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule3Day_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule3_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule2DeassertTime_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2AssertTime_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule2Day_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule2Day_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule2_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimedAssertOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbTimedAssertOutput_L2 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents gbTimedAssertOutput_L4 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpTimeSchedule4DeassertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule4AssertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule3DeassertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule3AssertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule2DeassertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule2AssertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule1DeassertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule1AssertTime_L4 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblTimeSchedule4DeassertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule4AssertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule4Day_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule4Day_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule4_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule4_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule1DeassertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule1AssertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule1Day_L4 As SP_LINK.AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule1Day_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule1_L4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbTimeSchedule1_L4 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule3DeassertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3AssertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule3Day_L4 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule3Day_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule3_L4 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule2DeassertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2AssertTime_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule2Day_L4 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule2Day_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule2_L4 As AntiScrollComboBox
+    Friend WithEvents lblTimedAssertOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbTimedAssertOutput_L4 As AntiScrollComboBox
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents gbTimedAssertOutput_L3 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpTimeSchedule4DeassertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule4AssertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule3DeassertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule3AssertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule2DeassertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule2AssertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule1DeassertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTimeSchedule1AssertTime_L3 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblTimeSchedule4DeassertTime_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule4AssertTime_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule4Day_L3 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule4Day_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule4_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule4_L3 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule1DeassertTime_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule1AssertTime_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule1Day_L3 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule1Day_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule1_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbTimeSchedule1_L3 As AntiScrollComboBox
+    Friend WithEvents lblTimeSchedule3DeassertTime_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3AssertTime_L3 As System.Windows.Forms.Label
+End Class

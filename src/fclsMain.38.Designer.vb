@@ -1,0 +1,50 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbMultiAcCoupledTotalCapacity As System.Windows.Forms.TextBox
+    Friend WithEvents gbMultiPhaseAcTotal As System.Windows.Forms.GroupBox
+    Friend WithEvents gbMultiPhaseDcTotal As System.Windows.Forms.GroupBox
+    Friend WithEvents tbNowMpptAmps5 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps4 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps3 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps2 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps10 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps9 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps8 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps7 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps6 As System.Windows.Forms.TextBox
+    Friend WithEvents tbNowMpptAmps1 As System.Windows.Forms.TextBox
+    Friend WithEvents gbAllowPowerOverride As GroupBox
+    Friend WithEvents lblAllowPowerOverridePresent As Label
+    Friend WithEvents cbAllowPowerOverride As AntiScrollComboBox
+    Friend WithEvents tbAllowPowerOverride As TextBox
+    Friend WithEvents lblAllowPowerOverrideNew As Label
+    Friend WithEvents btnAllowPowerOverride As Button
+    Friend WithEvents lblAllowPowerOverrideNewRange As Label
+    Friend WithEvents gbDigitalOutputSysSched1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule1DigitalOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1DigitalOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalOutput_L3 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule1DigitalOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule1DigitalOutput_L2 As AntiScrollComboBox
+    Friend WithEvents gbDigitalOutputSysSched2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule2DigitalOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule2DigitalOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule2DigitalOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule2DigitalOutput_L3 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule2DigitalOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule2DigitalOutput_L2 As AntiScrollComboBox
+    Friend WithEvents gbDigitalOutputSysSched3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule3DigitalOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3DigitalOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule3DigitalOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3DigitalOutput_L3 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule3DigitalOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule3DigitalOutput_L2 As AntiScrollComboBox
+    Friend WithEvents gbDigitalOutputSysSched4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblSystemSchedule4DigitalOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4DigitalOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblSystemSchedule4DigitalOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents cbSystemSchedule4DigitalOutput_L3 As AntiScrollComboBox
+End Class

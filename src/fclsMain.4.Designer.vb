@@ -1,0 +1,57 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTimeSchedule1 As System.Windows.Forms.Label
+    Friend WithEvents Label694 As System.Windows.Forms.Label
+    Friend WithEvents Label695 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3DeassertTime As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3AssertTime As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3Day As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule3 As System.Windows.Forms.Label
+    Friend WithEvents Label684 As System.Windows.Forms.Label
+    Friend WithEvents Label685 As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2DeassertTime As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2AssertTime As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2Day As System.Windows.Forms.Label
+    Friend WithEvents lblTimeSchedule2 As System.Windows.Forms.Label
+    Friend WithEvents lblBatteryVoltageOutput As System.Windows.Forms.Label
+    Friend WithEvents nudBatteryVoltageAssertLevel As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblBatteryVoltageDeassertLevelRange As System.Windows.Forms.Label
+    Friend WithEvents nudBatteryVoltageDeassertLevel As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblBatteryVoltageAssertLevelRange As System.Windows.Forms.Label
+    Friend WithEvents lblBatteryVoltageAssertLevel As System.Windows.Forms.Label
+    Friend WithEvents lblBatteryVoltageDeassertLevel As System.Windows.Forms.Label
+    Friend WithEvents nudSocAssertLevel As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSocDeassertLevelRange As System.Windows.Forms.Label
+    Friend WithEvents nudSocDeassertLevel As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblSocAssertLevelRange As System.Windows.Forms.Label
+    Friend WithEvents lblSocAssertLevel As System.Windows.Forms.Label
+    Friend WithEvents lblSocDeassertLevel As System.Windows.Forms.Label
+    Friend WithEvents lblSoCOutput As System.Windows.Forms.Label
+    Friend WithEvents TabShunts As System.Windows.Forms.TabPage
+    Friend WithEvents gbShunt1 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudScalingShunt1MaxCurrent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxCurrentRange As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt1MaxCurrent As System.Windows.Forms.Label
+    Friend WithEvents nudScalingShunt1MaxVoltage As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt1MaxVoltageRange As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt1MaxVoltage As System.Windows.Forms.Label
+    Friend WithEvents lblShunt1Name As System.Windows.Forms.Label
+    Friend WithEvents nudPrimaryMaxPower As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblPrimaryMaxPowerRange As System.Windows.Forms.Label
+    Friend WithEvents lblPrimaryMaxPower As System.Windows.Forms.Label
+    Friend WithEvents tabcontrolACSource As System.Windows.Forms.TabControl
+    Friend WithEvents tabGenControllerSettings As System.Windows.Forms.TabPage
+    Friend WithEvents gbGeneratorSignalTiming As System.Windows.Forms.GroupBox
+    Friend WithEvents nudGeneratorStartTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblGeneratorStartTime As System.Windows.Forms.Label
+    Friend WithEvents Label302 As System.Windows.Forms.Label
+    Friend WithEvents lblGeneratorStartDelay As System.Windows.Forms.Label
+    Friend WithEvents nudGeneratorStartDelay As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label306 As System.Windows.Forms.Label
+    Friend WithEvents gbGeneratorControl As System.Windows.Forms.GroupBox
+    Friend WithEvents lblGeneratorAvailable As System.Windows.Forms.Label
+    Friend WithEvents lblGeneratorControl As System.Windows.Forms.Label
+    Friend WithEvents tabACInput As System.Windows.Forms.TabPage
+    Friend WithEvents gbAcceptableRange As System.Windows.Forms.GroupBox
+End Class

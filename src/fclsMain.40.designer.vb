@@ -1,0 +1,52 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbIndependentGridDisconnect As AntiScrollComboBox
+    Friend WithEvents tbIndependentGridDisconnect As System.Windows.Forms.TextBox
+    Friend WithEvents lblIndependentGridDisconnectNew As System.Windows.Forms.Label
+    Friend WithEvents btnIndependentGridDisconnect As System.Windows.Forms.Button
+    Friend WithEvents lblIndependentGridDisconnectNewRange As System.Windows.Forms.Label
+    Friend WithEvents tbCurrentFanType As System.Windows.Forms.TextBox
+    Friend WithEvents lblNewFanType As System.Windows.Forms.Label
+    Friend WithEvents btnSetFanType As System.Windows.Forms.Button
+    Friend WithEvents nudFanType As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblPresentFanType As System.Windows.Forms.Label
+    Friend WithEvents lblNewFanTypeRange As System.Windows.Forms.Label
+    Friend WithEvents lblRemoteAcInputContactor_L4 As System.Windows.Forms.Label
+    Friend WithEvents lblRemoteAcInputContactor_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblRemoteAcInputContactor_L2 As System.Windows.Forms.Label
+    Friend WithEvents cbRemoteAcInputContactor_L4 As AntiScrollComboBox
+    Friend WithEvents cbRemoteAcInputContactor_L3 As AntiScrollComboBox
+    Friend WithEvents cbRemoteAcInputContactor_L2 As AntiScrollComboBox
+    Friend WithEvents cbBackupSelectOutput_L3 As AntiScrollComboBox
+    Friend WithEvents cbBackupSelectOutput_L2 As AntiScrollComboBox
+    Friend WithEvents cbBackupSelectOutput_L4 As AntiScrollComboBox
+    Friend WithEvents lblBackupSelectOutput_L3 As System.Windows.Forms.Label
+    Friend WithEvents lblBackupSelectOutput_L2 As System.Windows.Forms.Label
+    Friend WithEvents lblBackupSelectOutput_L4 As System.Windows.Forms.Label
+    Friend WithEvents mnuSiteNewEmaxx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEmaxxToolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEmaxxSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabPowerQuality As System.Windows.Forms.TabPage
+    Friend WithEvents panelPowerQuality As System.Windows.Forms.Panel
+    Friend WithEvents gbPowerQualityFrequency As System.Windows.Forms.GroupBox
+    Friend WithEvents gbPowerQualityMinChargeV As System.Windows.Forms.GroupBox
+    Friend WithEvents gbPowerQualityRampRate As System.Windows.Forms.GroupBox
+    Friend WithEvents lblGenerationManagementRampUp As System.Windows.Forms.Label
+    Friend WithEvents nudGenerationManagementRampUp As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblGenerationManagementRampDownRange As System.Windows.Forms.Label
+    Friend WithEvents lblGenerationManagementRampUpRange As System.Windows.Forms.Label
+    Friend WithEvents nudGenerationManagementRampDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblGenerationManagementRampDown As System.Windows.Forms.Label
+    Friend WithEvents gbPowerQualityGenerationManagement As System.Windows.Forms.GroupBox
+    Friend WithEvents lblGenerationManagementMode As System.Windows.Forms.Label
+    Friend WithEvents cbGenerationManagementMode As AntiScrollComboBox
+    Friend WithEvents nudGenerationManagementMaximumExportPower As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudGenerationManagementMinimumSoc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblGenerationManagementMaximumExportPower As System.Windows.Forms.Label
+    Friend WithEvents lblGenerationManagementMaximumExportPowerRange As System.Windows.Forms.Label
+    Friend WithEvents lblGenerationManagementMinimumSoc As System.Windows.Forms.Label
+    Friend WithEvents lblGenerationManagementMinimumSocRange As System.Windows.Forms.Label
+    Friend WithEvents gbPowerQualityVoltVar As System.Windows.Forms.GroupBox
+    Friend WithEvents lblVoltVarMode As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,65 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents nudACFreqMax As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudACFreqMin As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudACVMax As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblACFreqMax As System.Windows.Forms.Label
+    Friend WithEvents lblACVMax As System.Windows.Forms.Label
+    Friend WithEvents lblACFreqMin As System.Windows.Forms.Label
+    Friend WithEvents lblACVMin As System.Windows.Forms.Label
+    Friend WithEvents nudACVMin As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label326 As System.Windows.Forms.Label
+    Friend WithEvents Label328 As System.Windows.Forms.Label
+    Friend WithEvents Label330 As System.Windows.Forms.Label
+    Friend WithEvents lblACVMinRange As System.Windows.Forms.Label
+    Friend WithEvents gbPower As System.Windows.Forms.GroupBox
+    Friend WithEvents nudAlternateMaxPower As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblAlternateMaxPower As System.Windows.Forms.Label
+    Friend WithEvents gbACInputLockout As System.Windows.Forms.GroupBox
+    Friend WithEvents lblACInputLockout As System.Windows.Forms.Label
+    Friend WithEvents lblACInputStopTime As System.Windows.Forms.Label
+    Friend WithEvents lblACInputStartTime As System.Windows.Forms.Label
+    Friend WithEvents Label321 As System.Windows.Forms.Label
+    Friend WithEvents Label322 As System.Windows.Forms.Label
+    Friend WithEvents gbShunt2 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudScalingShunt2MaxCurrent As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt2MaxCurrent As System.Windows.Forms.Label
+    Friend WithEvents nudScalingShunt2MaxVoltage As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblScalingShunt2MaxVoltage As System.Windows.Forms.Label
+    Friend WithEvents lblShunt2Name As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt2MaxCurrentRange As System.Windows.Forms.Label
+    Friend WithEvents lblScalingShunt2MaxVoltageRange As System.Windows.Forms.Label
+    Friend WithEvents DataViewTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents tabNow As System.Windows.Forms.TabPage
+    Friend WithEvents tabTechData As System.Windows.Forms.TabPage
+    Friend WithEvents tabDCHistory As System.Windows.Forms.TabPage
+    Friend WithEvents gbTechData_TempControl As System.Windows.Forms.GroupBox
+    Friend WithEvents tbHeatsinkTemperature As System.Windows.Forms.TextBox
+    Friend WithEvents lblHeatsinkTemperature As System.Windows.Forms.Label
+    Friend WithEvents tbTransformerTemperature As System.Windows.Forms.TextBox
+    Friend WithEvents lblTransformerTemperature As System.Windows.Forms.Label
+    Friend WithEvents tbBatteryTemperature As System.Windows.Forms.TextBox
+    Friend WithEvents lblBatteryTemperature As System.Windows.Forms.Label
+    Friend WithEvents tbInletAirTemperature As System.Windows.Forms.TextBox
+    Friend WithEvents lblInletAirTemperature As System.Windows.Forms.Label
+    Friend WithEvents tbControlBoardTemperature As System.Windows.Forms.TextBox
+    Friend WithEvents lblControlBoardTemperature As System.Windows.Forms.Label
+    Friend WithEvents gbTechData_Battery As System.Windows.Forms.GroupBox
+    Friend WithEvents tbChargeIndex As System.Windows.Forms.TextBox
+    Friend WithEvents lblChargeIndex As System.Windows.Forms.Label
+    Friend WithEvents tbChargeStatus As System.Windows.Forms.TextBox
+    Friend WithEvents lblChargeStatus As System.Windows.Forms.Label
+    Friend WithEvents tbDaysSinceEqualise As System.Windows.Forms.TextBox
+    Friend WithEvents lblDaysSinceEqualise As System.Windows.Forms.Label
+    Friend WithEvents tbDaystoEqualise As System.Windows.Forms.TextBox
+    Friend WithEvents lblDaystoEqualise As System.Windows.Forms.Label
+    Friend WithEvents gbDCHistory_DCInverterEnergy As System.Windows.Forms.GroupBox
+    Friend WithEvents tbInverterDCkWhTotalAcc As System.Windows.Forms.TextBox
+    Friend WithEvents tbInverterDCkWh30DayAcc As System.Windows.Forms.TextBox
+    Friend WithEvents tbInverterDCkWh7DayAcc As System.Windows.Forms.TextBox
+    Friend WithEvents tbInverterDCkWh365DayAcc As System.Windows.Forms.TextBox
+    Friend WithEvents tbInverterDCkWhPreviousAcc As System.Windows.Forms.TextBox
+    Friend WithEvents lblInverterDCkWhTotalAcc As System.Windows.Forms.Label
+
+End Class

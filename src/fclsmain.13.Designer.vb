@@ -1,0 +1,52 @@
+Partial Class fclsMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuShowHelpOnStartUp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblPresentSoc As System.Windows.Forms.Label
+    Friend WithEvents tbBattSocPercent_inServiceTab As System.Windows.Forms.TextBox
+    Friend WithEvents gbExpansionCard As System.Windows.Forms.GroupBox
+    Friend WithEvents lblExpansionNewStateRange As System.Windows.Forms.Label
+    Friend WithEvents lblExpansionNewState As System.Windows.Forms.Label
+    Friend WithEvents lblExpansionPresentState As System.Windows.Forms.Label
+    Friend WithEvents btnSetExpansionState As System.Windows.Forms.Button
+    Friend WithEvents tbPresentExpansionCardEnabled As System.Windows.Forms.TextBox
+    Friend WithEvents pnlWiringDiagramPicture As System.Windows.Forms.Panel
+    Friend WithEvents picbExpansionCardDisabledFilter As System.Windows.Forms.PictureBox
+    Friend WithEvents tabGenScheduleStart As System.Windows.Forms.TabPage
+    Friend WithEvents panelGenSchedStart As System.Windows.Forms.Panel
+    Friend WithEvents gbFallBackSchedule As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpShutdownTimeSchedule4StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule4StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule3StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule3StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule2StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule2StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule1StopTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpShutdownTimeSchedule1StartTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblShutdownTimeSchedule4Day As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule4 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule4StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule4StartTime As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule4StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule3Day As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule3 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule3StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule3StartTime As System.Windows.Forms.Label
+    Friend WithEvents Label414 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule3StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule2Day As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule2 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule2StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule2StartTime As System.Windows.Forms.Label
+    Friend WithEvents Label814 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule2StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule1Day As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule1 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule1StopTime As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule1StartTime As System.Windows.Forms.Label
+    Friend WithEvents Label822 As System.Windows.Forms.Label
+    Friend WithEvents lblShutdownTimeSchedule1StopTimeRange As System.Windows.Forms.Label
+    Friend WithEvents gbRunSchedule As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpGeneratorSchedule2StopTime As System.Windows.Forms.DateTimePicker
+End Class
