@@ -39,7 +39,6 @@ Partial Public Class EasyStart
     Dim NumberOfPhasesInGenerator As Integer = 1
     Dim NumberOfPhasesWithACSolar As Integer = 1
     Dim NumberOfPhasesWithUnmanagedDCSolar As Integer = 1
-    Const BatteryCRatingLead As Single = 10
     Dim BatteryCRatingLGChem As Single = 1.5        ' <--- updated when lg chem battery selected
     ''' <summary>
     ''' This starts at the lead rating, so a lead battery is assumed until a lithium kit is

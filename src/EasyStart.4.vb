@@ -1,8 +1,6 @@
 Partial Public Class EasyStart
     Inherits System.Windows.Forms.Form
 
-    Private Const BatteryCRatingLead As Single = 10.0!
-    Private Const PowerFactor As Single = 1.25!
 
     Public Sub Page2_BatteryConfig_Next(sender As Object, e As EventArgs)
         Dim ThisPageIsComplete As Boolean = True

@@ -2,8 +2,6 @@ Partial Public Class EasyStart
 
     Inherits System.Windows.Forms.Form
 
-    Private Const BatteryCRatingLead As Single = 10    'assumed C rating for the calculations. 10 is the standard rating for 6V and 2V cells
-    Private Const PowerFactor As Single = 1.25   'Assumed power factor for generators
 
 
     Private Sub UpdateInverterSpecs()

@@ -1,7 +1,6 @@
 Partial Public Class fclsFirmwareUpdate
     Inherits System.Windows.Forms.Form
 
-	Const ZMODEM_PROGRAM_TEXT As String = "Restart + " & vbNewLine & "Program SP PRO"
 
 	Private Sub fclsFirmwareUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 		'Read the current device and select the appropriate firmware

@@ -5,15 +5,6 @@ Imports System.Math
 Partial Friend Class fclsMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Win32 Beep takes a frequency in hertz and a duration in milliseconds and does not return
-    ''' until the tone ends, so a 500 ms long-press beep holds up the UI thread for that time.
-    ''' </summary>
-    <System.Runtime.InteropServices.DllImport("KERNEL32.DLL")> _
-    Shared Sub Beep( _
-  ByVal freq As Int32,
-  ByVal dur As Int32)
-    End Sub
 
     ''' <summary>
     ''' A right click opens help; any other button records the release time that the alarm-silence

@@ -22,9 +22,6 @@ Partial Friend Class fclsMain
     Friend MaxWaitTimeProxy As Integer
 
 
-    <DllImport("user32", EntryPoint:="SendMessage", CharSet:=CharSet.Auto, SetLastError:=True)> Public Shared Function SendMessage(ByVal hWnd As IntPtr, _
-                ByVal Msg As Integer, ByVal wParam As IntPtr, ByVal lParam As Integer) As Integer
-    End Function
 
     Public Sub USBCheckSocketReceive(Optional ByVal WaitInMs As Int16 = 0)
         Dim TempData() As Byte = Nothing

@@ -15,11 +15,6 @@ Partial Friend Class fclsMain
 
 #Region " Thread Subs "
 
-    ''' <summary>
-    ''' Method used by a delegate to set a reference to the comms thread subroutine.
-    ''' </summary>
-    ''' <remarks></remarks>
-    Private Delegate Sub DataReceivedRoutineDelegateType()
 
 #End Region
 
@@ -74,20 +69,6 @@ Partial Friend Class fclsMain
         Connect
     End Enum
 
-    ''' <summary>
-    ''' Flags lets these be combined with Or, e.g. ES_CONTINUOUS Or ES_SYSTEM_REQUIRED =
-    ''' &amp;H80000001. The values match the Win32 EXECUTION_STATE flags.
-    ''' </summary>
-    <Flags()> _
-    Public Enum EXECUTION_STATE As UInteger
-        ES_SYSTEM_REQUIRED = &H1UI
-        ES_DISPLAY_REQUIRED = &H2UI
-        ''' <summary>
-        ''' The top bit is set, so the enum needs UInteger; as a signed Integer this value would be
-        ''' negative.
-        ''' </summary>
-        ES_CONTINUOUS = &H80000000UI
-    End Enum
 
 #End Region
 

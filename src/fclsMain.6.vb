@@ -1,4 +1,4 @@
-Partial Public Class fclsMain
+Partial Friend Class fclsMain
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
