@@ -468,12 +468,6 @@ Partial Friend Class fclsMain
         End If
     End Sub
     Public Sub InsertItemToComboBox(ByRef ComboBox As AntiScrollComboBox, ByVal Text As String, ByVal Index As Integer)
-        For Each Item As String In ComboBox.Items
-            ' A text already in the list is never inserted twice, so repeated calls are harmless.
-            ' Every item must be a String or this loop throws.
-            If Item = Text Then Exit Sub
-        Next
-        ' Index must be from 0 to Items.Count, or Insert throws ArgumentOutOfRangeException.
-        ComboBox.Items.Insert(Index, Text)
+        ComboBox.InsertItem(Text, Index)
     End Sub
 End Class
