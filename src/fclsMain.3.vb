@@ -9,24 +9,8 @@ Partial Friend Class fclsMain
     Friend WithEvents mnuDisplayAmps As System.Windows.Forms.ToolStripMenuItem
 
 #Region "Useful functions common to several modules"
-    ''' <summary>
-    ''' The loop runs backwards so RemoveAt does not shift items that have not been visited yet, and
-    ''' every item with matching text is removed.
-    ''' </summary>
     Public Sub RemoveItemFromComboBox(ByRef ComboBox As AntiScrollComboBox, ByVal Text As String)
-        For I As Integer = ComboBox.Items.Count - 1 To 0 Step -1
-            If ComboBox.Items(I).ToString = Text Then
-                If ComboBox.SelectedIndex = I Then
-                    ' User interaction is switched off while the selection moves to index 0 so the
-                    ' forced change raises no prompt; the previous state is then restored.
-                    Dim UserInteractionState As Boolean = mConfig.InteractWithUserRegardingConfigSettingChanges
-                    mConfig.InteractWithUserRegardingConfigSettingChanges = False
-                    ComboBox.SelectedIndex = 0
-                    mConfig.InteractWithUserRegardingConfigSettingChanges = UserInteractionState
-                End If
-                ComboBox.Items.RemoveAt(I)
-            End If
-        Next I
+        ComboBox.RemoveItem(Text)
     End Sub
     Public Sub CheckDisplayAmpsRegKey()
         '--- This checks for the DisplayDataInAmperes Reg key and sets or
@@ -305,7 +289,14 @@ Partial Friend Class fclsMain
         Dim i As Integer = 0
 
         Try
-            USBPortDetailsList = ListUSBDevices()
+            Try
+                USBPortDetailsList = ListUSBDevices()
+            Catch Ex As NotImplementedException
+                ' Without WMI (under Mono) that scan finds nothing.
+            End Try
+            ' The SP PRO devices that the D2XX driver lists follow, with their driver index in
+            ' column 0. A device that WMI lists too keeps its earlier WMI row in every lookup.
+            USBPortDetailsList.AddRange(ListFTDIDevices())
             '--- This gives list of valid ports to access - with each item as follows:
             '--- myRow(0) = Device Serial Number: Integer could be -1 through to N where:
             '               -2 means device found but unserialised
@@ -353,6 +344,32 @@ Partial Friend Class fclsMain
         ShowOrHidePortSettings()
         ForceUSBCheck = False
     End Sub
+
+    ''' <summary>
+    ''' Lists the SP PRO devices that the D2XX driver reports, in the seven-column layout of
+    ''' BuildNativeUSBList, with the driver's device index in column 0 and the device's COM port
+    ''' number (or a negative code) in column 6.
+    ''' </summary>
+    Friend Function ListFTDIDevices() As List(Of String())
+        Dim RetVal As New List(Of String())
+        Dim FTDI_NumDevsReturned As Integer
+        Dim DeviceSerial As String
+        Dim DeviceDescription As String
+
+        If FT_GetNumberOfDevices(FTDI_NumDevsReturned, vbNullChar, &H80000000) <> FT_OK Then Return RetVal
+        For I As Integer = 0 To FTDI_NumDevsReturned - 1
+            DeviceSerial = Space(64)
+            DeviceDescription = Space(64)
+            If FT_GetDeviceString(I, DeviceSerial, &H40000001) <> FT_OK Then Continue For
+            If FT_GetDeviceString(I, DeviceDescription, &H40000002) <> FT_OK Then Continue For
+            If DeviceDescription.Contains("Dalsalio SP PRO") Then
+                DeviceSerial = Microsoft.VisualBasic.Left(DeviceSerial, InStr(1, DeviceSerial, vbNullChar) - 1)
+                Dim FriendlyName As String = USBDeviceFriendlyName(DeviceSerial, " FTDI")
+                RetVal.Add(New String() {I.ToString, DeviceSerial, USBShortModelNumber(DeviceSerial), USBModelSuffix(DeviceSerial), USBSerialNumber(DeviceSerial), FriendlyName, GetFtdiComPortNumberFromUSBFriendlyName(FriendlyName).ToString})
+            End If
+        Next I
+        Return RetVal
+    End Function
 
     ''' <summary>
     ''' This runs three passes: drop entries no longer in UsbPortDetails, add new ones by friendly
