@@ -294,9 +294,6 @@ Partial Friend Class fclsMain
             Catch Ex As NotImplementedException
                 ' Without WMI (under Mono) that scan finds nothing.
             End Try
-            ' The SP PRO devices that the D2XX driver lists follow, with their driver index in
-            ' column 0. A device that WMI lists too keeps its earlier WMI row in every lookup.
-            USBPortDetailsList.AddRange(ListFTDIDevices())
             '--- This gives list of valid ports to access - with each item as follows:
             '--- myRow(0) = Device Serial Number: Integer could be -1 through to N where:
             '               -2 means device found but unserialised
@@ -309,6 +306,10 @@ Partial Friend Class fclsMain
             '--- myRow(4) = Device Serial Number
             '--- myRow(5) = Device FriendlyName
             '--- myRow(6) = Device COM Port Number (or "-1" Meaning Unknown)
+
+            ' The SP PRO devices that the D2XX driver lists follow, with their driver index in
+            ' column 0. A device that WMI lists too keeps its earlier WMI row in every lookup.
+            USBPortDetailsList.AddRange(ListFTDIDevices())
 
             '--- Resize array as USBPortDetailsList now contains number of USB devices
             ReDim TempUSBPortDetails(NumberOfUsbDevices + USBPortDetailsList.Count - 1, 6)
