@@ -72,7 +72,7 @@ Partial Module mDataDisplay
 
             If DisplayControlNameForDebug = False Then
                 .tbBattNetkWh.Text = fnConvert32bitUnSignedDCBattEnergyValueInKwhToString _
-                (ValueArray(1), ValueArray(2), ValueArray(3), ValueArray(4), DispDataCommonScaleForDcVolts, DispDataCommonScaleForDcCurrent, True, 1)
+                (ValueArray(6), ValueArray(7), ValueArray(8), ValueArray(9), DispDataCommonScaleForDcVolts, DispDataCommonScaleForDcCurrent, True, 1)
             Else
                 .tbBattNetkWh.Text = .tbBattNetkWh.Name
             End If

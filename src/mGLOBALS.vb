@@ -183,6 +183,7 @@ Module mGLOBALS
     Friend RAndDDebugReadIsEnabled As Boolean
     Friend DealerModeEnabled As Boolean
     Friend ShowDateOutOFRangeMessage As Boolean
+    Friend DecimalPlacesInRDMode As Integer = 2 ' decimal places of power readings in R&D mode (registry DisplayDecimalsForPowerReadings)
 
     '==================================================================================
     Friend HelpFile_Name As String
