@@ -61,6 +61,7 @@ Partial Class fclsFirmwareUpdate
     Friend WithEvents chkUpdateACC As System.Windows.Forms.CheckBox
     Friend WithEvents tmrRestartTimer As System.Windows.Forms.Timer
     Friend WithEvents btnResetJustOneNow As System.Windows.Forms.Button
+    Friend WithEvents btnResetAccNow_RD_ONLY As System.Windows.Forms.Button
     Friend WithEvents chkSimulate As System.Windows.Forms.CheckBox
     Friend WithEvents lblOldUnitSerialInfo As System.Windows.Forms.Label
     Friend WithEvents lblOldUnitSerialHeading As System.Windows.Forms.Label

@@ -2,7 +2,7 @@ Partial Public Class fclsFirmwareUpdate
     Inherits System.Windows.Forms.Form
 
 
-	Private Sub fclsFirmwareUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub fclsFirmwareUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		'Read the current device and select the appropriate firmware
 
 
@@ -42,6 +42,7 @@ Partial Public Class fclsFirmwareUpdate
 		chkSimulate.Visible = RAndDModeEnabled
 		chkDoNotVerify.Visible = RAndDModeEnabled
 		btnResetJustOneNow.Visible = RAndDModeEnabled
+		btnResetAccNow_RD_ONLY.Visible = RAndDModeEnabled
 		chkSprayAndPray.Visible = RAndDModeEnabled
 
 		fclsMain.ChangeConnectionStatus(enConnectionStatus.Connected_BusyDownloading)
@@ -122,7 +123,7 @@ Partial Public Class fclsFirmwareUpdate
 	End Sub
 
 
-	Private Sub fclsFirmwareUpdate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+	Private Sub fclsFirmwareUpdate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		SlowDownPacingWithModemAndFirmwareUpdate = False
 		If ConnectionStatus = enConnectionStatus.Disconnected Then
             Call ReloadAConfigThatWasChangedDueToIncompatibility()

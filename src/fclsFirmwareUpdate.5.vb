@@ -145,7 +145,7 @@ Partial Public Class fclsFirmwareUpdate
 
     End Sub
 
-    Private Sub btnResetAccNow_RD_ONLY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnResetAccNow_RD_ONLY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetAccNow_RD_ONLY.Click
 
         ForceResetAcc()
 

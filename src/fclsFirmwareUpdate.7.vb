@@ -229,6 +229,7 @@ Partial Public Class fclsFirmwareUpdate
             Me.gbSelectMultiPhase.Visible = False
             Me.lblAdvanced.Visible = False
             Me.btnResetJustOneNow.Visible = False
+            Me.btnResetAccNow_RD_ONLY.Visible = False
             Me.chkSimulate.Visible = False
 
 

@@ -71,6 +71,7 @@ Partial Class fclsFirmwareUpdate
         Me.chkUpdateACC = New System.Windows.Forms.CheckBox
         Me.tmrRestartTimer = New System.Windows.Forms.Timer(Me.components)
         Me.btnResetJustOneNow = New System.Windows.Forms.Button
+        Me.btnResetAccNow_RD_ONLY = New System.Windows.Forms.Button
         Me.chkSimulate = New System.Windows.Forms.CheckBox
         Me.btnNext = New System.Windows.Forms.Button
         Me.btnPrevious = New System.Windows.Forms.Button
@@ -739,6 +740,16 @@ Partial Class fclsFirmwareUpdate
         Me.btnResetJustOneNow.Text = "Restart just this one"
         Me.btnResetJustOneNow.UseVisualStyleBackColor = True
         '
+        'btnResetAccNow_RD_ONLY
+        '
+        Me.btnResetAccNow_RD_ONLY.Location = New System.Drawing.Point(414, 376)
+        Me.btnResetAccNow_RD_ONLY.Name = "btnResetAccNow_RD_ONLY"
+        Me.btnResetAccNow_RD_ONLY.Size = New System.Drawing.Size(140, 23)
+        Me.btnResetAccNow_RD_ONLY.TabIndex = 150
+        Me.btnResetAccNow_RD_ONLY.Text = "Restart Comms Card now"
+        Me.btnResetAccNow_RD_ONLY.UseVisualStyleBackColor = True
+        Me.btnResetAccNow_RD_ONLY.Visible = False
+        '
         'chkSimulate
         '
         Me.chkSimulate.AutoSize = True
@@ -892,6 +903,7 @@ Partial Class fclsFirmwareUpdate
         Me.Controls.Add(Me.chkSendToAll)
         Me.Controls.Add(Me.gbSelectMultiPhase)
         Me.Controls.Add(Me.btnResetJustOneNow)
+        Me.Controls.Add(Me.btnResetAccNow_RD_ONLY)
         Me.Controls.Add(Me.chkDoNotVerify)
         Me.Controls.Add(Me.chkSimulate)
         Me.Controls.Add(Me.chkUpdateACC)

@@ -426,7 +426,7 @@ Partial Friend Class fclsMain
         End If
     End Sub
 
-    Private Sub SetConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SetConfigurationToolStripMenuItem.Click
         SetConfiguration()
     End Sub
 

@@ -275,11 +275,11 @@ Partial Friend Class fclsMain
     ''' as True and take the extensible maxima. The DC charge, DC support, export-on-demand and SoC
     ''' charge fields use the default transfer maxima.
     ''' </summary>
-    Private Sub cbSystemSchedule1AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule1AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule1AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule1AcInputCapacity, cbSystemSchedule1AcInputCapacityUnits, lblSystemSchedule1AcInputCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule1AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule1AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule1AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule1AcExportCapacity, cbSystemSchedule1AcExportCapacityUnits, lblSystemSchedule1AcExportCapacityRange, True, True)
     End Sub
 
@@ -287,11 +287,11 @@ Partial Friend Class fclsMain
         DoACUnitsPowerConversion(nudSystemSchedule1InvDcChargeCapacity, cbSystemSchedule1InvDcChargeCapacityUnits, lblSystemSchedule1InvDcChargeCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule1InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule1InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule1InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule1InvDcSupportCapacity, cbSystemSchedule1InvDcSupportCapacityUnits, lblSystemSchedule1InvDcSupportCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule1ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule1ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule1ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule1ExportOnDemand, cbSystemSchedule1ExportOnDemandUnits, lblSystemSchedule1ExportOnDemandRange, True, False)
     End Sub
 
@@ -299,63 +299,63 @@ Partial Friend Class fclsMain
         DoACUnitsPowerConversion(nudSystemSchedule1InvDcChargeCapacityViaSoC, cbSystemSchedule1InvDcChargeCapacityViaSoCUnits, lblSystemSchedule1InvDcChargeCapacityViaSoCRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule2AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2AcInputCapacity, cbSystemSchedule2AcInputCapacityUnits, lblSystemSchedule2AcInputCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule2AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2AcExportCapacity, cbSystemSchedule2AcExportCapacityUnits, lblSystemSchedule2AcExportCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule2InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2InvDcChargeCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2InvDcChargeCapacity, cbSystemSchedule2InvDcChargeCapacityUnits, lblSystemSchedule2InvDcChargeCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule2InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2InvDcSupportCapacity, cbSystemSchedule2InvDcSupportCapacityUnits, lblSystemSchedule2InvDcSupportCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule2ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2ExportOnDemand, cbSystemSchedule2ExportOnDemandUnits, lblSystemSchedule2ExportOnDemandRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule2InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule2InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule2InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule2InvDcChargeCapacityViaSoC, cbSystemSchedule2InvDcChargeCapacityViaSoCUnits, lblSystemSchedule2InvDcChargeCapacityViaSoCRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule3AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3AcInputCapacity, cbSystemSchedule3AcInputCapacityUnits, lblSystemSchedule3AcInputCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule3AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3AcExportCapacity, cbSystemSchedule3AcExportCapacityUnits, lblSystemSchedule3AcExportCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule3InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3InvDcChargeCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3InvDcChargeCapacity, cbSystemSchedule3InvDcChargeCapacityUnits, lblSystemSchedule3InvDcChargeCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule3InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3InvDcSupportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3InvDcSupportCapacity, cbSystemSchedule3InvDcSupportCapacityUnits, lblSystemSchedule3InvDcSupportCapacityRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule3ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3ExportOnDemandUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3ExportOnDemand, cbSystemSchedule3ExportOnDemandUnits, lblSystemSchedule3ExportOnDemandRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule3InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule3InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule3InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule3InvDcChargeCapacityViaSoC, cbSystemSchedule3InvDcChargeCapacityViaSoCUnits, lblSystemSchedule3InvDcChargeCapacityViaSoCRange, True, False)
     End Sub
 
-    Private Sub cbSystemSchedule4AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule4AcInputCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule4AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4AcInputCapacity, cbSystemSchedule4AcInputCapacityUnits, lblSystemSchedule4AcInputCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule4AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule4AcExportCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule4AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4AcExportCapacity, cbSystemSchedule4AcExportCapacityUnits, lblSystemSchedule4AcExportCapacityRange, True, True)
     End Sub
 
-    Private Sub cbSystemSchedule4InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cbSystemSchedule4InvDcChargeCapacityUnits_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbSystemSchedule4InvDcChargeCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4InvDcChargeCapacity, cbSystemSchedule4InvDcChargeCapacityUnits, lblSystemSchedule4InvDcChargeCapacityRange, True, False)
     End Sub
 

@@ -13,49 +13,49 @@ Partial Friend Class fclsMain
     ''' second flag differs, being True for AC input and export capacity and False for the DC
     ''' charge, support and export-on-demand values.
     ''' </summary>
-    Private Sub cbSystemSchedule4InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4InvDcSupportCapacity, cbSystemSchedule4InvDcSupportCapacityUnits, lblSystemSchedule4InvDcSupportCapacityRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule4ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4ExportOnDemand, cbSystemSchedule4ExportOnDemandUnits, lblSystemSchedule4ExportOnDemandRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule4InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule4InvDcChargeCapacityViaSoC, cbSystemSchedule4InvDcChargeCapacityViaSoCUnits, lblSystemSchedule4InvDcChargeCapacityViaSoCRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5AcInputCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5AcInputCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5AcInputCapacity, cbSystemSchedule5AcInputCapacityUnits, lblSystemSchedule5AcInputCapacityRange, True, True, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5AcExportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5AcExportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5AcExportCapacity, cbSystemSchedule5AcExportCapacityUnits, lblSystemSchedule5AcExportCapacityRange, True, True, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5InvDcChargeCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5InvDcChargeCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5InvDcChargeCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5InvDcChargeCapacity, cbSystemSchedule5InvDcChargeCapacityUnits, lblSystemSchedule5InvDcChargeCapacityRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5InvDcSupportCapacity, cbSystemSchedule5InvDcSupportCapacityUnits, lblSystemSchedule5InvDcSupportCapacityRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5ExportOnDemand, cbSystemSchedule5ExportOnDemandUnits, lblSystemSchedule5ExportOnDemandRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule5InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule5InvDcChargeCapacityViaSoC, cbSystemSchedule5InvDcChargeCapacityViaSoCUnits, lblSystemSchedule5InvDcChargeCapacityViaSoCRange, True, False, False, False, False)
     End Sub
     Private Sub cbSystemSchedule6AcInputCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6AcInputCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6AcInputCapacity, cbSystemSchedule6AcInputCapacityUnits, lblSystemSchedule6AcInputCapacityRange, True, True, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule6AcExportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6AcExportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6AcExportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6AcExportCapacity, cbSystemSchedule6AcExportCapacityUnits, lblSystemSchedule6AcExportCapacityRange, True, True, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule6InvDcChargeCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6InvDcChargeCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6InvDcChargeCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6InvDcChargeCapacity, cbSystemSchedule6InvDcChargeCapacityUnits, lblSystemSchedule6InvDcChargeCapacityRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule6InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6InvDcSupportCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6InvDcSupportCapacityUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6InvDcSupportCapacity, cbSystemSchedule6InvDcSupportCapacityUnits, lblSystemSchedule6InvDcSupportCapacityRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule6ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6ExportOnDemand, cbSystemSchedule6ExportOnDemandUnits, lblSystemSchedule6ExportOnDemandRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule6InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule6InvDcChargeCapacityViaSoC, cbSystemSchedule6InvDcChargeCapacityViaSoCUnits, lblSystemSchedule6InvDcChargeCapacityViaSoCRange, True, False, False, False, False)
     End Sub
     Private Sub cbSystemSchedule7AcInputCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7AcInputCapacityUnits.SelectedIndexChanged
@@ -73,7 +73,7 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule7ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule7ExportOnDemand, cbSystemSchedule7ExportOnDemandUnits, lblSystemSchedule7ExportOnDemandRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule7InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule7InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule7InvDcChargeCapacityViaSoC, cbSystemSchedule7InvDcChargeCapacityViaSoCUnits, lblSystemSchedule7InvDcChargeCapacityViaSoCRange, True, False, False, False, False)
     End Sub
     Private Sub cbSystemSchedule8AcInputCapacityUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8AcInputCapacityUnits.SelectedIndexChanged
@@ -91,14 +91,14 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule8ExportOnDemandUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8ExportOnDemandUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule8ExportOnDemand, cbSystemSchedule8ExportOnDemandUnits, lblSystemSchedule8ExportOnDemandRange, True, False, False, False, False)
     End Sub
-    Private Sub cbSystemSchedule8InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule8InvDcChargeCapacityViaSoCUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8InvDcChargeCapacityViaSoCUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudSystemSchedule8InvDcChargeCapacityViaSoC, cbSystemSchedule8InvDcChargeCapacityViaSoCUnits, lblSystemSchedule8InvDcChargeCapacityViaSoCRange, True, False, False, False, False)
     End Sub
     Private Sub cbAlternateMaxPowerUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAlternateMaxPowerUnits.SelectedIndexChanged
         ' This is the only caller that passes False as the first flag.
         DoACUnitsPowerConversion(nudAlternateMaxPower, cbAlternateMaxPowerUnits, lblAlternateMaxPowerRange, False, True, False, False, False)
     End Sub
-    Private Sub cbExportCapacityLimitPowerUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbExportCapacityLimitPowerUnits_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbExportCapacityLimitPowerUnits.SelectedIndexChanged
         DoACUnitsPowerConversion(nudExportCapacityLimitPower, cbExportCapacityLimitPowerUnits, lblExportCapacityLimitPowerRange, True, True, False, False, False)
     End Sub
     Private Sub cbBatteryType_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbBatteryType.SelectionChangeCommitted
@@ -367,7 +367,7 @@ Partial Friend Class fclsMain
             ShowDateOutOFRangeMessage = True
         End If
     End Sub
-    Private Sub tbNewPasscode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub tbNewPasscode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbNewPasscode.KeyPress
         ' Only accept numbers between 0 - 65535
         If e.KeyChar = Chr(Keys.Back) Or e.KeyChar = "0" Or e.KeyChar = "1" Or e.KeyChar = "2" Or e.KeyChar = "3" Or e.KeyChar = "4" Or e.KeyChar = "5" Or e.KeyChar = "6" Or e.KeyChar = "7" Or e.KeyChar = "8" Or e.KeyChar = "9" Then
         Else

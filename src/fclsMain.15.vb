@@ -24,7 +24,7 @@ Partial Class fclsMain
 #Region "SetPasscode GroupBox"
     'These are available to all users to set up the daily passcode
 
-    Private Sub tbNewPasscodeReTyped_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub tbNewPasscodeReTyped_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbNewPasscodeReTyped.KeyPress
 
         'Allow only digits and backspace into tbPasscode
         'Cancel keypress if user tried a non-digit and not backspace
@@ -65,7 +65,7 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub btnSetPasscode_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnSetPasscode_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnSetPasscode.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             DisplayHelpDoc(".indd:gbSetPasscode")
         Else
@@ -221,7 +221,7 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnInstallerOnlySS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnInstallerOnlySS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstallerOnlySS.Click
         Dim PasscodePassed As Boolean
 
         ' RE/Define the entered password as correct if passcode is correct
@@ -291,7 +291,7 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub btnEmulatedInductancePercent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEmulatedInductancePercent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmulatedInductancePercent.Click
         ' The percent is sent in hundredths. For example, 12.34 % becomes 1234. Convert.ToUInt16
         ' rounds half to even and throws OverflowException above 655.35 %.
         Dim NewValue As UInt16 = Convert.ToUInt16(nudEmulatedInductancePercent.Value * 100)
@@ -310,7 +310,7 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnExportLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExportLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportLimit.Click
         '51724	0xCA0C	R/W	U16	Export Limit (hundreds of Watts)     
         If InvertermInverterMemoryMapVersionNumber >= 19 Then
             ' The register holds hundreds of watts, so the control value is multiplied by 10. For
@@ -320,7 +320,7 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnBatteryPlusKacoSupportLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBatteryPlusKacoSupportLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBatteryPlusKacoSupportLimit.Click
         ' 51726	0xCA0E	R/W	U16	Battery Plus ACSL Support Limit (hundreds of Watts)   
         If InvertermInverterMemoryMapVersionNumber >= 19 Then
             ' Same scaling as the export limit. For example, 2.3 becomes 23 hundreds of watts,
@@ -435,14 +435,14 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnChangeEqualiseState_InServiceTab_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnChangeEqualiseState_InServiceTab_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChangeEqualiseState_InServiceTab.MouseDown
         If e.Button <> Windows.Forms.MouseButtons.Right Then
             ' A right click here does nothing at all, because there is no help document branch.
             subSetServiceSetting(False, enServiceSettingTarget.AllPhases, "Equalise state", &HA253, New UShort() {1}, False)
         End If
     End Sub
 
-    Private Sub btnSetResetSchedule_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnSetResetSchedule_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetSchedule.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             DisplayHelpDoc(".indd:SetScheduledRestart")
         Else

@@ -513,7 +513,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetDCShunt1Energy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetDCShunt1Energy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetDCShunt1Energy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbShunt1")
         Else
@@ -521,7 +521,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetDCShunt2Energy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetDCShunt2Energy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetDCShunt2Energy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbShunt2")
         Else
@@ -529,7 +529,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetBattInEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetBattInEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetBattInEnergy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbBattIn")
         Else
@@ -537,7 +537,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetBattOutEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetBattOutEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetBattOutEnergy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbBattOut")
         Else
@@ -553,7 +553,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetACInputEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetACInputEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetACInputEnergy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbACInput")
         Else
@@ -561,7 +561,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetACExportEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetACExportEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetACExportEnergy.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbACExport")
         Else
@@ -569,7 +569,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetACInputHrs_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetACInputHrs_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetACInputHrs.MouseDown
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             DisplayHelpDoc(".indd:gbACInputHrs")
         Else
@@ -602,7 +602,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub picbBUTTON_AlarmSilence_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picbBUTTON_AlarmSilence_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picbBUTTON_AlarmSilence.MouseDown
         If (e.Button <> MouseButtons.Right) Then
             ' AcceptButtonPresses blocks re-entry while the loop below runs. Application.DoEvents
             ' can dispatch another MouseDown on this button before the first press has been

@@ -10,7 +10,7 @@ Partial Friend Class fclsMain
     ''' A right click opens help; any other button records the release time that the alarm-silence
     ''' press loop compares with its press time.
     ''' </summary>
-    Private Sub picbBUTTON_AlarmSilence_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub picbBUTTON_AlarmSilence_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picbBUTTON_AlarmSilence.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             Call DisplayHelpDoc(".indd:btnAlarmSilence")
         Else

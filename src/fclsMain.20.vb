@@ -494,11 +494,11 @@ Partial Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbInverterLockOutSchedule1Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule1Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule1Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpInverterLockoutSchedule1StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpInverterLockoutSchedule1StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpInverterLockoutSchedule1StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -507,17 +507,17 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule2.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule2Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule2Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule2Day.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub dtpInverterLockOutSchedule2StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpInverterLockOutSchedule2StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpInverterLockoutSchedule2StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -527,17 +527,17 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule3_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule3_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule3.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule3Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule3Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule3Day.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub dtpInverterLockOutSchedule3StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpInverterLockOutSchedule3StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpInverterLockoutSchedule3StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -547,18 +547,18 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule4_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule4_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule4.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbInverterLockOutSchedule4Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInverterLockOutSchedule4Day_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInverterLockOutSchedule4Day.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
 
-    Private Sub dtpInverterLockOutSchedule4StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpInverterLockOutSchedule4StartTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpInverterLockoutSchedule4StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -568,7 +568,7 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub cbPowerUpMode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbPowerUpMode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPowerUpMode.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbParallelConnectMode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbParallelConnectMode.TextChanged
@@ -580,7 +580,7 @@ Partial Class fclsMain
     ''' The labels are renamed first, then the two enable routines run. "Fixed Vars" and any
     ''' other text leave the power factor labels as they were last set.
     ''' </summary>
-    Private Sub cbPowerFactorCorrectionMode_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbPowerFactorCorrectionMode_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPowerFactorCorrectionMode.TextChanged
         AdjustSystemForSettingChanging(sender)
         Select Case cbPowerFactorCorrectionMode.Text
             Case "Fixed AC Source p.f."
@@ -662,7 +662,7 @@ Partial Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudEconoPulseRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudEconoPulseRate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudEconoPulseRate.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -751,7 +751,7 @@ Partial Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudACInputChargeAlert_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudACInputChargeAlert_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudACInputChargeAlert.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -785,7 +785,7 @@ Partial Class fclsMain
     End Sub
 
 
-    Private Sub nudPeukertsExponent_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudPeukertsExponent_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudPeukertsExponent.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -794,7 +794,7 @@ Partial Class fclsMain
 
     End Sub
 
-    Private Sub nudAcCoupledHighBatteryTripScaleVolt_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudAcCoupledHighBatteryTripScaleVolt_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudAcCoupledHighBatteryTripScaleVolt.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -813,7 +813,7 @@ Partial Class fclsMain
     ''' This handler reuses the same calculation as the battery size handler, so the maximum
     ''' charge text and the stage currents derived from it follow either input.
     ''' </summary>
-    Private Sub nudMaximumChargeCapability_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudMaximumChargeCapability_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudMaximumChargeCapability.ValueChanged
         AdjustSystemForSettingChanging(sender)
 
         subCalculateMaxChargeCurrentAsFractionOfBatteryCapacity(nudBatterySize, tbMaximumChargeCapability, nudMaximumChargeCapability)

@@ -128,7 +128,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudInitialReturnSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudInitialReturnSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudInitialReturnSoC.ValueChanged
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
     End Sub
@@ -224,11 +224,11 @@ Partial Friend Class fclsMain
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub dtpACInputStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpACInputStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpACInputStartTime.ValueChanged
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub dtpACInputStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpACInputStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpACInputStopTime.ValueChanged
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
     End Sub
@@ -282,7 +282,7 @@ Partial Friend Class fclsMain
     ''' Enabling or disabling comes first, so the limit check that follows sees the ratio as it now
     ''' stands.
     ''' </summary>
-    Private Sub cbExternalContactorCT_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbExternalContactorCT_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbExternalContactorCT.TextChanged
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
 
@@ -294,7 +294,7 @@ Partial Friend Class fclsMain
 
 
     End Sub
-    Private Sub nudExternalCTRatio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudExternalCTRatio_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudExternalCTRatio.ValueChanged
         'Make sure this is a user initiated change.
         Call AdjustSystemForSettingChanging(sender)
 

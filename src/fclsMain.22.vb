@@ -259,8 +259,7 @@ Partial Friend Class fclsMain
 
     ''' <summary>
     ''' This handler only flags the change for all of these controls. Enabling dependent controls is
-    ''' done by the parameterless subs below, which have no Handles clause and run only when called
-    ''' directly.
+    ''' done by the parameterless subs below, on each mode box's SelectedIndexChanged.
     ''' </summary>
     Private Sub cbPowerQualityMode_TextChanged(sender As Object, e As EventArgs) Handles nudVacBatteryCharging100Percent.ValueChanged, nudVacBatteryCharging0Percent.ValueChanged, nudExportRampTime.ValueChanged, nudGenerationManagementRampUp.ValueChanged, nudGenerationManagementRampDown.ValueChanged, cbGenerationManagementMode.TextChanged,
         nudGenerationManagementMaximumExportPower.ValueChanged, nudGenerationManagementMinimumSoc.ValueChanged, cbVoltVarMode.TextChanged, nudVoltVarHighVoltageStop.ValueChanged, nudLaggingVarMax.ValueChanged, nudLeadingVarMax.ValueChanged, nudVoltVarLowVoltageStart.ValueChanged, nudVoltVarHighVoltageStart.ValueChanged, nudVoltVarLowVoltageStop.ValueChanged,
@@ -470,9 +469,9 @@ Partial Friend Class fclsMain
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this reads Text and has no Handles clause.
+    ''' This reads Text, which holds the newly selected item.
     ''' </summary>
-    Private Sub cbVoltWattMode_SelectedIndexChanged()
+    Private Sub cbVoltWattMode_SelectedIndexChanged() Handles cbVoltWattMode.SelectedIndexChanged
         Dim btmp As Boolean
         btmp = (cbVoltWattMode.Text = "Enabled")
         lblVoltWattVoltageStart.Enabled = btmp
@@ -484,7 +483,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbVoltVarMode_SelectedIndexChanged()
+    Private Sub cbVoltVarMode_SelectedIndexChanged() Handles cbVoltVarMode.SelectedIndexChanged
         Dim btmp As Boolean
         btmp = (cbVoltVarMode.Text = "Enabled")
         lblVoltVarLowVoltageStop.Enabled = btmp
@@ -507,7 +506,7 @@ Partial Friend Class fclsMain
         nudLaggingVarMax.Enabled = btmp
     End Sub
 
-    Private Sub cbCosMode_SelectedIndexChanged()
+    Private Sub cbCosMode_SelectedIndexChanged() Handles cbCosMode.SelectedIndexChanged
         Dim btmp As Boolean
         btmp = (cbCosMode.Text = "Enabled")
         lblCosPowerFactorEnd.Enabled = btmp
@@ -517,7 +516,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbVoltageBalanceMode_SelectedIndexChanged()
+    Private Sub cbVoltageBalanceMode_SelectedIndexChanged() Handles cbVoltageBalanceMode.SelectedIndexChanged
 
     End Sub
 
@@ -525,7 +524,7 @@ Partial Friend Class fclsMain
     ''' Enables the two Generation Management controls that CalculateMinSocForGenerationManagement
     ''' reads and limits.
     ''' </summary>
-    Private Sub cbGenerationManagementMode_SelectedIndexChanged()
+    Private Sub cbGenerationManagementMode_SelectedIndexChanged() Handles cbGenerationManagementMode.SelectedIndexChanged
         Dim btmp As Boolean
         btmp = (cbGenerationManagementMode.Text = "Enabled")
         lblGenerationManagementMinimumSoc.Enabled = btmp
@@ -548,10 +547,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    ''' <summary>
-    ''' This has no Handles clause, so it runs only if wired with AddHandler or called directly.
-    ''' </summary>
-    Private Sub nudGeneratorMinimumRunTime_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudGeneratorMinimumRunTime_ValueChanged(sender As Object, e As EventArgs) Handles nudGeneratorMinimumRunTime.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -569,22 +565,19 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    ''' <summary>
-    ''' This has no Handles clause, so it runs only if wired with AddHandler or called directly.
-    ''' </summary>
-    Private Sub nudGeneratorWarmUp_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudGeneratorWarmUp_ValueChanged(sender As Object, e As EventArgs) Handles nudGeneratorWarmUp.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudGeneratorCoolDown_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudGeneratorCoolDown_ValueChanged(sender As Object, e As EventArgs) Handles nudGeneratorCoolDown.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudGeneratorWaitExternalACTime_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudGeneratorWaitExternalACTime_ValueChanged(sender As Object, e As EventArgs) Handles nudGeneratorWaitExternalACTime.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 

@@ -12,7 +12,7 @@ Partial Friend Class fclsMain
     ''' Handlers in this file pass the edited control as sender, so the change is flagged against
     ''' that control rather than the form.
     ''' </summary>
-    Private Sub nudAcLoadHoldOn_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAcLoadHoldOn_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAcLoadHoldOn.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -20,15 +20,15 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGenLockOut_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGenLockOut_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGenLockOut.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGenLockOutStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGenLockOutStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGenLockOutStartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGenLockOutStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGenLockOutStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGenLockOutStopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -36,11 +36,11 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCNightAssistPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCNightAssistPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCNightAssistPeriodStartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCNightAssistPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCNightAssistPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCNightAssistPeriodStopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -64,19 +64,19 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCRenewAssistPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCRenewAssistPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCRenewAssistPeriodStartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCRenewAssistPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCRenewAssistPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCRenewAssistPeriodStopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudSoCRenewAssistPeriodStartSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSoCRenewAssistPeriodStartSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSoCRenewAssistPeriodStartSoC.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudSoCRenewAssistPeriodStopSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSoCRenewAssistPeriodStopSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSoCRenewAssistPeriodStopSoC.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -84,11 +84,11 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCRenewPrefferedPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCRenewPrefferedPeriodStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCRenewPrefferedPeriodStartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpSoCRenewPrefferedPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpSoCRenewPrefferedPeriodStopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpSoCRenewPrefferedPeriodStopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -116,15 +116,15 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorExercise_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorExercise_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorExercise.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorStartTimeExercise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorStartTimeExercise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorStartTimeExercise.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudGeneratorMaxDaysExercise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudGeneratorMaxDaysExercise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudGeneratorMaxDaysExercise.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -132,58 +132,58 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudLowBatteryToStartGenNoLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLowBatteryToStartGenNoLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLowBatteryToStartGenNoLoad.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudLowBatteryToStartGenFullLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLowBatteryToStartGenFullLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLowBatteryToStartGenFullLoad.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbLowSoCToStartGen_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbLowSoCToStartGen_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbLowSoCToStartGen.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudLowSoCToStartGenStartSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLowSoCToStartGenStartSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLowSoCToStartGenStartSoC.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudLowSoCToStartGenStopSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudLowSoCToStartGenStopSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudLowSoCToStartGenStopSoC.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule1.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule1Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule1StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule1StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule1StopTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule1StopTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule1StopTime.TextChanged
         AdjustSystemForSettingChanging(sender)
         ' Besides flagging the change, a stop time text change also toggles the generator stop
         ' time controls. The flag is recorded before the toggle.
         DisableOrEnableGeneratorStopTimes(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule2.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule2Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule2StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -191,25 +191,25 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule2StopTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule2StopTime_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule2StopTime.TextChanged
         AdjustSystemForSettingChanging(sender)
         ' Same two steps as schedule 1, in the same order.
         DisableOrEnableGeneratorStopTimes(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule3.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule3Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule3StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule3StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -219,19 +219,19 @@ Partial Friend Class fclsMain
         DisableOrEnableGeneratorStopTimes(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule4.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGeneratorSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorSchedule4Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule4StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpGeneratorSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpGeneratorSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpGeneratorSchedule4StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -241,157 +241,157 @@ Partial Friend Class fclsMain
         DisableOrEnableGeneratorStopTimes(sender)
     End Sub
 
-    Private Sub cbAcInputSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule1.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudAcInputSchedule1Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAcInputSchedule1Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAcInputSchedule1Power.ValueChanged
         AdjustSystemForSettingChanging(sender)
         ' Only this schedule's text box is recomputed, from nudPrimaryMaxPower and
         ' cbPrimaryMaxPowerUnits. The other schedules keep their shown fractions.
         subCalcFractionOfInvertersRatedPower(nudPrimaryMaxPower, cbPrimaryMaxPowerUnits, nudAcInputSchedule1Power, tbAcInputSchedule1Power)
     End Sub
 
-    Private Sub cbAcInputSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule1Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule1StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule1StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcInputSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule2.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudAcInputSchedule2Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAcInputSchedule2Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAcInputSchedule2Power.ValueChanged
         AdjustSystemForSettingChanging(sender)
         ' Same as schedule 1; the arguments must stay paired by number, or one schedule's fraction
         ' lands in another's box.
         subCalcFractionOfInvertersRatedPower(nudPrimaryMaxPower, cbPrimaryMaxPowerUnits, nudAcInputSchedule2Power, tbAcInputSchedule2Power)
     End Sub
 
-    Private Sub cbAcInputSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule2Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule2StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule2StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule2StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule2StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcInputSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule3.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudAcInputSchedule3Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAcInputSchedule3Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAcInputSchedule3Power.ValueChanged
         AdjustSystemForSettingChanging(sender)
         ' Same pairing rule as schedule 1: the number in the nud and tb names must match.
         subCalcFractionOfInvertersRatedPower(nudPrimaryMaxPower, cbPrimaryMaxPowerUnits, nudAcInputSchedule3Power, tbAcInputSchedule3Power)
     End Sub
 
-    Private Sub cbAcInputSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule3Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule3StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule3StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcInputSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule4.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudAcInputSchedule4Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudAcInputSchedule4Power_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudAcInputSchedule4Power.ValueChanged
         AdjustSystemForSettingChanging(sender)
         ' Same pairing rule as schedule 1: the number in the nud and tb names must match.
         subCalcFractionOfInvertersRatedPower(nudPrimaryMaxPower, cbPrimaryMaxPowerUnits, nudAcInputSchedule4Power, tbAcInputSchedule4Power)
     End Sub
 
-    Private Sub cbAcInputSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcInputSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcInputSchedule4Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule4StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcInputSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcInputSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcInputSchedule4StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule1_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule1.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule1Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule1Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule1StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule1StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule1StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule1StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule2_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule2.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule2Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule2Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule2StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule2StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule2StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule2StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule2StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule3_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule3.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule3Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule3Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule3StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule3StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule3StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule3StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule4_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule4.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAcChargerLockoutSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutSchedule4Day_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutSchedule4Day.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule4StartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule4StartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpAcChargerLockoutSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpAcChargerLockoutSchedule4StopTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpAcChargerLockoutSchedule4StopTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -459,15 +459,15 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbPeriodicEqualise_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbPeriodicEqualise_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPeriodicEqualise.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudMaxDaysBetweenPeriodicEqualise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudMaxDaysBetweenPeriodicEqualise_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMaxDaysBetweenPeriodicEqualise.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbPeriodicRecharge_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbPeriodicRecharge_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPeriodicRecharge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -479,7 +479,7 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpBeeperLockoutStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpBeeperLockoutStartTime_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpBeeperLockoutStartTime.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -487,11 +487,11 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGridFailBeeper_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGridFailBeeper_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGridFailBeeper.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub dtpYearToDateRollOverDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpYearToDateRollOverDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpYearToDateRollOverDate.ValueChanged
 
         Dim DateValue As DateTime = dtpYearToDateRollOverDate.Value
         ' A rollover on 29 February is moved to 1 March, because that day exists only in leap

@@ -24,7 +24,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudIslandingPowerLimit_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudIslandingPowerLimit_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudIslandingPowerLimit.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -36,37 +36,37 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbMultipleChargers_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbMultipleChargers_textchanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMultipleChargers.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbIslandingPowerLimitUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbIslandingPowerLimitUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbIslandingPowerLimitUnits.SelectedIndexChanged
 
         DoACUnitsPowerConversion(nudIslandingPowerLimit, cbIslandingPowerLimitUnits, lblIslandingPowerLimitRange, False, False, False, True, False)
 
     End Sub
 
-    Private Sub cbKacoExportPreTripPowerLimitUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbKacoExportPreTripPowerLimitUnits_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbKacoExportPreTripPowerLimitUnits.SelectedIndexChanged
 
         DoACUnitsPowerConversion(nudKacoExportPreTripPowerLimit, cbKacoExportPreTripPowerLimitUnits, lblKacoExportPreTripPowerLimitRange, True, False, True, False, False)
 
     End Sub
 
-    Private Sub cbZeroPercentAcCoupledOutput_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbZeroPercentAcCoupledOutput_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbZeroPercentAcCoupledOutput.SelectedIndexChanged
 
         DoOutputComboBoxValueChange(sender, mConfig.CurrentZeroPercentAcCoupledControl, True)
 
     End Sub
 
-    Private Sub nudAcCoupledFrequencyRampLimit_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudAcCoupledFrequencyRampLimit_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudAcCoupledFrequencyRampLimit.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbKacoExportPreTripDirection_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbKacoExportPreTripDirection_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbKacoExportPreTripDirection.SelectedIndexChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -145,7 +145,7 @@ Partial Friend Class fclsMain
 
     End Function
 
-    Private Sub cbMultiplePhase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbMultiplePhase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMultiplePhase.TextChanged
 
         ' If the installer declines, the combo is put back to the phase the connected inverter
         ' already uses. That changes the combo's text again, but the index then matches
@@ -573,13 +573,13 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbExportCapacityLimitEnable_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbExportCapacityLimitEnable_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbExportCapacityLimitEnable.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudExportCapacityLimitPower_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudExportCapacityLimitPower_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExportCapacityLimitPower.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -598,7 +598,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbGenericAcCoupling_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbGenericAcCoupling_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbGenericAcCoupling.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -609,25 +609,25 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbPowerOverrideInputEdge_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbPowerOverrideInputEdge_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPowerOverrideInputEdge.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbPowerOverrideInput_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbPowerOverrideInput_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPowerOverrideInput.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbAcChargerLockoutScheduleMode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbAcChargerLockoutScheduleMode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbAcChargerLockoutScheduleMode.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Friend Sub cbAdvancedMultiPhaseThreePhaseACSourceBalanced_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Friend Sub cbAdvancedMultiPhaseThreePhaseACSourceBalanced_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAdvancedMultiPhaseThreePhaseACSourceBalanced.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -680,13 +680,13 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudSystemSchedule1AcInputCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1AcInputCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1AcInputCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule1AcExportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1AcExportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1AcExportCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -698,31 +698,31 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudSystemSchedule1InvDcSupportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1InvDcSupportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1InvDcSupportCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule1MinSoCToSupportLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1MinSoCToSupportLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1MinSoCToSupportLoad.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule1SoCStartCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1SoCStartCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1SoCStartCharging.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule1SoCStopCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1SoCStopCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1SoCStopCharging.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbSystemSchedule1ChargerLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule1ChargerLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule1ChargerLockout.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -740,7 +740,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudSystemSchedule1ExportOnDemand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule1ExportOnDemand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule1ExportOnDemand.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -764,7 +764,7 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub cbSystemSchedule1ChargerLockoutViaSoC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule1ChargerLockoutViaSoC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule1ChargerLockoutViaSoC.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -821,67 +821,67 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudSystemSchedule2AcInputCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2AcInputCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2AcInputCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2AcExportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2AcExportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2AcExportCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2InvDcChargeCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2InvDcChargeCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2InvDcChargeCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2InvDcSupportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2InvDcSupportCapacity_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2InvDcSupportCapacity.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2MinSoCToSupportLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2MinSoCToSupportLoad_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2MinSoCToSupportLoad.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2SoCStartCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2SoCStartCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2SoCStartCharging.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2SoCStopCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2SoCStopCharging_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2SoCStopCharging.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbSystemSchedule2ChargerLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule2ChargerLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule2ChargerLockout.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbSystemSchedule2InverterLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule2InverterLockout_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule2InverterLockout.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbSystemSchedule2AcSourceDisconnect_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule2AcSourceDisconnect_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule2AcSourceDisconnect.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub nudSystemSchedule2ExportOnDemand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2ExportOnDemand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2ExportOnDemand.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
@@ -899,13 +899,13 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub nudSystemSchedule2InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule2InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudSystemSchedule2InvDcChargeCapacityViaSoC.ValueChanged
 
         AdjustSystemForSettingChanging(sender)
 
     End Sub
 
-    Private Sub cbSystemSchedule2ChargerLockoutViaSoC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule2ChargerLockoutViaSoC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule2ChargerLockoutViaSoC.TextChanged
 
         AdjustSystemForSettingChanging(sender)
 

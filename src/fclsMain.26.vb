@@ -12,41 +12,41 @@ Partial Friend Class fclsMain
     ''' sender alone, because no other value is passed. NumericUpDown.ValueChanged fires when Value
     ''' is set in code as well as when the user edits it.
     ''' </summary>
-    Private Sub nudSystemSchedule3AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3AcInputCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3AcExportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3InvDcChargeCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3InvDcSupportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3MinSoCToSupportLoad.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3SoCStartCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3SoCStopCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     ''' <summary>
     ''' TextChanged fires on every change to Text, including typed characters and values set in
     ''' code. A single edit can therefore call the shared routine more than once.
     ''' </summary>
-    Private Sub cbSystemSchedule3ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule3ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule3ChargerLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule3InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule3InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule3InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule3AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule3AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule3AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3ExportOnDemand.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     ''' <summary>
@@ -59,10 +59,10 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule3StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule3StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule3InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule3InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule3InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule3ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule3ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule3ChargerLockoutViaSoC.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     ''' <summary>
@@ -106,37 +106,37 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule4DigitalOutput_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4DigitalOutput.TextChanged, cbSystemSchedule4DigitalOutput_L2.TextChanged, cbSystemSchedule4DigitalOutput_L3.TextChanged, cbSystemSchedule4DigitalOutput_L4.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4AcInputCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4AcExportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4InvDcChargeCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4InvDcSupportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4MinSoCToSupportLoad.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4SoCStartCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4SoCStopCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule4ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4ChargerLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule4InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule4AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4ExportOnDemand.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub dtpSystemSchedule4StartDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule4StartDate.ValueChanged
@@ -145,10 +145,10 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule4StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule4StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule4InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule4InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule4InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule4ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule4ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4ChargerLockoutViaSoC.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbSystemSchedule4ChargeOverrideACSource_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule4ChargeOverrideACSource.TextChanged
@@ -185,37 +185,37 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule5DigitalOutput_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5DigitalOutput.TextChanged, cbSystemSchedule5DigitalOutput_L2.TextChanged, cbSystemSchedule5DigitalOutput_L3.TextChanged, cbSystemSchedule5DigitalOutput_L4.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5AcInputCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5AcExportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5InvDcChargeCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5InvDcSupportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5MinSoCToSupportLoad.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5SoCStartCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5SoCStopCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule5ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5ChargerLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule5InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule5AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5ExportOnDemand.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub dtpSystemSchedule5StartDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule5StartDate.ValueChanged
@@ -224,10 +224,10 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule5StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule5StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule5InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule5InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule5InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule5ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule5ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5ChargerLockoutViaSoC.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbSystemSchedule5ChargeOverrideACSource_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule5ChargeOverrideACSource.TextChanged
@@ -265,34 +265,34 @@ Partial Friend Class fclsMain
     Private Sub nudSystemSchedule6AcInputCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6AcInputCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6AcExportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6AcExportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6InvDcChargeCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6InvDcChargeCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6InvDcSupportCapacity_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6InvDcSupportCapacity.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6MinSoCToSupportLoad_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6MinSoCToSupportLoad.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6SoCStartCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6SoCStartCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6SoCStopCharging_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6SoCStopCharging.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule6ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6ChargerLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6ChargerLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule6InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule6AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule6AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6ExportOnDemand.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub dtpSystemSchedule6StartDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule6StartDate.ValueChanged
@@ -301,7 +301,7 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule6StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule6StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule6InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule6InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule6InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbSystemSchedule6ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule6ChargerLockoutViaSoC.TextChanged
@@ -363,7 +363,7 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule7InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule7AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule7AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub nudSystemSchedule7ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule7ExportOnDemand.ValueChanged
@@ -379,7 +379,7 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule7StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule7StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule7InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule7InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule7InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbSystemSchedule7ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule7ChargerLockoutViaSoC.TextChanged
@@ -441,7 +441,7 @@ Partial Friend Class fclsMain
     Private Sub cbSystemSchedule8InverterLockout_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8InverterLockout.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub cbSystemSchedule8AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbSystemSchedule8AcSourceDisconnect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8AcSourceDisconnect.TextChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub nudSystemSchedule8ExportOnDemand_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule8ExportOnDemand.ValueChanged
@@ -457,7 +457,7 @@ Partial Friend Class fclsMain
     Private Sub dtpSystemSchedule8StopDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpSystemSchedule8StopDate.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
-    Private Sub nudSystemSchedule8InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudSystemSchedule8InvDcChargeCapacityViaSoC_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudSystemSchedule8InvDcChargeCapacityViaSoC.ValueChanged
         Call AdjustSystemForSettingChanging(sender)
     End Sub
     Private Sub cbSystemSchedule8ChargerLockoutViaSoC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbSystemSchedule8ChargerLockoutViaSoC.TextChanged

@@ -227,11 +227,11 @@ Partial Friend Class fclsMain
             If subcntrl.HasChildren Then GetTextOfLabel(subcntrl, NameOfHeadingLabelToGetTextOf) ' loop inside controls
         Next subcntrl
     End Sub
-    Private Sub cbFloatReturnInput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbFloatReturnInput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbFloatReturnInput.TextChanged
         Call DoInputComboBoxValueChange(sender)
     End Sub
 
-    Private Sub cbFloatReturnInputEdge_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbFloatReturnInputEdge_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbFloatReturnInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
 
     End Sub
@@ -256,7 +256,7 @@ Partial Friend Class fclsMain
     Handles cbAcInputPowerLevelInput.TextChanged
         Call DoInputComboBoxValueChange(sender)
     End Sub
-    Private Sub cbGeneratorRemoteStart_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbGeneratorRemoteStart_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbGeneratorRemoteStart.TextChanged
         Call DoInputComboBoxValueChange(sender)
     End Sub
     Private Sub cbDigitalControlInput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -401,10 +401,10 @@ Partial Friend Class fclsMain
     Handles cbExternalRegulatorControl.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentExternalRegulatorControl, False)
     End Sub
-    Private Sub cbAcCoupledInverterControl_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbAcCoupledInverterControl_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAcCoupledInverterControl.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentAcCoupledInverterControl, False)
     End Sub
-    Private Sub cbExternalMaximumPowerPoint_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbExternalMaximumPowerPoint_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbExternalMaximumPowerPoint.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentExternalMaximumPowerPoint, False)
     End Sub
     Private Sub cbRemoteAcInputContactor_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -423,7 +423,7 @@ Partial Friend Class fclsMain
     Handles cbRemoteAcInputContactor_L4.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentRemoteAcInputContactor_L4, False)
     End Sub
-    Private Sub cbAcSourceInToleranceOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbAcSourceInToleranceOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAcSourceInToleranceOutput.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentAcSourceInToleranceOutput, False)
     End Sub
     Private Sub cbAcSourceInToleranceOutput_L2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -454,7 +454,7 @@ Partial Friend Class fclsMain
     Handles cbHighBatteryAlert_L4.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentHighBatteryAlert_L4, False)
     End Sub
-    Private Sub cbInitialOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbInitialOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInitialOutput.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentInitialOutput, False)
     End Sub
     Private Sub cbInitialOutput_L2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -469,7 +469,7 @@ Partial Friend Class fclsMain
     Handles cbInitialOutput_L4.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentInitialOutput_L4, False)
     End Sub
-    Private Sub cbBulkOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbBulkOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbBulkOutput.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentBulkOutput, False)
     End Sub
     Private Sub cbBulkOutput_L2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -484,7 +484,7 @@ Partial Friend Class fclsMain
     Handles cbBulkOutput_L4.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentBulkOutput_L4, False)
     End Sub
-    Private Sub cbAbsorbOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbAbsorbOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbAbsorbOutput.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentAbsorbOutput, False)
     End Sub
     Private Sub cbAbsorbOutput_L2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -499,7 +499,7 @@ Partial Friend Class fclsMain
     Handles cbAbsorbOutput_L4.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentAbsorbOutput_L4, False)
     End Sub
-    Private Sub cbFloatOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbFloatOutput_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbFloatOutput.TextChanged
         Call DoOutputComboBoxValueChange(sender, CurrentFloatOutput, False)
     End Sub
     Private Sub cbFloatOutput_L2_textchanged(ByVal sender As Object, ByVal e As System.EventArgs) _

@@ -21,7 +21,7 @@ Partial Friend Class fclsMain
         DoOutputComboBoxValueChange(sender, mConfig.CurrentFloatOutput_L4, False)
     End Sub
 
-    Private Sub cbEqualiseOutput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbEqualiseOutput_textchanged(sender As Object, e As EventArgs) Handles cbEqualiseOutput.TextChanged
 
         DoOutputComboBoxValueChange(sender, mConfig.CurrentEqualiseOutput, False)
 
@@ -43,15 +43,15 @@ Partial Friend Class fclsMain
         DoOutputComboBoxValueChange(sender, mConfig.CurrentSoCOutput, False)
     End Sub
 
-    Private Sub cbSoCOutput_L2_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbSoCOutput_L2_textchanged(sender As Object, e As EventArgs) Handles cbSoCOutput_L2.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentSoCOutput_L2, False)
     End Sub
 
-    Private Sub cbSoCOutput_L3_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbSoCOutput_L3_textchanged(sender As Object, e As EventArgs) Handles cbSoCOutput_L3.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentSoCOutput_L3, False)
     End Sub
 
-    Private Sub cbSoCOutput_L4_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbSoCOutput_L4_textchanged(sender As Object, e As EventArgs) Handles cbSoCOutput_L4.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentSoCOutput_L4, False)
     End Sub
 
@@ -67,15 +67,15 @@ Partial Friend Class fclsMain
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBatteryVoltageOutput, False)
     End Sub
 
-    Private Sub cbBatteryVoltageOutput_L2_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBatteryVoltageOutput_L2_textchanged(sender As Object, e As EventArgs) Handles cbBatteryVoltageOutput_L2.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBatteryVoltageOutput_L2, False)
     End Sub
 
-    Private Sub cbBatteryVoltageOutput_L3_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBatteryVoltageOutput_L3_textchanged(sender As Object, e As EventArgs) Handles cbBatteryVoltageOutput_L3.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBatteryVoltageOutput_L3, False)
     End Sub
 
-    Private Sub cbBatteryVoltageOutput_L4_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBatteryVoltageOutput_L4_textchanged(sender As Object, e As EventArgs) Handles cbBatteryVoltageOutput_L4.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBatteryVoltageOutput_L4, False)
     End Sub
 
@@ -225,23 +225,23 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAllowExportInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbAllowExportInput_textchanged(sender As Object, e As EventArgs) Handles cbAllowExportInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbGridFailBackupEnable_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbGridFailBackupEnable_textchanged(sender As Object, e As EventArgs) Handles cbGridFailBackupEnable.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGridAvailableInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbGridAvailableInput_textchanged(sender As Object, e As EventArgs) Handles cbGridAvailableInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbBackupSelectOutput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBackupSelectOutput_textchanged(sender As Object, e As EventArgs) Handles cbBackupSelectOutput.TextChanged
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBackupSelectOutput, False)
     End Sub
 
@@ -257,51 +257,51 @@ Partial Friend Class fclsMain
         DoOutputComboBoxValueChange(sender, mConfig.CurrentBackupSelectOutput_L4, False)
     End Sub
 
-    Private Sub cbInitialInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbInitialInput_textchanged(sender As Object, e As EventArgs) Handles cbInitialInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbInitialInputEdge_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbInitialInputEdge_textchanged(sender As Object, e As EventArgs) Handles cbInitialInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbBulkInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBulkInput_textchanged(sender As Object, e As EventArgs) Handles cbBulkInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbBulkInputEdge_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbBulkInputEdge_textchanged(sender As Object, e As EventArgs) Handles cbBulkInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAbsorbInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbAbsorbInput_textchanged(sender As Object, e As EventArgs) Handles cbAbsorbInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbAbsorbInputEdge_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbAbsorbInputEdge_textchanged(sender As Object, e As EventArgs) Handles cbAbsorbInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbEqualiseInput_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbEqualiseInput_textchanged(sender As Object, e As EventArgs) Handles cbEqualiseInput.TextChanged
 
         DoInputComboBoxValueChange(sender)
 
     End Sub
 
-    Private Sub cbEqualiseInputEdge_textchanged(sender As Object, e As EventArgs)
+    Private Sub cbEqualiseInputEdge_textchanged(sender As Object, e As EventArgs) Handles cbEqualiseInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbChargerLockoutInput_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cbChargerLockoutInput_TextChanged(sender As Object, e As EventArgs) Handles cbChargerLockoutInput.TextChanged
         DoInputComboBoxValueChange(sender)
     End Sub
 
-    Private Sub cbChargerLockoutInputEdge_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cbChargerLockoutInputEdge_TextChanged(sender As Object, e As EventArgs) Handles cbChargerLockoutInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -349,19 +349,19 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudInitialBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudInitialBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs) Handles nudInitialBatteryChargeEfficiency.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudBulkBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudBulkBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs) Handles nudBulkBatteryChargeEfficiency.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudAbsorbBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudAbsorbBatteryChargeEfficiency_ValueChanged(sender As Object, e As EventArgs) Handles nudAbsorbBatteryChargeEfficiency.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbDisableSourcePreTrip_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cbDisableSourcePreTrip_TextChanged(sender As Object, e As EventArgs) Handles cbDisableSourcePreTrip.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -393,15 +393,15 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudSocKOne_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudSocKOne_ValueChanged(sender As Object, e As EventArgs) Handles nudSocKOne.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudSocKTwo_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudSocKTwo_ValueChanged(sender As Object, e As EventArgs) Handles nudSocKTwo.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub nudSocKThree_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub nudSocKThree_ValueChanged(sender As Object, e As EventArgs) Handles nudSocKThree.ValueChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
@@ -409,11 +409,11 @@ Partial Friend Class fclsMain
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbAllowExportInputEdge_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cbAllowExportInputEdge_TextChanged(sender As Object, e As EventArgs) Handles cbAllowExportInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 
-    Private Sub cbGridAvailableInputEdge_TextChanged(sender As Object, e As EventArgs)
+    Private Sub cbGridAvailableInputEdge_TextChanged(sender As Object, e As EventArgs) Handles cbGridAvailableInputEdge.TextChanged
         AdjustSystemForSettingChanging(sender)
     End Sub
 

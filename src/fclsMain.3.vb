@@ -44,7 +44,7 @@ Partial Friend Class fclsMain
     ''' This stores the menu's Checked state as 1 or 0 under the same key that
     ''' CheckDisplayAmpsRegKey reads.
     ''' </summary>
-    Private Sub mnuDisplayAmps_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuDisplayAmps_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuDisplayAmps.MouseUp
         If mnuDisplayAmps.Checked = True Then
             mRegistry.SetRegistryValue("DisplayDataInAmperes", 1, "")
         Else

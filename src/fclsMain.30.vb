@@ -207,7 +207,7 @@ Partial Friend Class fclsMain
     End Sub
 #End Region
 
-    Private Sub cbExpansionCardType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbExpansionCardType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbExpansionCardType.SelectedIndexChanged
 
         'set the internal expansion card type as per the user selection
         ExpansionCardType = cbExpansionCardType.Text

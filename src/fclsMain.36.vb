@@ -106,7 +106,7 @@ Partial Class fclsMain
         mFactory.DisablePowerControlMode()
     End Sub
 
-    Private Sub chkFactoryPasscode_CheckedChanged()
+    Private Sub chkFactoryPasscode_CheckedChanged() Handles chkFactoryPasscode.CheckedChanged, nudFactoryPasscode.ValueChanged
         ' Changes made before startup finishes do not call SetFactoryPasscode.
         If ProgramHasStarted = True Then
             mFactory.SetFactoryPasscode()
@@ -188,7 +188,7 @@ Partial Class fclsMain
 
         Return True
     End Function
-    Private Sub cbUseDebugMemory_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbUseDebugMemory_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbUseDebugMemory.CheckedChanged
 
         btnDebugWrite.Enabled = cbUseDebugMemory.Checked
         If cbUseDebugMemory.Checked Then
@@ -199,7 +199,7 @@ Partial Class fclsMain
         End If
 
     End Sub
-    Private Sub btnDebugWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDebugWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDebugWrite.Click
         If cbUseDebugMemory.Checked = True Then
             ' Clearing the active flag and setting enabled lets the next DebugReadMemory call
             ' issue a new read.
@@ -240,11 +240,11 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub nudFactoryIOSS_Run_Hours_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudFactoryIOSS_Run_Hours_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFactoryIOSS_Run_Hours.ValueChanged
         InverterRunHoursForInstallerOnlyServiceSettings = CSng(nudFactoryIOSS_Run_Hours.Value)
     End Sub
 
-    Private Sub tbStartAddress_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbStartAddress_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbStartAddress.TextChanged
         If CheckIfCanConvertAddresstoInteger(CStr(tbStartAddress.Text)) Then
             DebugAddressString = tbStartAddress.Text
         Else

@@ -648,7 +648,7 @@ Partial Friend Class fclsMain
         End Try
     End Sub
 
-    Private Sub btnConvertSiteToOldSpPro_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnConvertSiteToOldSpPro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertSiteToOldSpPro.Click
         'Mark the Card as an AE-30 Which Basically Old SpPro for the Time Being
         InverterHardwareRevision = enSpProFrontPanelType.AE30
         'Now Change the Card Type in the SpLink Display
@@ -693,7 +693,7 @@ Partial Friend Class fclsMain
 
 
     'Timer Routines
-    Private Sub tmrRe_enableQvPanel_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrRe_enableQvPanel_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrRe_enableQvPanel.Tick
         pnlFrontPanelEmulator.Visible = True
         pnlDisplayDataInQuickViewTab.Visible = True
         ' The timer switches itself off, so the panels are restored on the first tick only.
@@ -704,7 +704,7 @@ Partial Friend Class fclsMain
     ''' A right click opens help for the current action. Any other button connects or disconnects,
     ''' with mnuConnect.Enabled telling which state applies.
     ''' </summary>
-    Private Sub btnConnect_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnConnect_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnConnect.MouseUp
         If Me.mnuConnect.Enabled = True Then
             If e.Button = System.Windows.Forms.MouseButtons.Right Then
                 DisplayHelpDoc(".indd:Connect")

@@ -590,43 +590,43 @@ Partial Friend Class fclsMain
     ''' Every call passes the clicked schedule's tab first and its neighbour second. "Lower" pairs a
     ''' tab with the next-numbered tab, and "Higher" pairs it with the previous one.
     ''' </summary>
-    Private Sub btnSysSched1MoveLower_Click()
+    Private Sub btnSysSched1MoveLower_Click() Handles btnSysSched1MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched1, tabSysSched2)
     End Sub
-    Private Sub btnSysSched2MoveHigher_Click()
+    Private Sub btnSysSched2MoveHigher_Click() Handles btnSysSched2MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched2, tabSysSched1)
     End Sub
-    Private Sub btnSysSched2MoveLower_Click()
+    Private Sub btnSysSched2MoveLower_Click() Handles btnSysSched2MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched2, tabSysSched3)
     End Sub
-    Private Sub btnSysSched3MoveHigher_Click()
+    Private Sub btnSysSched3MoveHigher_Click() Handles btnSysSched3MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched3, tabSysSched2)
     End Sub
-    Private Sub btnSysSched3MoveLower_Click()
+    Private Sub btnSysSched3MoveLower_Click() Handles btnSysSched3MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched3, tabSysSched4)
     End Sub
-    Private Sub btnSysSched4MoveHigher_Click()
+    Private Sub btnSysSched4MoveHigher_Click() Handles btnSysSched4MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched4, tabSysSched3)
     End Sub
-    Private Sub btnSysSched4MoveLower_Click()
+    Private Sub btnSysSched4MoveLower_Click() Handles btnSysSched4MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched4, tabSysSched5)
     End Sub
-    Private Sub btnSysSched5MoveHigher_Click()
+    Private Sub btnSysSched5MoveHigher_Click() Handles btnSysSched5MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched5, tabSysSched4)
     End Sub
-    Private Sub btnSysSched5MoveLower_Click()
+    Private Sub btnSysSched5MoveLower_Click() Handles btnSysSched5MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched5, tabSysSched6)
     End Sub
-    Private Sub btnSysSched6MoveHigher_Click()
+    Private Sub btnSysSched6MoveHigher_Click() Handles btnSysSched6MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched6, tabSysSched5)
     End Sub
-    Private Sub btnSysSched6MoveLower_Click()
+    Private Sub btnSysSched6MoveLower_Click() Handles btnSysSched6MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched6, tabSysSched7)
     End Sub
-    Private Sub btnSysSched7MoveHigher_Click()
+    Private Sub btnSysSched7MoveHigher_Click() Handles btnSysSched7MoveHigher.Click
         MoveSystemSchedulePriority(tabSysSched7, tabSysSched6)
     End Sub
-    Private Sub btnSysSched7MoveLower_Click()
+    Private Sub btnSysSched7MoveLower_Click() Handles btnSysSched7MoveLower.Click
         MoveSystemSchedulePriority(tabSysSched7, tabSysSched8)
     End Sub
 End Class

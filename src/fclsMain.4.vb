@@ -345,7 +345,7 @@ Partial Friend Class fclsMain
         cbInverterModel.Items.AddRange(New Object() {""})
     End Sub
 
-    Private Sub MainFormTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MainFormTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainFormTimer.Tick
         Dim IntervalFromLastTick = Now - MainFormTimersLastTick
         MainFormTimersLastTick = Now
         ' DividerCounter cycles 0 to 8, so the Case 0 blocks run once every nine ticks.

@@ -6,7 +6,7 @@ Partial Friend Class fclsMain
     Friend WithEvents MainFormTimer As System.Windows.Forms.Timer
     Friend WithEvents nudMainFormTimer As System.Windows.Forms.NumericUpDown
 
-    Private Sub btnSysSched8MoveHigher_Click()
+    Private Sub btnSysSched8MoveHigher_Click() Handles btnSysSched8MoveHigher.Click
         Call MoveSystemSchedulePriority(tabSysSched8, tabSysSched7)
     End Sub
 
@@ -141,53 +141,53 @@ Partial Friend Class fclsMain
         Next
     End Sub
 
-    Private Sub nudMainFormTimer_valueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudMainFormTimer_valueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudMainFormTimer.ValueChanged
         ' Timer.Interval rejects values below 1, so the control's minimum must stay at 1 or more.
         MainFormTimer.Interval = CInt(nudMainFormTimer.Value)
     End Sub
 
-    Private Sub btnBmsDisplaySelect1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect1.Click
         ' Modules are numbered 1 to 10, one button each.
         BMSModuleToRead = 1
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect2.Click
         BMSModuleToRead = 2
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect3.Click
         BMSModuleToRead = 3
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect4.Click
         BMSModuleToRead = 4
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect5.Click
         BMSModuleToRead = 5
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect6.Click
         BMSModuleToRead = 6
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect7.Click
         BMSModuleToRead = 7
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect8.Click
         BMSModuleToRead = 8
         btnBmsDisplaySelect()
     End Sub
 
-    Private Sub btnBmsDisplaySelect9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBmsDisplaySelect9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBmsDisplaySelect9.Click
         BMSModuleToRead = 9
         btnBmsDisplaySelect()
     End Sub

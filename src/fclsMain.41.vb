@@ -243,7 +243,7 @@ Partial Friend Class fclsMain
     ''' Index 0 is the phase master (its master list's Items(0)), and index n is slave list item
     ''' n-1. For example, index 2 on phase 3 selects ListBoxSlaveL3.Items(1).
     ''' </summary>
-    Private Sub cbSelectSlave_ValueChanged(ByVal sender As AntiScrollComboBox, ByVal e As System.EventArgs)
+    Private Sub cbSelectSlave_ValueChanged(ByVal sender As AntiScrollComboBox, ByVal e As System.EventArgs) Handles cbSelectSlave.SelectedIndexChanged
         Dim PreviousDestinationSerial As String
 
         If MultiPhaseListOfSerials Is Nothing Then Exit Sub

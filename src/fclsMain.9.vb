@@ -250,12 +250,12 @@ Partial Friend Class fclsMain
 
     End Sub
 
-    Private Sub mnuFirmwareUpdate_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuFirmwareUpdate_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuFirmwareUpdate.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
         End If
     End Sub
 
-    Private Sub mnuFirmwareUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuFirmwareUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFirmwareUpdate.Click
         Dim ofrmFirmwareUpdate As fclsFirmwareUpdate
         ofrmFirmwareUpdate = New fclsFirmwareUpdate
 
@@ -317,7 +317,7 @@ Partial Friend Class fclsMain
     ''' Both handlers are called with Nothing for sender and e, so neither may use its arguments.
     ''' While connecting or disconnecting, a double-click is ignored.
     ''' </summary>
-    Private Sub StatusBarDoubleClick()
+    Private Sub StatusBarDoubleClick() Handles lblConectionStatusStatusBar.DoubleClick
         Select Case ConnectionStatus
             Case enConnectionStatus.Connected
                 mnuDisconnect_Click(Nothing, Nothing)
@@ -502,7 +502,7 @@ Partial Friend Class fclsMain
         ' This is reached only when one of the two App Paths keys exists.
         DisplayHelpDoc(".indd:StartOfDoc")
     End Sub
-    Private Sub mnuViewSP_PROUserManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuViewSP_PROUserManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewSP_PROUserManual.Click
 
         Try
             System.Diagnostics.Process.Start(SPPROManualFile_NameAndPath)
@@ -517,7 +517,7 @@ Partial Friend Class fclsMain
         End Try
     End Sub
 
-    Private Sub mnuViewSP_PRO_GOUserManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuViewSP_PRO_GOUserManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewSP_PRO_GOUserManual.Click
         Try
             System.Diagnostics.Process.Start(SPPROGOManualFile_NameAndPath)
 
@@ -599,7 +599,7 @@ Partial Friend Class fclsMain
 
     '-MOUSE DOWN CLICK
 
-    Private Sub btnFindDirectConnectedSPPRO_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnFindDirectConnectedSPPRO_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnFindDirectConnectedSPPRO.MouseDown
 
 
         ' The action fires on the press itself, not on Click. Any non-right button triggers it,

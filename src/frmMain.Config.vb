@@ -417,7 +417,7 @@ Partial Friend Class fclsMain
     ''' <summary>
     ''' A right click opens help. Any other button reloads.
     ''' </summary>
-    Private Sub btnReloadConfig_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnReloadConfig_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnReloadConfig.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right Then
             DisplayHelpDoc(".indd:RevertConfig")
         Else
@@ -425,7 +425,7 @@ Partial Friend Class fclsMain
         End If
     End Sub
 
-    Private Sub btnReloadConfig_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnReloadConfig_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReloadConfig.EnabledChanged
         If btnReloadConfig.Enabled = True Then
             ToolTip1.SetToolTip(btnReloadConfig, "Undo all changes and revert configuration to last saved")
         Else
@@ -455,7 +455,7 @@ Partial Friend Class fclsMain
         End If
     End Sub
     'Separate menu and button routine.
-    Private Sub GetConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GetConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetConfigurationToolStripMenuItem.Click
         GetInvertersConfig()
     End Sub
     ''' <summary>

@@ -63,7 +63,7 @@ Module mGLOBALS
     Friend WebCompareSoftwareVersion As String  ' Eg: V1.1.1.3
     Friend Const WebCompareVersionID As String = "?SPLINK=V" 'Eg: ?SPLINK=V5, V5.10, V5.131
     Friend Const WebSupportVersionID As String = "?Help&SPLINK=V" 'Eg: @E30=Z2.V.Help&SPLINK=V5, V5.10, V5.131
-    Friend UnknownVersion As System.Version
+    Friend UnknownVersion As System.Version = New System.Version(0, 0)
     Friend NeedToCompareWebUpdates As Boolean
 
 
@@ -511,10 +511,10 @@ Module mGLOBALS
     Friend Const MessageTimeRetry As Integer = 1000 ' was 4000 timer1 from label 2, duration of re-tries
     Friend Const MessageTimeFailure As Integer = 4000
     Friend RefreshRateForLiveReadings As TimeSpan
-    Friend RefreshRateForClockAndAlarms As TimeSpan
+    Friend RefreshRateForClockAndAlarms As TimeSpan = TimeSpan.FromMilliseconds(560)
     Friend RefreshRateForServiceRequired As TimeSpan
     Friend RefreshRateForLeds As TimeSpan
-    Friend RefreshRateForReadingAlways As TimeSpan
+    Friend RefreshRateForReadingAlways As TimeSpan = TimeSpan.FromMilliseconds(3360)
     Friend PacingBaudRate As Integer
     Friend SatelliteNetworkDelay As Integer
     Friend ShortestPing As Integer
@@ -1036,25 +1036,25 @@ Module mGLOBALS
     Friend Const Ethernet_Approx_BaudRate As Integer = 57600
 
     'Valid Baud Rates including 57600 baud for USB and Modem
-    Friend ValidBaudRatesForDirectOrUSB() As Integer
-    Friend ValidBaudRatesForModem() As Integer
-    Friend ValidBaudRatesForModmax3G() As Integer
+    Friend ValidBaudRatesForDirectOrUSB() As Integer = {57600, 9600, 2400, 1200, 4800, 19200, 38400}
+    Friend ValidBaudRatesForModem() As Integer = {1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200}
+    Friend ValidBaudRatesForModmax3G() As Integer = {1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200}
     'Valid modem baud rates are 1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200
 
     'SP PROMODEL NUMBERS
-    Friend SP_PRO_ModelNumbers() As String 'Note that most of these are now ancient
+    Friend SP_PRO_ModelNumbers() As String = {"SPMC482", "SPMC481", "SPMC241", "SPLC1202", "SPMC1201", "SPMC240", "SPLC1201", "SPLC1200", "SPMC480", ""} 'Note that most of these are now ancient
     Friend SP_PRO_ModelNumbersFacelifted() As String 'Facelifts are now production model numbers
-    Friend SP_PRO_Production_Only_ModelNumbers() As String 'Facelifts are now production model numbers
+    Friend SP_PRO_Production_Only_ModelNumbers() As String = {"SPMC482", "SPMC481", "SPMC241", "SPLC1202", "SPMC1201", "SPMC240", "SPLC1200", "SPMC480"} 'Facelifts are now production model numbers
     ''' <summary>
     ''' Column 0 is the card name matched by SetPictureFileForExpansionCardType and column 1 the
     ''' resource file name. Row 0 is the default image, and rows 4 and 5 are the model defaults.
     ''' </summary>
-    Friend SP_PRO_ExpansionCardTypes(,) As String
+    Friend SP_PRO_ExpansionCardTypes(,) As String = {{"Current Sum Card", wiringDiagramFile}, {"SP PRO Current Sum Card", wiringDiagramFile}, {"SP PRO 4 GPRS Modem", wiringDiagramFile}, {"SP PRO 4 Direct & GPRS Modem", wiringDiagramFile}, {"SP PRO Fridge Card", "WiringDiagramFridgeCard.jpg"}, {"SP PRO DigIn Card", "WiringDiagramDigInCard.jpg"}}
     Friend SP_PRO_ModelDescriptionsRev1to10() As String
     Friend SP_PRO_ModelDescriptions_Rev11AndHigher() As String
 
-    Friend RegistryPathUser As String
-    Friend RegistryPathDalsalio As String
+    Friend RegistryPathUser As String = "Software\" & RegistryTitle.TrimEnd("\"c)
+    Friend RegistryPathDalsalio As String = "Software\" & RegistryTitle
     Friend AlwaysAllowSystemScheduler As Boolean
 
     'VISUAL STUDIO / VB.NET SCREEN SIZE STUFF
@@ -1066,7 +1066,7 @@ Module mGLOBALS
     Friend ConnectedToIncompatiableConfigVersion As Boolean
 
     ' At startup, SP Link will delete the temporary files in this array:
-    Friend SP_LINK_Previous_Versions() As String
+    Friend SP_LINK_Previous_Versions() As String = {}
 
 
 
@@ -1094,28 +1094,28 @@ Module mGLOBALS
 
     Friend ModStatusHighlightColour As Color
     Friend Colour_DisplayTextBackHighlight As Color
-    Friend Colour_DisplayTextBackWarning As Color
-    Friend Colour_DisplayTextBackNormal As Color
-    Friend Colour_DisplayGroupboxBackNormal As Color
+    Friend Colour_DisplayTextBackWarning As Color = Color.Orange
+    Friend Colour_DisplayTextBackNormal As Color = SystemColors.Control
+    Friend Colour_DisplayGroupboxBackNormal As Color = Color.Transparent
     Friend Colour_DisplayTextNormal As Color
-    Friend Colour_DisplayTextWarning As Color
-    Friend Colour_SPPRO_Unassigned As Color
-    Friend Colour_SPPRO_Assigned As Color
-    Friend Colour_SPPRO_Commissioned As Color
-    Friend Colour_SPPRO_ModelMismatch As Color
-    Friend Brush_SPPRO_Unassigned As Brush
-    Friend Brush_SPPRO_Assigned As Brush
-    Friend Brush_SPPRO_Commissioned As Brush
-    Friend Brush_SPPRO_ModelMismatch As Brush
+    Friend Colour_DisplayTextWarning As Color = Color.Red
+    Friend Colour_SPPRO_Unassigned As Color = Color.Transparent
+    Friend Colour_SPPRO_Assigned As Color = Color.Yellow
+    Friend Colour_SPPRO_Commissioned As Color = Color.LightGreen
+    Friend Colour_SPPRO_ModelMismatch As Color = Color.LightCoral
+    Friend Brush_SPPRO_Unassigned As Brush = New SolidBrush(Colour_SPPRO_Unassigned)
+    Friend Brush_SPPRO_Assigned As Brush = New SolidBrush(Colour_SPPRO_Assigned)
+    Friend Brush_SPPRO_Commissioned As Brush = New SolidBrush(Colour_SPPRO_Commissioned)
+    Friend Brush_SPPRO_ModelMismatch As Brush = New SolidBrush(Colour_SPPRO_ModelMismatch)
 
-    Friend Colour_ConfigHighlight As Color
-    Friend Colour_ConfigWarning As Color
+    Friend Colour_ConfigHighlight As Color = Color.Yellow
+    Friend Colour_ConfigWarning As Color = Color.Red
 
     Friend Colour_PhaseSelector As Color
-    Friend Colour_DarkBlue As Color
-    Friend Colour_LightBlue As Color
-    Friend Colour_Orange As Color
-    Friend Colour_SPPROGO_Blue As Color
+    Friend Colour_DarkBlue As Color = Color.DarkBlue
+    Friend Colour_LightBlue As Color = Color.LightBlue
+    Friend Colour_Orange As Color = Color.Orange
+    Friend Colour_SPPROGO_Blue As Color = Color.RoyalBlue
     Friend Colour_KacoLightBlue As Color
 
     'Embedded image file names
