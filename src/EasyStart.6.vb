@@ -453,7 +453,7 @@ Partial Public Class EasyStart
             If rbMyGrid.Checked = True And SelectedBatteryIsLithiumModule = True Then
                 ' The formula result is passed as GetBatterySpecs' seventh argument. Whatever that
                 ' variable holds afterwards is multiplied by nudBatteryCount.
-                GetBatterySpecs(, , , , , , decChargeCapacity)
+                GetBatterySpecs(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, decChargeCapacity)
                 decChargeCapacity = decChargeCapacity * Me.nudBatteryCount.Value
 
             End If
@@ -493,7 +493,7 @@ Partial Public Class EasyStart
             ' On the self-consume path, that value already had the module count applied.
             decChargeCapacity = frmMainForm.nudSystemSchedule8InvDcChargeCapacityViaSoC.Value
 
-            GetBatterySpecs(, , , , , , decChargeCapacity)
+            GetBatterySpecs(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, decChargeCapacity)
             decChargeCapacity = decChargeCapacity * Me.nudBatteryCount.Value
             decChargeCapacity = Math.Min(decChargeCapacity, frmMainForm.nudSystemSchedule8InvDcChargeCapacityViaSoC.Maximum)
             frmMainForm.nudSystemSchedule8InvDcChargeCapacityViaSoC.Value = decChargeCapacity

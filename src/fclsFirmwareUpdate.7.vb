@@ -305,10 +305,10 @@ Partial Public Class fclsFirmwareUpdate
 
             ' A support value other than these four leaves the radio buttons as they were.
             Select Case StringInverterToSupportInLoadedFirmware
-                Case StringInverterSupportEnum.Powador : rbPowador.Checked = True
-                Case StringInverterSupportEnum.ABB : rbABB.Checked = True
-                Case StringInverterSupportEnum.Fronius : rbFronius.Checked = True
-                Case StringInverterSupportEnum.SelectSun : Me.rbSelectSun.Checked = True
+                Case enStringInverterSupport.Powador : rbPowador.Checked = True
+                Case enStringInverterSupport.ABB : rbABB.Checked = True
+                Case enStringInverterSupport.Fronius : rbFronius.Checked = True
+                Case enStringInverterSupport.SelectSun : Me.rbSelectSun.Checked = True
             End Select
 
             ' Forces the included-firmware option even if a file was chosen before.

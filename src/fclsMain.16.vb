@@ -110,7 +110,7 @@ Partial Friend Class fclsMain
                     End If
                 Next Ctr
 
-            ElseIf (ServiceSettingTarget = enServiceSettingTarget.AllPhases) Then
+            ElseIf (ServiceSettingTarget = enServiceSettingTarget.AllPhases) Or (ServiceSettingTarget = enServiceSettingTarget.L2_Onwards) Then
                 Dim AllThreePhasesExist As Boolean = False
                 ' Each structure requires only its own phase lists to hold at least one serial.
                 ' For example, structure 5 checks L1 and L4, and structure 2 checks L1 and L2.
@@ -185,6 +185,8 @@ Partial Friend Class fclsMain
                         End If
 
                         If (PhaseCtr = 0) Then
+                            ' L2_Onwards writes every phase in use except L1.
+                            If (ServiceSettingTarget = enServiceSettingTarget.L2_Onwards) Then GoTo Bump
                             If (ActualSP_PROMultiPhaseStructure > 0) Then
                                 ProgressReportForm.ReportConfigOrServiceSettingProgress(ActionInProgress, "Setting L1 phase", 20)
                             End If

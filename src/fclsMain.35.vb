@@ -159,7 +159,7 @@ Partial Friend Class fclsMain
                                             ' checks. The two numbers are separate, so they must
                                             ' not be swapped.
                                             If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                             End If
                                             ' Both the memory map and the comms card version
                                             ' must be high enough. When MPPT is excluded, no
@@ -175,7 +175,7 @@ Partial Friend Class fclsMain
                                         Case "tabToday"
                                             TXBuffer.AddReadRequestToEnd(41135, 28, enFrom.Read_DisplayedDataTab_TodayTab) 'updating the Today values
                                             If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                             End If
                                         Case "tabDCHistory"
                                             TXBuffer.AddReadRequestToEnd(41255, 139, enFrom.Read_DisplayedDataTab_DCHistoryTab) 'updating the DC History values
@@ -188,11 +188,11 @@ Partial Friend Class fclsMain
                                             TXBuffer.AddReadRequestToEnd(49307, 1, enFrom.Read_DisplayedDataTab_YearToDateRollOverDate) 'updating the YearToDateRollOverDate value
                                         Case "tabTechData"
                                             If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                             End If
 
                                             TXBuffer.AddReadRequestToEnd(40981, 153, enFrom.Read_DisplayedDataTab_TechDataTab) 'updating the Tech Data values
-                                            TXBuffer.AddReadRequestToEnd(41912, 60, enFrom.Read_DisplayedDataTab_TechDataTab2_Ellenia) 'updating the Tech Data 2 ELLENIA specific values
+                                            TXBuffer.AddReadRequestToEnd(41912, 60, enFrom.Read_DisplayedDataTab_TechDataTab2_Kaco) 'updating the Tech Data 2 ELLENIA specific values
                                             TXBuffer.AddReadRequestToEnd(41556, 3, enFrom.Read_DisplayedDataTab_TechDataTab3_Charger) 'updating the Tech Data 3 Charger specific values.
 
                                             If mGLOBALS.InvertermInverterMemoryMapVersionNumber >= 20 And mGLOBALS.InverterCommsCardSoftwareVersion >= 200 Then
@@ -211,7 +211,7 @@ Partial Friend Class fclsMain
                                         Case "tabInverterDetails"
                                             TXBuffer.AddReadRequestToEnd(40981, 153, enFrom.Read_DisplayedDataTab_TechDataTab) 'updating the values
                                             If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                             End If
 
                                         Case "tabBMS"
@@ -282,7 +282,7 @@ Partial Friend Class fclsMain
                                                 ' multi-phase gate above. The configuration settings
                                                 ' version check used on the Now, Today and Tech tabs
                                                 ' is not applied.
-                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
 
                                                 'Multi phase details page
                                                 TXBuffer.AddReadRequestToEnd(41652, 106, enFrom.Read_DisplayedDataTab_MultiPhase1) 'updating the first lot of values. Also covers L1 data
@@ -390,7 +390,7 @@ Partial Friend Class fclsMain
                                                 TXBuffer.AddReadRequestToEnd(41963, 9, enFrom.Read_DisplayedDataTab_NowTabNetworkPower)
                                                 TXBuffer.AddReadRequestToEnd(49409, 0, enFrom.Read_DisplayedDataTab_GeneratorControl)
                                                 If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                                 End If
                                                 If mGLOBALS.InvertermInverterMemoryMapVersionNumber >= 20 And mGLOBALS.InverterCommsCardSoftwareVersion >= 200 Then
                                                     If Include_MPPT Then
@@ -402,7 +402,7 @@ Partial Friend Class fclsMain
                                             Case "tabToday"
                                                 TXBuffer.AddReadRequestToEnd(41135, 28, enFrom.Read_DisplayedDataTab_TodayTab) 'updating the Today values
                                                 If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                                 End If
                                             Case "tabDCHistory"
                                                 TXBuffer.AddReadRequestToEnd(41255, 139, enFrom.Read_DisplayedDataTab_DCHistoryTab) 'updating the DC History values
@@ -412,11 +412,11 @@ Partial Friend Class fclsMain
                                                 TXBuffer.AddReadRequestToEnd(49307, 1, enFrom.Read_DisplayedDataTab_YearToDateRollOverDate) 'updating the YearToDateRollOverDate value
                                             Case "tabTechData"
                                                 If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                                 End If
 
                                                 TXBuffer.AddReadRequestToEnd(40981, 153, enFrom.Read_DisplayedDataTab_TechDataTab) 'updating the Tech Data values
-                                                TXBuffer.AddReadRequestToEnd(41912, 60, enFrom.Read_DisplayedDataTab_TechDataTab2_Ellenia) 'updating the Tech Data 2 ELLENIA specific values
+                                                TXBuffer.AddReadRequestToEnd(41912, 60, enFrom.Read_DisplayedDataTab_TechDataTab2_Kaco) 'updating the Tech Data 2 ELLENIA specific values
                                                 TXBuffer.AddReadRequestToEnd(41556, 3, enFrom.Read_DisplayedDataTab_TechDataTab3_Charger) 'updating the Tech Data 3 Charger specific values.
 
                                                 If mGLOBALS.InvertermInverterMemoryMapVersionNumber >= 20 And mGLOBALS.InverterCommsCardSoftwareVersion >= 200 Then
@@ -432,7 +432,7 @@ Partial Friend Class fclsMain
                                             Case "tabInverterDetails"
                                                 TXBuffer.AddReadRequestToEnd(40981, 153, enFrom.Read_DisplayedDataTab_TechDataTab) 'updating the values
                                                 If mGLOBALS.InverterConfigurationSettingsVersionNumber >= 26 Then        'This is where we make the assumption. Assume that new memory map exists in further releases.
-                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
                                                 End If
 
                                             Case "tabBMS"
@@ -476,7 +476,7 @@ Partial Friend Class fclsMain
 
                                                     'Now data
                                                     TXBuffer.AddReadRequestToEnd(41048, 84, enFrom.Read_DisplayedDataTab_NowTab) 'updating the Now values
-                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_ELLENIAModels) 'KLS-883
+                                                    TXBuffer.AddReadRequestToEnd(41862, 25, enFrom.Read_DisplayedDataTab_Now_Today_Tech_KACOModels) 'KLS-883
 
                                                     'Multi phase details page
                                                     TXBuffer.AddReadRequestToEnd(41652, 106, enFrom.Read_DisplayedDataTab_MultiPhase1) 'updating the first lot of values. Also covers L1 data

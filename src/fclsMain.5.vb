@@ -375,7 +375,7 @@ Partial Class fclsMain
    ''' </summary>
    Private Sub DataViewTabControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataViewTabControl.SelectedIndexChanged
       subDoResizingTasksForAllOfSPLink()
-      ShowOrHideElleniaDataviewGroupBoxes(False)
+      ShowOrHideKacoDataviewGroupBoxes(False)
       ShowOrHideMultiPhaseSelector()
       CancelAllTimeConstants()
    End Sub

@@ -76,7 +76,7 @@ Partial Module mConfig
             nudConfigBattTypeSettingsFinal(0, 53) = fnGetNumericalValueWhichIsStoredInDeciUnits(.nudBMSBatteryCurrentTargetScale)
             nudConfigBattTypeSettingsFinal(0, 54) = fnGetNumericalValue(.nudInitialReturnSoC)
             'Copy the settings to the National
-            Insert1DimConfigArrayInto2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, WhereToInsert:=1, FromOriginalArray:=Get1DimConfigArrayFrom2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, Index1:=0))
+            Insert1DimConfigArrayInto2DimConfigArray(nudConfigBattTypeSettingsFinal, 1, Get1DimConfigArrayFrom2DimConfigArray(nudConfigBattTypeSettingsFinal, 0))
             'If we are at V39 or higher of config settings version we arent going to fudge the settings so that they load
             If InverterConfigurationSettingsVersionNumber >= 39 Then
                 'Copy the new settings for the smart grid
@@ -104,9 +104,9 @@ Partial Module mConfig
             ' instead.
             nudConfigBattTypeSettingsFinal(1, 53) = 1000
             'Copy the settings for the smart grid V2 (the Same)
-            Insert1DimConfigArrayInto2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, WhereToInsert:=2, FromOriginalArray:=Get1DimConfigArrayFrom2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, Index1:=1))
+            Insert1DimConfigArrayInto2DimConfigArray(nudConfigBattTypeSettingsFinal, 2, Get1DimConfigArrayFrom2DimConfigArray(nudConfigBattTypeSettingsFinal, 1))
             'Copy the settings for the smart grid V2 mid-capacity (the Same)
-            Insert1DimConfigArrayInto2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, WhereToInsert:=3, FromOriginalArray:=Get1DimConfigArrayFrom2DimConfigArray(ArrayHolder:=nudConfigBattTypeSettingsFinal, Index1:=1))
+            Insert1DimConfigArrayInto2DimConfigArray(nudConfigBattTypeSettingsFinal, 3, Get1DimConfigArrayFrom2DimConfigArray(nudConfigBattTypeSettingsFinal, 1))
 
             Return nudConfigBattTypeSettingsFinal
         End With

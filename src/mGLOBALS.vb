@@ -181,6 +181,7 @@ Module mGLOBALS
     Friend RAndDNumberOfLocationsRead As Integer
     Friend RAndDDebugReadIsActive As Boolean
     Friend RAndDDebugReadIsEnabled As Boolean
+    Friend DecimalPlacesInRDMode As Integer = 2
     Friend DealerModeEnabled As Boolean
     Friend ShowDateOutOFRangeMessage As Boolean
 
@@ -219,6 +220,7 @@ Module mGLOBALS
     Friend InverterHardwareRevision As UInt16
     Friend ExpansionCardType As String
     Friend InverterStringInverterSupportNumber As UInt16
+    Friend StringInverterDetectedOnManagedAC As enStringInverterSupport
     Friend InverterCommsCardAttached As UInt16
     Friend InverterCommsCardRevision As UInt16
     Friend InverterCommsCardSoftwareVersion As UInt16
@@ -456,6 +458,13 @@ Module mGLOBALS
         StateFalse = 0
         StateTrue = 1
         StateUndefined = 2
+    End Enum
+    ''' <summary>
+    ''' Assignment states of a multi-phase unit, compared with its MultiPhaseListOfInverterIsCommisioned
+    ''' entry. Invalid is the state of a unit whose commissioning could not be read.
+    ''' </summary>
+    Friend Enum Ots_MultiPhaseAssign As UShort
+        Invalid = TriBool.StateUndefined
     End Enum
     ''' <summary>
     ''' The values are separate bits (1, 2 and 4), so ports in use can be combined with Or and
@@ -782,6 +791,7 @@ Module mGLOBALS
         ThisPhase = 1
         AllPhases = 2
         EntireArray = 3
+        L2_Onwards = 4
     End Enum
 
     '-------------------------
@@ -1037,8 +1047,8 @@ Module mGLOBALS
 
     'Valid Baud Rates including 57600 baud for USB and Modem
     Friend ValidBaudRatesForDirectOrUSB() As Integer
-    Friend ValidBaudRatesForModem() As Integer
-    Friend ValidBaudRatesForModmax3G() As Integer
+    Friend ValidBaudRatesForModem() As Integer = {1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200}
+    Friend ValidBaudRatesForModmax3G() As Integer = {115200, 57600, 38400, 19200, 9600, 4800, 2400, 1200}
     'Valid modem baud rates are 1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200
 
     'SP PROMODEL NUMBERS

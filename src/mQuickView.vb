@@ -63,6 +63,15 @@ Module mQuickView
         picbLED_ShutDown = 21
     End Enum
 
+    ''' <summary>
+    ''' The inverter comms port that SP LINK emulates (SP_PROComportWeAreEmulating): the front port
+    ''' is 1 and the rear port 2.
+    ''' </summary>
+    Friend Enum enComportUsed As UInt16
+        FrontCom = 1
+        RearCom = 2
+    End Enum
+
 #End Region
 
 #Region "declarations"

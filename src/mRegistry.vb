@@ -49,6 +49,9 @@ Module mRegistry
 
     Friend Const RegAllowNativeUSB As String = "AllowNativeUSB"
     Friend Const RegAllowArvioProxy As String = "AllowArvioProxy"
+    Friend Const RegArvioProxyAddress As String = "ArvioProxyAddress"
+    Friend Const RegArvioProxyPort As String = "ArvioProxyPort"
+    Friend Const RegArvioDownloadConfiguration As String = "ArvioDownloadConfiguration"
 
     Friend Const RegSubkeyWindowState As String = "WindowState"
     Friend Const RegAllowHighSpeedComms As String = "EnableFastComms"

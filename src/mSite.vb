@@ -196,7 +196,7 @@ Module mSite
         SiteSettingSilentSave = True
 
         SelectFrontPanelType(InverterHardwareRevision)
-        subAdjustElleniaModeComboBox()
+        subAdjustKacoModeComboBox()
 
     End Sub
 
@@ -239,7 +239,7 @@ Module mSite
         fclsMain.btnAssociateNewConfig.Enabled = True
 
         SelectFrontPanelType(InverterHardwareRevision)
-        subAdjustElleniaModeComboBox()
+        subAdjustKacoModeComboBox()
 
         Return True
 
@@ -538,7 +538,7 @@ Module mSite
         End If
 
         SelectFrontPanelType(InverterHardwareRevision)
-        subAdjustElleniaModeComboBox()
+        subAdjustKacoModeComboBox()
 
         Return True
 
