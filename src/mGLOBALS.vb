@@ -220,6 +220,7 @@ Module mGLOBALS
     Friend InverterHardwareRevision As UInt16
     Friend ExpansionCardType As String
     Friend InverterStringInverterSupportNumber As UInt16
+    Friend StringInverterDetectedOnManagedAC As enStringInverterSupport
     Friend InverterCommsCardAttached As UInt16
     Friend InverterCommsCardRevision As UInt16
     Friend InverterCommsCardSoftwareVersion As UInt16
@@ -457,6 +458,13 @@ Module mGLOBALS
         StateFalse = 0
         StateTrue = 1
         StateUndefined = 2
+    End Enum
+    ''' <summary>
+    ''' Assignment states of a multi-phase unit, compared with its MultiPhaseListOfInverterIsCommisioned
+    ''' entry. Invalid is the state of a unit whose commissioning could not be read.
+    ''' </summary>
+    Friend Enum Ots_MultiPhaseAssign As UShort
+        Invalid = TriBool.StateUndefined
     End Enum
     ''' <summary>
     ''' The values are separate bits (1, 2 and 4), so ports in use can be combined with Or and
@@ -783,6 +791,7 @@ Module mGLOBALS
         ThisPhase = 1
         AllPhases = 2
         EntireArray = 3
+        L2_Onwards = 4
     End Enum
 
     '-------------------------
