@@ -407,7 +407,7 @@ Partial Friend Class fclsMain
         Try
             ' The state is Connected from here on, while the checks below run. Each validation
             ' failure that shows a message sets it back to Disconnected before leaving.
-            SetState(enConnectionStatus.Connected)
+            mSite.SetState(enConnectionStatus.Connected)
 
 
             ' An empty site file name means the site was never saved. A firmware-update-only
@@ -427,12 +427,12 @@ Partial Friend Class fclsMain
                     ' False means the user cancelled the save or it failed; either way no
                     ' connection is made.
                     If fnSaveSiteOrSaveSiteAs(False) = False Then ' Save cancelled or failed
-                        SetState(enConnectionStatus.Disconnected)
+                        mSite.SetState(enConnectionStatus.Disconnected)
                         Exit Sub
                     End If
                 Else
                     ' They chose to cancel the connection.
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     Exit Sub
                 End If
 
@@ -443,7 +443,7 @@ Partial Friend Class fclsMain
                 ' With silent save on, unsaved changes are saved without asking.
                 If SiteSettingSilentSave Then
                     If fnSaveSiteOrSaveSiteAs(False) = False Then ' Save cancelled or failed
-                        SetState(enConnectionStatus.Disconnected)
+                        mSite.SetState(enConnectionStatus.Disconnected)
                         Exit Sub
                     End If
                 Else
@@ -453,12 +453,12 @@ Partial Friend Class fclsMain
                 "Save changes now or cancel.", "SP LINK", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.OK Then
 
                         If fnSaveSiteOrSaveSiteAs(False) = False Then ' Save cancelled or failed
-                            SetState(enConnectionStatus.Disconnected)
+                            mSite.SetState(enConnectionStatus.Disconnected)
                             Exit Sub
                         End If
                     Else
                         ' They chose to cancel the connection.
-                        SetState(enConnectionStatus.Disconnected)
+                        mSite.SetState(enConnectionStatus.Disconnected)
                         Exit Sub
                     End If
                 End If
@@ -470,7 +470,7 @@ Partial Friend Class fclsMain
                 If cbUsbDevices.SelectedItem = "" Then
                     GetRidOfSplashScreen()
                     MessageBox.Show("There is no USB device selected.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     PutBackSplashScreen()
                     Exit Sub
                 End If
@@ -566,7 +566,7 @@ Partial Friend Class fclsMain
                     GetRidOfSplashScreen()
                     MessageBox.Show("Network information is incomplete." & vbCrLf & vbCrLf &
                                 "Hostname (or IP Address) and a Port number must be specified.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     PutBackSplashScreen()
                     Exit Sub
 
@@ -589,7 +589,7 @@ Partial Friend Class fclsMain
 
             If cbConnectionType.Text = "Arvio E-Maxx" Then
                 If Not (MyArvioEntry.SetupMyArvioConnection()) Then
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     Exit Sub
                 End If
             End If
@@ -651,7 +651,7 @@ Partial Friend Class fclsMain
 
                     Next
 
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     Exit Sub
 
                 End If
@@ -662,7 +662,7 @@ Partial Friend Class fclsMain
                         MessageBox.Show("No Modem Phone Number has been entered in the Connection Settings." & vbCrLf &
                              "Please enter the Modem Phone Number or change the Connection Type to Direct.",
                              "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                        SetState(enConnectionStatus.Disconnected)
+                        mSite.SetState(enConnectionStatus.Disconnected)
                         PutBackSplashScreen()
                         Exit Sub
                     End If
@@ -677,7 +677,7 @@ Partial Friend Class fclsMain
                                     "   OR" & vbCrLf & vbCrLf &
                                     "   - Try using another port." & vbCrLf & vbCrLf &
                                     "Then try connecting again.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    SetState(enConnectionStatus.Disconnected)
+                    mSite.SetState(enConnectionStatus.Disconnected)
                     PutBackSplashScreen()
                     Exit Sub
                 End If

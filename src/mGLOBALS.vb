@@ -559,9 +559,9 @@ Module mGLOBALS
     Friend TimespanToBreakComms As TimeSpan
     Friend DataMisAlignmentBreakTimeInmS As Integer
 
-    Friend TimeSpanL1KeepAlive As TimeSpan
+    Friend TimeSpanL1KeepAlive As TimeSpan = TimeSpan.FromSeconds(5)
     Friend TimeSpanForNewKeepALive As TimeSpan
-    Friend TimeSpanL1KeepAliveSelectLive As TimeSpan
+    Friend TimeSpanL1KeepAliveSelectLive As TimeSpan = TimeSpan.FromSeconds(10)
     Friend TimeOfLastL1KeepAlive As DateTime
     Friend AllreadyAutoDisconected As Boolean
 
@@ -1089,7 +1089,23 @@ Module mGLOBALS
     ''' <summary>
     ''' Must hold 256 entries before CalculateCRC runs; it is indexed 0 to 255.
     ''' </summary>
-    Friend FCSLookUpTable() As Integer
+    Friend FCSLookUpTable() As Integer = fnCreateFCSLookUpTable()
+
+    ''' <summary>
+    ''' The CRC-16 table of the frames (reflected polynomial &amp;H8408, start 0: CRC-16/KERMIT).
+    ''' Entry i is the CRC of the single byte i.
+    ''' </summary>
+    Private Function fnCreateFCSLookUpTable() As Integer()
+        Dim Table(255) As Integer
+        For i As Integer = 0 To 255
+            Dim Value As Integer = i
+            For BitCount As Integer = 1 To 8
+                Value = If((Value And 1) <> 0, (Value >> 1) Xor &H8408, Value >> 1)
+            Next
+            Table(i) = Value
+        Next
+        Return Table
+    End Function
 #End Region
 
     Friend ModStatusHighlightColour As Color
