@@ -680,7 +680,7 @@ Partial Friend Class fclsMain
         sFileName = DirectCast(obj, ToolStripItem).Text
 
         'this Loops through the Registry and Gets the File Path of the Current Recently Used File Name on This Instance
-        sSiteFileName = fnGetFileNameAndPathFromRegistry(sFileName)
+        sSiteFileName = mruManager.fnGetFileNameAndPathFromRegistry(sFileName)
         If IO.File.Exists(sSiteFileName) Then
             LoadUserDefinedSite(sSiteFileName)
             AutoConnectToInverter()

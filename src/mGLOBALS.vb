@@ -156,6 +156,16 @@ Module mGLOBALS
     Friend Const SPPROHardwareRevision11WithRevisedPowerRatings As UInt16 = 11
     Friend Const SPPROHardwareRevisionForFacelift As UInt16 = 20
     Friend Const SPPROHardwareRevisionForABBSolar As UInt16 = 21
+    ''' <summary>
+    ''' Front panel types, named by hardware revision. A revision below
+    ''' SPPROHardwareRevisionForFacelift is drawn with the Series I panel; the Series I conversion
+    ''' of a site sets AE30, below the revised power ratings of revision 11 as well.
+    ''' </summary>
+    Friend Enum enSpProFrontPanelType As UInt16
+        AE30 = 10
+        Facelift = SPPROHardwareRevisionForFacelift
+        ABBSolar = SPPROHardwareRevisionForABBSolar
+    End Enum
 
 
     'Beta Comms Card Firmware Only

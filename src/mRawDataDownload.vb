@@ -73,6 +73,8 @@ Module mRawDataDownload
         All
 
         AllPhases
+
+        Today
     End Enum
 
     Friend Sub InitialiseMenu()
@@ -367,7 +369,8 @@ Module mRawDataDownload
                             End If
                         End If
 
-                    Case enDownloadType.All
+                    ' Today is All limited to the dates its caller passes.
+                    Case enDownloadType.All, enDownloadType.Today
                         If fnDownloadEventData(Splash, 0, 16, StartDate, EndDate, OperationalEventsToDownload, AlertEventsToDownload, CurrentPhaseString) = False Then
                             DownloadSuccess = False
                         Else
