@@ -96,23 +96,23 @@ Partial Public Class EasyStart
 
             If rbMyGrid.Checked And SelectedBatteryIsLithiumModule Then
 
-                ' LG RESU and LG Rackmount share column 6. A kit not listed here keeps the lithium
+                ' LG RESU and LG Rackmount share column 5. A kit not listed here keeps the lithium
                 ' column 3.
                 Select Case SelectedBatteryKit
                     Case BatteryKit.LG_RESU     'LG RESU
-                        DefaultSetting_BatteryTypeList_Selection = 6
+                        DefaultSetting_BatteryTypeList_Selection = 5
                     Case BatteryKit.LG_Rackmount
-                        DefaultSetting_BatteryTypeList_Selection = 6
+                        DefaultSetting_BatteryTypeList_Selection = 5
                     Case BatteryKit.BYD 'BYD
-                        DefaultSetting_BatteryTypeList_Selection = 7
+                        DefaultSetting_BatteryTypeList_Selection = 6
                     Case BatteryKit.Sonnenschein    'sonnenchein
-                        DefaultSetting_BatteryTypeList_Selection = 8
+                        DefaultSetting_BatteryTypeList_Selection = 7
                     Case BatteryKit.ZCell    'ZCell
-                        DefaultSetting_BatteryTypeList_Selection = 9
+                        DefaultSetting_BatteryTypeList_Selection = 8
                     Case BatteryKit.Pylontech    'Pylontech
-                        DefaultSetting_BatteryTypeList_Selection = 10
+                        DefaultSetting_BatteryTypeList_Selection = 9
                     Case BatteryKit.GenZ
-                        DefaultSetting_BatteryTypeList_Selection = 11
+                        DefaultSetting_BatteryTypeList_Selection = 10
                 End Select
             End If
         End If

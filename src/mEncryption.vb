@@ -48,14 +48,15 @@ Module mEncryption
 
         ''' <summary>
         ''' Returns "" for an empty text and for any text this class did not make with the same key
-        ''' (not Base64, too short, or failing to decrypt), so a damaged or foreign site file row
-        ''' only loses the password.
+        ''' (not Base64, not whole blocks, or failing to decrypt), so a damaged or foreign site file
+        ''' row only loses the password.
         ''' </summary>
         Friend Function DecryptData(ByVal EncryptedText As String) As String
             If String.IsNullOrEmpty(EncryptedText) Then Return ""
             Try
                 Dim AllBytes() As Byte = Convert.FromBase64String(EncryptedText)
-                If AllBytes.Length <= 16 Then Return ""
+                ' The IV block and at least one whole cipher block, or it is not this class's text.
+                If AllBytes.Length <= 16 OrElse AllBytes.Length Mod 16 <> 0 Then Return ""
                 Using Cipher As Aes = Aes.Create()
                     Cipher.Key = CipherKey
                     Dim IV(15) As Byte
