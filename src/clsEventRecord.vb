@@ -34,7 +34,8 @@ Friend Class clsEventRecord
     ''' <summary>
     ''' When the event was logged, on the inverter's clock; the download sorts and filters by it.
     ''' </summary>
-    Friend ReadOnly Property DateTimeStamp As Date
+    ' Public, as the download's sort reaches it by late binding.
+    Public ReadOnly Property DateTimeStamp As Date
         Get
             Return New Date(2000, 1, 1).AddSeconds(SecondsSince2000)
         End Get
@@ -43,7 +44,8 @@ Friend Class clsEventRecord
     ''' <summary>
     ''' The CSV row: date and time, event type, event code, event text.
     ''' </summary>
-    Friend ReadOnly Property LogDataAsStringArray As String()
+    ' Public, as fnCreateLoggedDataCSVFile reaches it by late binding.
+    Public ReadOnly Property LogDataAsStringArray As String()
         Get
             Dim EventText As String
             If EventType = enEventType.Operational Then

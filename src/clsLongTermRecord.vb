@@ -33,7 +33,8 @@ Friend Class clsLongTermRecord
     ''' <summary>
     ''' When the day's totals were logged, on the inverter's clock.
     ''' </summary>
-    Friend ReadOnly Property DateTimeStamp As Date
+    ' Public, as the download's sort reaches it by late binding.
+    Public ReadOnly Property DateTimeStamp As Date
         Get
             Return New Date(2000, 1, 1).AddSeconds(fnConvert2UShortsInto1Uint(EntryWords(0), EntryWords(1)))
         End Get
@@ -42,7 +43,8 @@ Friend Class clsLongTermRecord
     ''' <summary>
     ''' The CSV row, in the order of the word layout, without units (the header carries them).
     ''' </summary>
-    Friend ReadOnly Property LogDataAsStringArray As String()
+    ' Public, as fnCreateLoggedDataCSVFile reaches it by late binding.
+    Public ReadOnly Property LogDataAsStringArray As String()
         Get
             Return New String() {DateTimeStamp.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture), _
                 fnConvert32bitUnSignedDCEnergyValueInKwhToString(EntryWords(2), EntryWords(3), DispDataCommonScaleForDcVolts, DispDataCommonScaleForDcCurrent, False, 1), _

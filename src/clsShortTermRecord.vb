@@ -32,7 +32,8 @@ Friend Class clsShortTermRecord
     ''' <summary>
     ''' When the entry was logged, on the inverter's clock.
     ''' </summary>
-    Friend ReadOnly Property DateTimeStamp As Date
+    ' Public, as the download's sort reaches it by late binding.
+    Public ReadOnly Property DateTimeStamp As Date
         Get
             Return New Date(2000, 1, 1).AddSeconds(fnConvert2UShortsInto1Uint(EntryWords(0), EntryWords(1)))
         End Get
@@ -41,7 +42,8 @@ Friend Class clsShortTermRecord
     ''' <summary>
     ''' The CSV row, in the order of the word layout, without units (the header carries them).
     ''' </summary>
-    Friend ReadOnly Property LogDataAsStringArray As String()
+    ' Public, as fnCreateLoggedDataCSVFile reaches it by late binding.
+    Public ReadOnly Property LogDataAsStringArray As String()
         Get
             Return New String() {DateTimeStamp.ToString("yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture), _
                 fnConvertSignedDCVoltageValueToString(EntryWords(2), DispDataCommonScaleForDcVolts, False, 1), _
