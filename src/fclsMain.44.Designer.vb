@@ -1490,32 +1490,32 @@ Partial Friend Class fclsMain
         Me.lblMultiL4.AutoSize = True
         Me.lblMultiL4.Location = New System.Drawing.Point(705, 8)
         Me.lblMultiL4.Name = "lblMultiL4"
-        Me.lblMultiL4.Text = "Multi L4"
+        Me.lblMultiL4.Text = "L4"
         'lblMultiL3
         Me.lblMultiL3.AutoSize = True
         Me.lblMultiL3.Location = New System.Drawing.Point(570, 8)
         Me.lblMultiL3.Name = "lblMultiL3"
-        Me.lblMultiL3.Text = "Multi L3"
+        Me.lblMultiL3.Text = "L3"
         'lblMultiL2
         Me.lblMultiL2.AutoSize = True
         Me.lblMultiL2.Location = New System.Drawing.Point(435, 8)
         Me.lblMultiL2.Name = "lblMultiL2"
-        Me.lblMultiL2.Text = "Multi L2"
+        Me.lblMultiL2.Text = "L2"
         'lblMultiL1
         Me.lblMultiL1.AutoSize = True
         Me.lblMultiL1.Location = New System.Drawing.Point(300, 8)
         Me.lblMultiL1.Name = "lblMultiL1"
-        Me.lblMultiL1.Text = "Multi L1"
+        Me.lblMultiL1.Text = "L1"
         'lblMultiPhaseFollowers
         Me.lblMultiPhaseFollowers.AutoSize = True
         Me.lblMultiPhaseFollowers.Location = New System.Drawing.Point(170, 88)
         Me.lblMultiPhaseFollowers.Name = "lblMultiPhaseFollowers"
-        Me.lblMultiPhaseFollowers.Text = "Multi Phase Followers"
+        Me.lblMultiPhaseFollowers.Text = "Followers"
         'lblMultiPhaseControllers
         Me.lblMultiPhaseControllers.AutoSize = True
         Me.lblMultiPhaseControllers.Location = New System.Drawing.Point(170, 30)
         Me.lblMultiPhaseControllers.Name = "lblMultiPhaseControllers"
-        Me.lblMultiPhaseControllers.Text = "Multi Phase Controllers"
+        Me.lblMultiPhaseControllers.Text = "Controllers"
         'ListBoxSlaveL2
         Me.ListBoxSlaveL2.Location = New System.Drawing.Point(435, 84)
         Me.ListBoxSlaveL2.Name = "ListBoxSlaveL2"
@@ -1546,7 +1546,7 @@ Partial Friend Class fclsMain
         Me.lblMultiUnassigned.AutoSize = True
         Me.lblMultiUnassigned.Location = New System.Drawing.Point(8, 8)
         Me.lblMultiUnassigned.Name = "lblMultiUnassigned"
-        Me.lblMultiUnassigned.Text = "Multi Unassigned"
+        Me.lblMultiUnassigned.Text = "Unassigned"
         'lblMultiInverterPlan
         Me.lblMultiInverterPlan.AutoSize = True
         Me.lblMultiInverterPlan.Location = New System.Drawing.Point(170, 234)
@@ -1636,39 +1636,39 @@ Partial Friend Class fclsMain
         Me.pnlMultiLegend.Controls.Add(Me.pnlMultiPhaseLegendCommissioned)
         Me.pnlMultiLegend.Location = New System.Drawing.Point(312, 154)
         Me.pnlMultiLegend.Name = "pnlMultiLegend"
-        Me.pnlMultiLegend.Size = New System.Drawing.Size(397, 56)
+        Me.pnlMultiLegend.Size = New System.Drawing.Size(263, 25)
         Me.pnlMultiLegend.TabIndex = 24
         'lblMultiPhaseLegendCommissioned
         Me.lblMultiPhaseLegendCommissioned.AutoSize = True
-        Me.lblMultiPhaseLegendCommissioned.Location = New System.Drawing.Point(3, 3)
+        Me.lblMultiPhaseLegendCommissioned.Location = New System.Drawing.Point(176, 6)
         Me.lblMultiPhaseLegendCommissioned.Name = "lblMultiPhaseLegendCommissioned"
-        Me.lblMultiPhaseLegendCommissioned.Text = "Multi Phase Legend Commissioned"
+        Me.lblMultiPhaseLegendCommissioned.Text = "Commissioned"
         'pnlMultiPhaseLegendUnassigned
         Me.pnlMultiPhaseLegendUnassigned.Controls.Add(Me.lblMultiPhaseLegendAssigned)
-        Me.pnlMultiPhaseLegendUnassigned.Location = New System.Drawing.Point(3, 22)
+        Me.pnlMultiPhaseLegendUnassigned.Location = New System.Drawing.Point(3, 3)
         Me.pnlMultiPhaseLegendUnassigned.Name = "pnlMultiPhaseLegendUnassigned"
-        Me.pnlMultiPhaseLegendUnassigned.Size = New System.Drawing.Size(189, 19)
+        Me.pnlMultiPhaseLegendUnassigned.Size = New System.Drawing.Size(63, 19)
         Me.pnlMultiPhaseLegendUnassigned.TabIndex = 1
         'lblMultiPhaseLegendAssigned
         Me.lblMultiPhaseLegendAssigned.AutoSize = True
         Me.lblMultiPhaseLegendAssigned.Location = New System.Drawing.Point(3, 3)
         Me.lblMultiPhaseLegendAssigned.Name = "lblMultiPhaseLegendAssigned"
-        Me.lblMultiPhaseLegendAssigned.Text = "Multi Phase Legend Assigned"
+        Me.lblMultiPhaseLegendAssigned.Text = "Assigned"
         'pnlMultiPhaseLegendAssigned
         Me.pnlMultiPhaseLegendAssigned.Controls.Add(Me.lblMultiPhaseLegendUnassigned)
-        Me.pnlMultiPhaseLegendAssigned.Location = New System.Drawing.Point(192, 22)
+        Me.pnlMultiPhaseLegendAssigned.Location = New System.Drawing.Point(72, 3)
         Me.pnlMultiPhaseLegendAssigned.Name = "pnlMultiPhaseLegendAssigned"
-        Me.pnlMultiPhaseLegendAssigned.Size = New System.Drawing.Size(202, 19)
+        Me.pnlMultiPhaseLegendAssigned.Size = New System.Drawing.Size(76, 19)
         Me.pnlMultiPhaseLegendAssigned.TabIndex = 2
         'lblMultiPhaseLegendUnassigned
         Me.lblMultiPhaseLegendUnassigned.AutoSize = True
         Me.lblMultiPhaseLegendUnassigned.Location = New System.Drawing.Point(3, 3)
         Me.lblMultiPhaseLegendUnassigned.Name = "lblMultiPhaseLegendUnassigned"
-        Me.lblMultiPhaseLegendUnassigned.Text = "Multi Phase Legend Unassigned"
+        Me.lblMultiPhaseLegendUnassigned.Text = "Unassigned"
         'pnlMultiPhaseLegendCommissioned
-        Me.pnlMultiPhaseLegendCommissioned.Location = New System.Drawing.Point(3, 47)
+        Me.pnlMultiPhaseLegendCommissioned.Location = New System.Drawing.Point(154, 3)
         Me.pnlMultiPhaseLegendCommissioned.Name = "pnlMultiPhaseLegendCommissioned"
-        Me.pnlMultiPhaseLegendCommissioned.Size = New System.Drawing.Size(6, 6)
+        Me.pnlMultiPhaseLegendCommissioned.Size = New System.Drawing.Size(16, 16)
         Me.pnlMultiPhaseLegendCommissioned.TabIndex = 3
         'tbSiteMultiPhase
         Me.tbSiteMultiPhase.Location = New System.Drawing.Point(170, 338)
@@ -1870,7 +1870,7 @@ Partial Friend Class fclsMain
         'Panel22
         Me.Panel22.Location = New System.Drawing.Point(229, 3)
         Me.Panel22.Name = "Panel22"
-        Me.Panel22.Size = New System.Drawing.Size(6, 6)
+        Me.Panel22.Size = New System.Drawing.Size(16, 16)
         Me.Panel22.TabIndex = 0
         'pnlWiringDiagramConfig
         Me.pnlWiringDiagramConfig.Controls.Add(Me.TextBox300)
@@ -1896,9 +1896,9 @@ Partial Friend Class fclsMain
         Me.pnlWiringDiagramConfig.Controls.Add(Me.pnlWiringDiagramPictureConfig)
         Me.pnlWiringDiagramConfig.Controls.Add(Me.btnPrintWiringDiagramConfig)
         Me.pnlWiringDiagramConfig.Controls.Add(Me.btnChangeCardType)
-        Me.pnlWiringDiagramConfig.Location = New System.Drawing.Point(235, 3)
+        Me.pnlWiringDiagramConfig.Location = New System.Drawing.Point(245, 3)
         Me.pnlWiringDiagramConfig.Name = "pnlWiringDiagramConfig"
-        Me.pnlWiringDiagramConfig.Size = New System.Drawing.Size(339, 429)
+        Me.pnlWiringDiagramConfig.Size = New System.Drawing.Size(349, 429)
         Me.pnlWiringDiagramConfig.TabIndex = 1
         'TextBox300
         Me.TextBox300.Location = New System.Drawing.Point(3, 3)
@@ -2023,7 +2023,7 @@ Partial Friend Class fclsMain
         'pnlWiringDiagramPictureConfig
         Me.pnlWiringDiagramPictureConfig.Location = New System.Drawing.Point(330, 3)
         Me.pnlWiringDiagramPictureConfig.Name = "pnlWiringDiagramPictureConfig"
-        Me.pnlWiringDiagramPictureConfig.Size = New System.Drawing.Size(6, 6)
+        Me.pnlWiringDiagramPictureConfig.Size = New System.Drawing.Size(16, 16)
         Me.pnlWiringDiagramPictureConfig.TabIndex = 20
         'btnPrintWiringDiagramConfig
         Me.btnPrintWiringDiagramConfig.Location = New System.Drawing.Point(3, 403)
@@ -2666,7 +2666,7 @@ Partial Friend Class fclsMain
         Me.gbEconoMode.Controls.Add(Me.nudEconoPulseRate)
         Me.gbEconoMode.Location = New System.Drawing.Point(398, 83)
         Me.gbEconoMode.Name = "gbEconoMode"
-        Me.gbEconoMode.Size = New System.Drawing.Size(297, 99)
+        Me.gbEconoMode.Size = New System.Drawing.Size(303, 99)
         Me.gbEconoMode.TabIndex = 2
         Me.gbEconoMode.Text = "Econo Mode"
         'lblEcono
@@ -2676,7 +2676,7 @@ Partial Friend Class fclsMain
         Me.lblEcono.Text = "Econo"
         'nudEconoThreshold
         Me.nudEconoThreshold.Location = New System.Drawing.Point(124, 46)
-        Me.nudEconoThreshold.Maximum = 1000D
+        Me.nudEconoThreshold.Maximum = 10000D
         Me.nudEconoThreshold.Name = "nudEconoThreshold"
         Me.nudEconoThreshold.Size = New System.Drawing.Size(75, 20)
         Me.nudEconoThreshold.TabIndex = 1
@@ -2689,7 +2689,7 @@ Partial Friend Class fclsMain
         Me.lblEconoThresholdRange.AutoSize = True
         Me.lblEconoThresholdRange.Location = New System.Drawing.Point(205, 49)
         Me.lblEconoThresholdRange.Name = "lblEconoThresholdRange"
-        Me.lblEconoThresholdRange.Text = "[0 - 1000 W]"
+        Me.lblEconoThresholdRange.Text = "[0 - 10000 W]"
         'cbEcono
         Me.cbEcono.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbEcono.Items.AddRange(New Object() {"Disabled", "Enabled"})
@@ -2706,7 +2706,7 @@ Partial Friend Class fclsMain
         Me.nudEconoPulseRate.DecimalPlaces = 2
         Me.nudEconoPulseRate.Increment = 0.01D
         Me.nudEconoPulseRate.Location = New System.Drawing.Point(124, 71)
-        Me.nudEconoPulseRate.Maximum = 60D
+        Me.nudEconoPulseRate.Maximum = 65.53D
         Me.nudEconoPulseRate.Name = "nudEconoPulseRate"
         Me.nudEconoPulseRate.Size = New System.Drawing.Size(75, 20)
         Me.nudEconoPulseRate.TabIndex = 6
@@ -3220,7 +3220,7 @@ Partial Friend Class fclsMain
         Me.nudSocKOne.DecimalPlaces = 2
         Me.nudSocKOne.Increment = 0.01D
         Me.nudSocKOne.Location = New System.Drawing.Point(236, 145)
-        Me.nudSocKOne.Maximum = 60D
+        Me.nudSocKOne.Maximum = 65.53D
         Me.nudSocKOne.Name = "nudSocKOne"
         Me.nudSocKOne.Size = New System.Drawing.Size(75, 20)
         Me.nudSocKOne.TabIndex = 12
@@ -3244,7 +3244,7 @@ Partial Friend Class fclsMain
         Me.nudSocKTwo.DecimalPlaces = 2
         Me.nudSocKTwo.Increment = 0.01D
         Me.nudSocKTwo.Location = New System.Drawing.Point(236, 195)
-        Me.nudSocKTwo.Maximum = 60D
+        Me.nudSocKTwo.Maximum = 65.53D
         Me.nudSocKTwo.Name = "nudSocKTwo"
         Me.nudSocKTwo.Size = New System.Drawing.Size(75, 20)
         Me.nudSocKTwo.TabIndex = 16
@@ -4903,7 +4903,7 @@ Partial Friend Class fclsMain
         Me.nudGeneratorStartTime.DecimalPlaces = 2
         Me.nudGeneratorStartTime.Increment = 0.01D
         Me.nudGeneratorStartTime.Location = New System.Drawing.Point(223, 45)
-        Me.nudGeneratorStartTime.Maximum = 60D
+        Me.nudGeneratorStartTime.Maximum = 65.53D
         Me.nudGeneratorStartTime.Name = "nudGeneratorStartTime"
         Me.nudGeneratorStartTime.Size = New System.Drawing.Size(75, 20)
         Me.nudGeneratorStartTime.TabIndex = 3
@@ -4926,7 +4926,7 @@ Partial Friend Class fclsMain
         Me.nudGeneratorStartDelay.DecimalPlaces = 2
         Me.nudGeneratorStartDelay.Increment = 0.01D
         Me.nudGeneratorStartDelay.Location = New System.Drawing.Point(223, 70)
-        Me.nudGeneratorStartDelay.Maximum = 60D
+        Me.nudGeneratorStartDelay.Maximum = 65.53D
         Me.nudGeneratorStartDelay.Name = "nudGeneratorStartDelay"
         Me.nudGeneratorStartDelay.Size = New System.Drawing.Size(75, 20)
         Me.nudGeneratorStartDelay.TabIndex = 7
@@ -6908,7 +6908,7 @@ Partial Friend Class fclsMain
         Me.nud15MinuteAverageBatteryToStartGenerator.DecimalPlaces = 2
         Me.nud15MinuteAverageBatteryToStartGenerator.Increment = 0.01D
         Me.nud15MinuteAverageBatteryToStartGenerator.Location = New System.Drawing.Point(309, 46)
-        Me.nud15MinuteAverageBatteryToStartGenerator.Maximum = 500D
+        Me.nud15MinuteAverageBatteryToStartGenerator.Maximum = 65.53D
         Me.nud15MinuteAverageBatteryToStartGenerator.Name = "nud15MinuteAverageBatteryToStartGenerator"
         Me.nud15MinuteAverageBatteryToStartGenerator.Size = New System.Drawing.Size(75, 20)
         Me.nud15MinuteAverageBatteryToStartGenerator.TabIndex = 2
@@ -6950,7 +6950,7 @@ Partial Friend Class fclsMain
         Me.nud5MinuteAverageBatteryToStartGenerator.DecimalPlaces = 2
         Me.nud5MinuteAverageBatteryToStartGenerator.Increment = 0.01D
         Me.nud5MinuteAverageBatteryToStartGenerator.Location = New System.Drawing.Point(302, 46)
-        Me.nud5MinuteAverageBatteryToStartGenerator.Maximum = 500D
+        Me.nud5MinuteAverageBatteryToStartGenerator.Maximum = 65.53D
         Me.nud5MinuteAverageBatteryToStartGenerator.Name = "nud5MinuteAverageBatteryToStartGenerator"
         Me.nud5MinuteAverageBatteryToStartGenerator.Size = New System.Drawing.Size(75, 20)
         Me.nud5MinuteAverageBatteryToStartGenerator.TabIndex = 2

@@ -1810,7 +1810,7 @@ Partial Friend Class fclsMain
         Me.lblAcLoadKwCtrlAssertThreshold.Text = "AC Load kW Ctrl Assert Threshold"
         'nudAcLoadKwhCtrlAssertThreshold
         Me.nudAcLoadKwhCtrlAssertThreshold.Location = New System.Drawing.Point(236, 97)
-        Me.nudAcLoadKwhCtrlAssertThreshold.Maximum = 1000D
+        Me.nudAcLoadKwhCtrlAssertThreshold.Maximum = 10000D
         Me.nudAcLoadKwhCtrlAssertThreshold.Name = "nudAcLoadKwhCtrlAssertThreshold"
         Me.nudAcLoadKwhCtrlAssertThreshold.Size = New System.Drawing.Size(75, 20)
         Me.nudAcLoadKwhCtrlAssertThreshold.TabIndex = 5
@@ -2436,7 +2436,7 @@ Partial Friend Class fclsMain
         Me.gbACLoadOutputs_L4.Text = "AC Load Outputs L4"
         'nudAcLoadKwhCtrlAssertThreshold_L4
         Me.nudAcLoadKwhCtrlAssertThreshold_L4.Location = New System.Drawing.Point(256, 20)
-        Me.nudAcLoadKwhCtrlAssertThreshold_L4.Maximum = 1000D
+        Me.nudAcLoadKwhCtrlAssertThreshold_L4.Maximum = 10000D
         Me.nudAcLoadKwhCtrlAssertThreshold_L4.Name = "nudAcLoadKwhCtrlAssertThreshold_L4"
         Me.nudAcLoadKwhCtrlAssertThreshold_L4.Size = New System.Drawing.Size(75, 20)
         Me.nudAcLoadKwhCtrlAssertThreshold_L4.TabIndex = 0
@@ -2509,7 +2509,7 @@ Partial Friend Class fclsMain
         Me.gbACLoadOutputs_L3.Text = "AC Load Outputs L3"
         'nudAcLoadKwhCtrlAssertThreshold_L3
         Me.nudAcLoadKwhCtrlAssertThreshold_L3.Location = New System.Drawing.Point(256, 20)
-        Me.nudAcLoadKwhCtrlAssertThreshold_L3.Maximum = 1000D
+        Me.nudAcLoadKwhCtrlAssertThreshold_L3.Maximum = 10000D
         Me.nudAcLoadKwhCtrlAssertThreshold_L3.Name = "nudAcLoadKwhCtrlAssertThreshold_L3"
         Me.nudAcLoadKwhCtrlAssertThreshold_L3.Size = New System.Drawing.Size(75, 20)
         Me.nudAcLoadKwhCtrlAssertThreshold_L3.TabIndex = 0
@@ -2582,7 +2582,7 @@ Partial Friend Class fclsMain
         Me.gbACLoadOutputs_L2.Text = "AC Load Outputs L2"
         'nudAcLoadKwhCtrlAssertThreshold_L2
         Me.nudAcLoadKwhCtrlAssertThreshold_L2.Location = New System.Drawing.Point(256, 20)
-        Me.nudAcLoadKwhCtrlAssertThreshold_L2.Maximum = 1000D
+        Me.nudAcLoadKwhCtrlAssertThreshold_L2.Maximum = 10000D
         Me.nudAcLoadKwhCtrlAssertThreshold_L2.Name = "nudAcLoadKwhCtrlAssertThreshold_L2"
         Me.nudAcLoadKwhCtrlAssertThreshold_L2.Size = New System.Drawing.Size(75, 20)
         Me.nudAcLoadKwhCtrlAssertThreshold_L2.TabIndex = 0
@@ -6023,9 +6023,9 @@ Partial Friend Class fclsMain
         Me.gbACInputSafetyMonitor.Controls.Add(Me.tbStateOfACInputSafetyMonitorSwitch)
         Me.gbACInputSafetyMonitor.Controls.Add(Me.lblACInputSafetyMonitorNewState)
         Me.gbACInputSafetyMonitor.Controls.Add(Me.cbACInputDisconnection)
+        Me.gbACInputSafetyMonitor.Controls.Add(Me.acismMultiPhaseACISM)
         Me.gbACInputSafetyMonitor.Controls.Add(Me.PanelACISM)
         Me.gbACInputSafetyMonitor.Controls.Add(Me.btnACInputSafetyMonitorGetState)
-        Me.gbACInputSafetyMonitor.Controls.Add(Me.acismMultiPhaseACISM)
         Me.gbACInputSafetyMonitor.Location = New System.Drawing.Point(210, 3)
         Me.gbACInputSafetyMonitor.Name = "gbACInputSafetyMonitor"
         Me.gbACInputSafetyMonitor.Size = New System.Drawing.Size(603, 191)
@@ -6077,22 +6077,22 @@ Partial Friend Class fclsMain
         Me.cbACInputDisconnection.Size = New System.Drawing.Size(90, 21)
         Me.cbACInputDisconnection.TabIndex = 7
         Me.ToolTip1.SetToolTip(Me.cbACInputDisconnection, "AC Input Disconnection")
-        'PanelACISM
-        Me.PanelACISM.Location = New System.Drawing.Point(8, 119)
-        Me.PanelACISM.Name = "PanelACISM"
-        Me.PanelACISM.Size = New System.Drawing.Size(300, 64)
-        Me.PanelACISM.TabIndex = 8
-        'btnACInputSafetyMonitorGetState
-        Me.btnACInputSafetyMonitorGetState.Location = New System.Drawing.Point(359, 20)
-        Me.btnACInputSafetyMonitorGetState.Name = "btnACInputSafetyMonitorGetState"
-        Me.btnACInputSafetyMonitorGetState.Size = New System.Drawing.Size(236, 23)
-        Me.btnACInputSafetyMonitorGetState.TabIndex = 9
-        Me.btnACInputSafetyMonitorGetState.Text = "AC Input Safety Monitor Get State"
         'acismMultiPhaseACISM
         Me.acismMultiPhaseACISM.Location = New System.Drawing.Point(8, 119)
         Me.acismMultiPhaseACISM.Name = "acismMultiPhaseACISM"
         Me.acismMultiPhaseACISM.Size = New System.Drawing.Size(300, 64)
-        Me.acismMultiPhaseACISM.TabIndex = 10
+        Me.acismMultiPhaseACISM.TabIndex = 8
+        'PanelACISM
+        Me.PanelACISM.Location = New System.Drawing.Point(8, 119)
+        Me.PanelACISM.Name = "PanelACISM"
+        Me.PanelACISM.Size = New System.Drawing.Size(300, 64)
+        Me.PanelACISM.TabIndex = 9
+        'btnACInputSafetyMonitorGetState
+        Me.btnACInputSafetyMonitorGetState.Location = New System.Drawing.Point(359, 20)
+        Me.btnACInputSafetyMonitorGetState.Name = "btnACInputSafetyMonitorGetState"
+        Me.btnACInputSafetyMonitorGetState.Size = New System.Drawing.Size(236, 23)
+        Me.btnACInputSafetyMonitorGetState.TabIndex = 10
+        Me.btnACInputSafetyMonitorGetState.Text = "AC Input Safety Monitor Get State"
         'gbUserPassword
         Me.gbUserPassword.Controls.Add(Me.tbNewPassword)
         Me.gbUserPassword.Controls.Add(Me.lblNewUserPassword)
@@ -6712,14 +6712,14 @@ Partial Friend Class fclsMain
         Me.btnSetPasscode.Text = "Set Passcode"
         'gbRevAndModeSettings
         Me.gbRevAndModeSettings.Controls.Add(Me.tbPresentUnitRevision)
-        Me.gbRevAndModeSettings.Controls.Add(Me.pnlPM2ModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Controls.Add(Me.pnlPM1ModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Controls.Add(Me.pnlControlPCAModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Controls.Add(Me.pnlUnitModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Controls.Add(Me.mscUnitModStatus)
-        Me.gbRevAndModeSettings.Controls.Add(Me.mscControlBoardPcaModStatus)
-        Me.gbRevAndModeSettings.Controls.Add(Me.mscPowerModule1PcaModStatus)
         Me.gbRevAndModeSettings.Controls.Add(Me.mscPowerModule2PcaModStatus)
+        Me.gbRevAndModeSettings.Controls.Add(Me.pnlPM2ModStatPlaceHolder)
+        Me.gbRevAndModeSettings.Controls.Add(Me.mscPowerModule1PcaModStatus)
+        Me.gbRevAndModeSettings.Controls.Add(Me.pnlPM1ModStatPlaceHolder)
+        Me.gbRevAndModeSettings.Controls.Add(Me.mscControlBoardPcaModStatus)
+        Me.gbRevAndModeSettings.Controls.Add(Me.pnlControlPCAModStatPlaceHolder)
+        Me.gbRevAndModeSettings.Controls.Add(Me.mscUnitModStatus)
+        Me.gbRevAndModeSettings.Controls.Add(Me.pnlUnitModStatPlaceHolder)
         Me.gbRevAndModeSettings.Location = New System.Drawing.Point(577, 913)
         Me.gbRevAndModeSettings.Name = "gbRevAndModeSettings"
         Me.gbRevAndModeSettings.Size = New System.Drawing.Size(276, 164)
@@ -6731,46 +6731,46 @@ Partial Friend Class fclsMain
         Me.tbPresentUnitRevision.Size = New System.Drawing.Size(90, 20)
         Me.tbPresentUnitRevision.TabIndex = 0
         Me.ToolTip1.SetToolTip(Me.tbPresentUnitRevision, "Present Unit Revision")
-        'pnlPM2ModStatPlaceHolder
-        Me.pnlPM2ModStatPlaceHolder.Location = New System.Drawing.Point(8, 132)
-        Me.pnlPM2ModStatPlaceHolder.Name = "pnlPM2ModStatPlaceHolder"
-        Me.pnlPM2ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
-        Me.pnlPM2ModStatPlaceHolder.TabIndex = 1
-        'pnlPM1ModStatPlaceHolder
-        Me.pnlPM1ModStatPlaceHolder.Location = New System.Drawing.Point(8, 103)
-        Me.pnlPM1ModStatPlaceHolder.Name = "pnlPM1ModStatPlaceHolder"
-        Me.pnlPM1ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
-        Me.pnlPM1ModStatPlaceHolder.TabIndex = 2
-        'pnlControlPCAModStatPlaceHolder
-        Me.pnlControlPCAModStatPlaceHolder.Location = New System.Drawing.Point(8, 74)
-        Me.pnlControlPCAModStatPlaceHolder.Name = "pnlControlPCAModStatPlaceHolder"
-        Me.pnlControlPCAModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
-        Me.pnlControlPCAModStatPlaceHolder.TabIndex = 3
-        'pnlUnitModStatPlaceHolder
-        Me.pnlUnitModStatPlaceHolder.Location = New System.Drawing.Point(8, 45)
-        Me.pnlUnitModStatPlaceHolder.Name = "pnlUnitModStatPlaceHolder"
-        Me.pnlUnitModStatPlaceHolder.Size = New System.Drawing.Size(260, 24)
-        Me.pnlUnitModStatPlaceHolder.TabIndex = 4
-        'mscUnitModStatus
-        Me.mscUnitModStatus.Location = New System.Drawing.Point(8, 45)
-        Me.mscUnitModStatus.Name = "mscUnitModStatus"
-        Me.mscUnitModStatus.Size = New System.Drawing.Size(260, 24)
-        Me.mscUnitModStatus.TabIndex = 5
-        'mscControlBoardPcaModStatus
-        Me.mscControlBoardPcaModStatus.Location = New System.Drawing.Point(8, 74)
-        Me.mscControlBoardPcaModStatus.Name = "mscControlBoardPcaModStatus"
-        Me.mscControlBoardPcaModStatus.Size = New System.Drawing.Size(140, 24)
-        Me.mscControlBoardPcaModStatus.TabIndex = 6
-        'mscPowerModule1PcaModStatus
-        Me.mscPowerModule1PcaModStatus.Location = New System.Drawing.Point(8, 103)
-        Me.mscPowerModule1PcaModStatus.Name = "mscPowerModule1PcaModStatus"
-        Me.mscPowerModule1PcaModStatus.Size = New System.Drawing.Size(140, 24)
-        Me.mscPowerModule1PcaModStatus.TabIndex = 7
         'mscPowerModule2PcaModStatus
         Me.mscPowerModule2PcaModStatus.Location = New System.Drawing.Point(8, 132)
         Me.mscPowerModule2PcaModStatus.Name = "mscPowerModule2PcaModStatus"
         Me.mscPowerModule2PcaModStatus.Size = New System.Drawing.Size(140, 24)
-        Me.mscPowerModule2PcaModStatus.TabIndex = 8
+        Me.mscPowerModule2PcaModStatus.TabIndex = 1
+        'pnlPM2ModStatPlaceHolder
+        Me.pnlPM2ModStatPlaceHolder.Location = New System.Drawing.Point(8, 132)
+        Me.pnlPM2ModStatPlaceHolder.Name = "pnlPM2ModStatPlaceHolder"
+        Me.pnlPM2ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlPM2ModStatPlaceHolder.TabIndex = 2
+        'mscPowerModule1PcaModStatus
+        Me.mscPowerModule1PcaModStatus.Location = New System.Drawing.Point(8, 103)
+        Me.mscPowerModule1PcaModStatus.Name = "mscPowerModule1PcaModStatus"
+        Me.mscPowerModule1PcaModStatus.Size = New System.Drawing.Size(140, 24)
+        Me.mscPowerModule1PcaModStatus.TabIndex = 3
+        'pnlPM1ModStatPlaceHolder
+        Me.pnlPM1ModStatPlaceHolder.Location = New System.Drawing.Point(8, 103)
+        Me.pnlPM1ModStatPlaceHolder.Name = "pnlPM1ModStatPlaceHolder"
+        Me.pnlPM1ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlPM1ModStatPlaceHolder.TabIndex = 4
+        'mscControlBoardPcaModStatus
+        Me.mscControlBoardPcaModStatus.Location = New System.Drawing.Point(8, 74)
+        Me.mscControlBoardPcaModStatus.Name = "mscControlBoardPcaModStatus"
+        Me.mscControlBoardPcaModStatus.Size = New System.Drawing.Size(140, 24)
+        Me.mscControlBoardPcaModStatus.TabIndex = 5
+        'pnlControlPCAModStatPlaceHolder
+        Me.pnlControlPCAModStatPlaceHolder.Location = New System.Drawing.Point(8, 74)
+        Me.pnlControlPCAModStatPlaceHolder.Name = "pnlControlPCAModStatPlaceHolder"
+        Me.pnlControlPCAModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlControlPCAModStatPlaceHolder.TabIndex = 6
+        'mscUnitModStatus
+        Me.mscUnitModStatus.Location = New System.Drawing.Point(8, 45)
+        Me.mscUnitModStatus.Name = "mscUnitModStatus"
+        Me.mscUnitModStatus.Size = New System.Drawing.Size(260, 24)
+        Me.mscUnitModStatus.TabIndex = 7
+        'pnlUnitModStatPlaceHolder
+        Me.pnlUnitModStatPlaceHolder.Location = New System.Drawing.Point(8, 45)
+        Me.pnlUnitModStatPlaceHolder.Name = "pnlUnitModStatPlaceHolder"
+        Me.pnlUnitModStatPlaceHolder.Size = New System.Drawing.Size(260, 24)
+        Me.pnlUnitModStatPlaceHolder.TabIndex = 8
         'gbSetDateTime
         Me.gbSetDateTime.Controls.Add(Me.rbComputerTime)
         Me.gbSetDateTime.Controls.Add(Me.rbManualTime)
@@ -8186,7 +8186,7 @@ Partial Friend Class fclsMain
         Me.pnlWiringDiagram.Controls.Add(Me.picbExpansionCardDisabledFilter)
         Me.pnlWiringDiagram.Location = New System.Drawing.Point(3, 3)
         Me.pnlWiringDiagram.Name = "pnlWiringDiagram"
-        Me.pnlWiringDiagram.Size = New System.Drawing.Size(330, 251)
+        Me.pnlWiringDiagram.Size = New System.Drawing.Size(340, 251)
         Me.pnlWiringDiagram.TabIndex = 0
         'tbOpto3Input
         Me.tbOpto3Input.Location = New System.Drawing.Point(3, 3)
@@ -8304,7 +8304,7 @@ Partial Friend Class fclsMain
         'pnlWiringDiagramPicture
         Me.pnlWiringDiagramPicture.Location = New System.Drawing.Point(321, 3)
         Me.pnlWiringDiagramPicture.Name = "pnlWiringDiagramPicture"
-        Me.pnlWiringDiagramPicture.Size = New System.Drawing.Size(6, 6)
+        Me.pnlWiringDiagramPicture.Size = New System.Drawing.Size(16, 16)
         Me.pnlWiringDiagramPicture.TabIndex = 19
         'picbExpansionCardDisabledFilter
         Me.picbExpansionCardDisabledFilter.Location = New System.Drawing.Point(289, 196)
@@ -11437,6 +11437,7 @@ Partial Friend Class fclsMain
         Me.lblTechDataKacoDeviceAddress1.Name = "lblTechDataKacoDeviceAddress1"
         Me.lblTechDataKacoDeviceAddress1.Text = "Tech Data AC Coupled Device Address 1"
         'gbTechData_DRM
+        Me.gbTechData_DRM.Controls.Add(Me.ActiveDrmDisplay)
         Me.gbTechData_DRM.Controls.Add(Me.panelActiveDrms)
         Me.gbTechData_DRM.Controls.Add(Me.lblActiveDrms)
         Me.gbTechData_DRM.Controls.Add(Me.tbActiveDrmSupportLimit)
@@ -11445,17 +11446,21 @@ Partial Friend Class fclsMain
         Me.gbTechData_DRM.Controls.Add(Me.tbGenerationManagementExportTarget)
         Me.gbTechData_DRM.Controls.Add(Me.lblGenerationManagementExportTarget)
         Me.gbTechData_DRM.Controls.Add(Me.lblActiveDrmExportLimit)
-        Me.gbTechData_DRM.Controls.Add(Me.ActiveDrmDisplay)
         Me.gbTechData_DRM.Location = New System.Drawing.Point(3, 3)
         Me.gbTechData_DRM.Name = "gbTechData_DRM"
         Me.gbTechData_DRM.Size = New System.Drawing.Size(347, 162)
         Me.gbTechData_DRM.TabIndex = 1
         Me.gbTechData_DRM.Text = "Tech Data DRM"
+        'ActiveDrmDisplay
+        Me.ActiveDrmDisplay.Location = New System.Drawing.Point(8, 114)
+        Me.ActiveDrmDisplay.Name = "ActiveDrmDisplay"
+        Me.ActiveDrmDisplay.Size = New System.Drawing.Size(300, 40)
+        Me.ActiveDrmDisplay.TabIndex = 0
         'panelActiveDrms
         Me.panelActiveDrms.Location = New System.Drawing.Point(8, 114)
         Me.panelActiveDrms.Name = "panelActiveDrms"
         Me.panelActiveDrms.Size = New System.Drawing.Size(300, 40)
-        Me.panelActiveDrms.TabIndex = 0
+        Me.panelActiveDrms.TabIndex = 1
         'lblActiveDrms
         Me.lblActiveDrms.AutoSize = True
         Me.lblActiveDrms.Location = New System.Drawing.Point(8, 20)
@@ -11465,7 +11470,7 @@ Partial Friend Class fclsMain
         Me.tbActiveDrmSupportLimit.Location = New System.Drawing.Point(249, 38)
         Me.tbActiveDrmSupportLimit.Name = "tbActiveDrmSupportLimit"
         Me.tbActiveDrmSupportLimit.Size = New System.Drawing.Size(90, 20)
-        Me.tbActiveDrmSupportLimit.TabIndex = 2
+        Me.tbActiveDrmSupportLimit.TabIndex = 3
         'lblActiveDrmSupportLimit
         Me.lblActiveDrmSupportLimit.AutoSize = True
         Me.lblActiveDrmSupportLimit.Location = New System.Drawing.Point(8, 41)
@@ -11475,12 +11480,12 @@ Partial Friend Class fclsMain
         Me.tbActiveDrmExportLimit.Location = New System.Drawing.Point(249, 63)
         Me.tbActiveDrmExportLimit.Name = "tbActiveDrmExportLimit"
         Me.tbActiveDrmExportLimit.Size = New System.Drawing.Size(90, 20)
-        Me.tbActiveDrmExportLimit.TabIndex = 4
+        Me.tbActiveDrmExportLimit.TabIndex = 5
         'tbGenerationManagementExportTarget
         Me.tbGenerationManagementExportTarget.Location = New System.Drawing.Point(249, 88)
         Me.tbGenerationManagementExportTarget.Name = "tbGenerationManagementExportTarget"
         Me.tbGenerationManagementExportTarget.Size = New System.Drawing.Size(90, 20)
-        Me.tbGenerationManagementExportTarget.TabIndex = 5
+        Me.tbGenerationManagementExportTarget.TabIndex = 6
         'lblGenerationManagementExportTarget
         Me.lblGenerationManagementExportTarget.AutoSize = True
         Me.lblGenerationManagementExportTarget.Location = New System.Drawing.Point(8, 91)
@@ -11491,11 +11496,6 @@ Partial Friend Class fclsMain
         Me.lblActiveDrmExportLimit.Location = New System.Drawing.Point(8, 66)
         Me.lblActiveDrmExportLimit.Name = "lblActiveDrmExportLimit"
         Me.lblActiveDrmExportLimit.Text = "Active DRM Export Limit"
-        'ActiveDrmDisplay
-        Me.ActiveDrmDisplay.Location = New System.Drawing.Point(8, 114)
-        Me.ActiveDrmDisplay.Name = "ActiveDrmDisplay"
-        Me.ActiveDrmDisplay.Size = New System.Drawing.Size(300, 40)
-        Me.ActiveDrmDisplay.TabIndex = 8
         'gbKaco_2
         Me.gbKaco_2.Controls.Add(Me.lblTechDataKacoModel2)
         Me.gbKaco_2.Controls.Add(Me.tbTechDataAcCurrentKaco2)
@@ -13584,8 +13584,8 @@ Partial Friend Class fclsMain
         Me.gbBmsReadings.Controls.Add(Me.tbBmsModuleVoltageCellMin)
         Me.gbBmsReadings.Controls.Add(Me.tbBmsModuleWarning)
         Me.gbBmsReadings.Controls.Add(Me.tbBmsModuleWarnings)
-        Me.gbBmsReadings.Controls.Add(Me.pnlBmsCellBalance)
         Me.gbBmsReadings.Controls.Add(Me.mscBmsModuleCellBalance)
+        Me.gbBmsReadings.Controls.Add(Me.pnlBmsCellBalance)
         Me.gbBmsReadings.Location = New System.Drawing.Point(3, 126)
         Me.gbBmsReadings.Name = "gbBmsReadings"
         Me.gbBmsReadings.Size = New System.Drawing.Size(426, 423)
@@ -13783,16 +13783,16 @@ Partial Friend Class fclsMain
         Me.tbBmsModuleWarnings.Size = New System.Drawing.Size(90, 20)
         Me.tbBmsModuleWarnings.TabIndex = 31
         Me.ToolTip1.SetToolTip(Me.tbBmsModuleWarnings, "BMS Module Warnings")
-        'pnlBmsCellBalance
-        Me.pnlBmsCellBalance.Location = New System.Drawing.Point(188, 20)
-        Me.pnlBmsCellBalance.Name = "pnlBmsCellBalance"
-        Me.pnlBmsCellBalance.Size = New System.Drawing.Size(230, 24)
-        Me.pnlBmsCellBalance.TabIndex = 32
         'mscBmsModuleCellBalance
         Me.mscBmsModuleCellBalance.Location = New System.Drawing.Point(188, 20)
         Me.mscBmsModuleCellBalance.Name = "mscBmsModuleCellBalance"
         Me.mscBmsModuleCellBalance.Size = New System.Drawing.Size(230, 24)
-        Me.mscBmsModuleCellBalance.TabIndex = 33
+        Me.mscBmsModuleCellBalance.TabIndex = 32
+        'pnlBmsCellBalance
+        Me.pnlBmsCellBalance.Location = New System.Drawing.Point(188, 20)
+        Me.pnlBmsCellBalance.Name = "pnlBmsCellBalance"
+        Me.pnlBmsCellBalance.Size = New System.Drawing.Size(230, 24)
+        Me.pnlBmsCellBalance.TabIndex = 33
         Me.pnlBmsCellBalance.ResumeLayout(False)
         Me.pnlBmsCellBalance.PerformLayout()
         Me.gbBmsReadings.ResumeLayout(False)
