@@ -10,12 +10,12 @@ Module mFileAndFolderFunctions
 
         If FileOrFolderPath <> "" Then
 
-            ' The path must contain a backslash, or the index runs below zero. Everything from the
+            ' The path must contain a backslash (or the system's own separator), or the index runs below zero. Everything from the
             ' last backslash on is removed. Example: "C:\a\b.txt" gives "C:\a", and "C:\a\" gives
             ' "C:\a".
             Dim passByVal As Integer = FileOrFolderPath.Length - 1
 
-            Do Until FileOrFolderPath(passByVal) = "\"c
+            Do Until FileOrFolderPath(passByVal) = "\"c Or FileOrFolderPath(passByVal) = IO.Path.DirectorySeparatorChar
 
                 FileOrFolderPath = FileOrFolderPath.Remove(passByVal)
 
@@ -81,7 +81,7 @@ Module mFileAndFolderFunctions
 
             Dim LCtr As Integer = FileOrFolderPath.Length - 1
 
-            Do Until FileOrFolderPath(LCtr) = "\"c
+            Do Until FileOrFolderPath(LCtr) = "\"c Or FileOrFolderPath(LCtr) = IO.Path.DirectorySeparatorChar
                 'Build the the file name to return.
 
                 ReturnString = ReturnString.PadLeft(ReturnString.Length + 1, FileOrFolderPath(LCtr))
@@ -136,7 +136,7 @@ Module mFileAndFolderFunctions
             ' no extension. Example: "C:\a.b\c" gives "", and "x.tar.gz" gives "gz".
             Do Until FileNameAndPath(LCtr) = "."c
 
-                If FileNameAndPath(LCtr) = "\"c Then Return ""
+                If FileNameAndPath(LCtr) = "\"c Or FileNameAndPath(LCtr) = IO.Path.DirectorySeparatorChar Then Return ""
 
                 'Build the the file name to return.
                 FileExt = FileExt.PadLeft(FileExt.Length + 1, FileNameAndPath(LCtr))

@@ -179,7 +179,7 @@ Module mSite
         SiteSettingSilentSave = True
         ' If the template cannot be applied, the form keeps whatever fields were already set.
         If Not LoadSiteFromFileOrArray(Nothing) Then Exit Sub
-        fclsMain.picbSiteImagePreview.ImageLocation = Application.StartupPath & "\images\SiteImage.jpg"
+        SetImageLocation(fclsMain.picbSiteImagePreview, Application.StartupPath & "\images\SiteImage.jpg")
 
         fclsMain.dtpInstallationDate.Value = Now
         fclsMain.SiteTabControl.SelectTab("tabConnection")
@@ -329,7 +329,7 @@ Module mSite
             fclsMain.tbAddress.Text = SiteSettingsArray(5, 1)
             fclsMain.tbSystemIntegrator.Text = SiteSettingsArray(6, 1)
             fclsMain.tbDalsalioAcreditationNo.Text = SiteSettingsArray(7, 1)
-            fclsMain.picbSiteImagePreview.ImageLocation = SiteSettingsArray(8, 1)
+            SetImageLocation(fclsMain.picbSiteImagePreview, SiteSettingsArray(8, 1))
 
             Dim ModelNoToParse As String = SiteSettingsArray(9, 1)
             If ModelNoToParse <> "" Then
@@ -464,13 +464,13 @@ Module mSite
             subSelectCorrectCommPortSettingsForConnectionType(fclsMain.cbConnectionType.Text)
 
             fclsMain.tbBatteryInfo.Text = SiteSettingsArray(23, 1)
-            fclsMain.picbBatteryPreview.ImageLocation = SiteSettingsArray(24, 1)
+            SetImageLocation(fclsMain.picbBatteryPreview, SiteSettingsArray(24, 1))
             fclsMain.tbShunt1Info.Text = SiteSettingsArray(25, 1)
-            fclsMain.picbShunt1Preview.ImageLocation = SiteSettingsArray(26, 1)
+            SetImageLocation(fclsMain.picbShunt1Preview, SiteSettingsArray(26, 1))
             fclsMain.tbShunt2Info.Text = SiteSettingsArray(27, 1)
-            fclsMain.picbShunt2Preview.ImageLocation = SiteSettingsArray(28, 1)
+            SetImageLocation(fclsMain.picbShunt2Preview, SiteSettingsArray(28, 1))
             fclsMain.tbACInputInfo.Text = SiteSettingsArray(29, 1)
-            fclsMain.picbACInputPreview.ImageLocation = SiteSettingsArray(30, 1)
+            SetImageLocation(fclsMain.picbACInputPreview, SiteSettingsArray(30, 1))
 
             fclsMain.tbUserAccessPassword.Text = SiteSettingsArray(31, 1)
             fclsMain.cbExpansionCardType.Text = SiteSettingsArray(32, 1)
@@ -567,35 +567,35 @@ Module mSite
         If fclsMain.picbBatteryPreview.ImageLocation <> "" Then
             FileNameAndExtension = fnLastNameOfPath(fclsMain.picbBatteryPreview.ImageLocation)
             StoredFileAddress = fclsMain.picbBatteryPreview.ImageLocation
-            fclsMain.picbBatteryPreview.ImageLocation = SiteRoot & "\images\" & FileNameAndExtension
+            SetImageLocation(fclsMain.picbBatteryPreview, SiteRoot & "\images\" & FileNameAndExtension)
             If StoredFileAddress <> fclsMain.picbBatteryPreview.ImageLocation Then CheckFileAddresses = True
         End If
 
         If fclsMain.picbShunt1Preview.ImageLocation <> "" Then
             FileNameAndExtension = fnLastNameOfPath(fclsMain.picbShunt1Preview.ImageLocation)
             StoredFileAddress = fclsMain.picbShunt1Preview.ImageLocation
-            fclsMain.picbShunt1Preview.ImageLocation = SiteRoot & "\images\" & FileNameAndExtension
+            SetImageLocation(fclsMain.picbShunt1Preview, SiteRoot & "\images\" & FileNameAndExtension)
             If StoredFileAddress <> fclsMain.picbShunt1Preview.ImageLocation Then CheckFileAddresses = True
         End If
 
         If fclsMain.picbShunt2Preview.ImageLocation <> "" Then
             FileNameAndExtension = fnLastNameOfPath(fclsMain.picbShunt2Preview.ImageLocation)
             StoredFileAddress = fclsMain.picbShunt2Preview.ImageLocation
-            fclsMain.picbShunt2Preview.ImageLocation = SiteRoot & "\images\" & FileNameAndExtension
+            SetImageLocation(fclsMain.picbShunt2Preview, SiteRoot & "\images\" & FileNameAndExtension)
             If StoredFileAddress <> fclsMain.picbShunt2Preview.ImageLocation Then CheckFileAddresses = True
         End If
 
         If fclsMain.picbACInputPreview.ImageLocation <> "" Then
             FileNameAndExtension = fnLastNameOfPath(fclsMain.picbACInputPreview.ImageLocation)
             StoredFileAddress = fclsMain.picbACInputPreview.ImageLocation
-            fclsMain.picbACInputPreview.ImageLocation = SiteRoot & "\images\" & FileNameAndExtension
+            SetImageLocation(fclsMain.picbACInputPreview, SiteRoot & "\images\" & FileNameAndExtension)
             If StoredFileAddress <> fclsMain.picbACInputPreview.ImageLocation Then CheckFileAddresses = True
         End If
 
         If fclsMain.picbSiteImagePreview.ImageLocation <> "" Then
             FileNameAndExtension = fnLastNameOfPath(fclsMain.picbSiteImagePreview.ImageLocation)
             StoredFileAddress = fclsMain.picbSiteImagePreview.ImageLocation
-            fclsMain.picbSiteImagePreview.ImageLocation = SiteRoot & "\images\" & FileNameAndExtension
+            SetImageLocation(fclsMain.picbSiteImagePreview, SiteRoot & "\images\" & FileNameAndExtension)
             If StoredFileAddress <> fclsMain.picbSiteImagePreview.ImageLocation Then CheckFileAddresses = True
         End If
 
@@ -1220,7 +1220,7 @@ Module mSite
                             'file location is not correct, but will need to copy the image from somewhere else
                             File.Copy(Image.ImageLocation, NewFileIfRequired, True)
                         End If
-                        Image.ImageLocation = NewFileIfRequired
+                        SetImageLocation(Image, NewFileIfRequired)
                     End If
                     Exit Sub
 
@@ -1239,7 +1239,7 @@ Module mSite
                     Directory.CreateDirectory(SiteImageFolder)
                     If fnLastNameOfPath(Image.ImageLocation) <> DefaultImageName Then
                         File.Copy(Image.ImageLocation, NewFileIfRequired, True)
-                        Image.ImageLocation = NewFileIfRequired
+                        SetImageLocation(Image, NewFileIfRequired)
                     End If
                     CreateShortCut(SiteImageFolder, Application.StartupPath & "\images\" & DefaultImageName)
                 End If
@@ -1277,7 +1277,7 @@ Module mSite
         If NewOpenFileDialog.ShowDialog() = DialogResult.Cancel Then
             Exit Sub
         Else
-            Image.ImageLocation = NewOpenFileDialog.FileName
+            SetImageLocation(Image, NewOpenFileDialog.FileName)
             ' The picture is only linked here; it is copied into the site folder when the site is
             ' saved.
             SiteSettingHasChanged = True
@@ -1286,5 +1286,17 @@ Module mSite
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' Shows the image at Location in the picture box. Mono's picture box refuses to start a load
+    ''' while its previous one is still under way (NotSupportedException); the location is kept
+    ''' all the same, so only that preview stays as it was.
+    ''' </summary>
+    Friend Sub SetImageLocation(ByVal Image As PictureBox, ByVal Location As String)
+        Try
+            Image.ImageLocation = Location
+        Catch ex As NotSupportedException
+        End Try
+    End Sub
 
 End Module

@@ -21,14 +21,12 @@ Public NotInheritable Class TheProgram
     Private MainFailure As String
 
     ''' <summary>
-    ''' Where SPLINK.exe was built with what it brings beside it (the stand-ins, Resources): the
-    ''' program's own output folder, for the configuration these tests were built in.
+    ''' Where SPLINK.exe was built with what it brings beside it (the stand-ins, Resources), which
+    ''' is where these tests are built too.
     ''' </summary>
     Public Shared ReadOnly Property ProgramFolder As String
         Get
-            Dim TestFolder As New DirectoryInfo(Path.GetDirectoryName(New Uri(GetType(TheProgram).Assembly.CodeBase).LocalPath))
-            Dim Configuration As String = TestFolder.Parent.Name
-            Return Path.Combine(TestFolder.Parent.Parent.Parent.Parent.FullName, "src", "bin", Configuration, TestFolder.Name)
+            Return Path.GetDirectoryName(New Uri(GetType(TheProgram).Assembly.CodeBase).LocalPath)
         End Get
     End Property
 
@@ -74,7 +72,15 @@ Public NotInheritable Class TheProgram
     ''' Runs a step on the program's window thread; a failure in it fails the test with its text.
     ''' </summary>
     Public Sub Run(ByVal [Step] As Action, Optional ByVal TimeoutSeconds As Integer = 120)
-        Dim Failure As String = Driver.Run([Step], TimeoutSeconds * 1000)
+        Dim Failure As String = Driver.Run([Step], Nothing, TimeoutSeconds * 1000)
+        If Failure IsNot Nothing Then Throw New Xunit.Sdk.XunitException(Failure)
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step that takes one value from the test (a port, a path: anything serializable).
+    ''' </summary>
+    Public Sub Run(Of T)(ByVal [Step] As Action(Of T), ByVal Value As T, Optional ByVal TimeoutSeconds As Integer = 120)
+        Dim Failure As String = Driver.Run([Step], Value, TimeoutSeconds * 1000)
         If Failure IsNot Nothing Then Throw New Xunit.Sdk.XunitException(Failure)
     End Sub
 
@@ -83,14 +89,14 @@ Public NotInheritable Class TheProgram
         Return MainThread.Join(TimeoutSeconds * 1000)
     End Function
 
+    ''' <summary>
+    ''' Ends the program. Its domain stays loaded: unloading it runs Mono's Windows Forms
+    ''' finalizers against a display connection already gone, which ends the whole process.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Driver.Quit()
             MainThread.Join(10000)
-        Catch ex As Exception
-        End Try
-        Try
-            AppDomain.Unload(Domain)
         Catch ex As Exception
         End Try
     End Sub
@@ -131,12 +137,14 @@ Public NotInheritable Class ProgramDriver
         Return False
     End Function
 
-    Public Function Run(ByVal [Step] As Action, ByVal TimeoutMs As Integer) As String
+    Public Function Run(ByVal [Step] As [Delegate], ByVal Value As Object, ByVal TimeoutMs As Integer) As String
         Dim Failure As String = Nothing
         Dim Done As New ManualResetEvent(False)
         MainWindow.BeginInvoke(New MethodInvoker(Sub()
                                                           Try
-                                                              [Step]()
+                                                              If Value Is Nothing Then [Step].DynamicInvoke() Else [Step].DynamicInvoke(Value)
+                                                          Catch ex As TargetInvocationException
+                                                              Failure = ex.InnerException.ToString
                                                           Catch ex As Exception
                                                               Failure = ex.ToString
                                                           Finally
@@ -185,6 +193,45 @@ Friend Module TestSteps
         Loop Until Now > Until
         Return Condition()
     End Function
+
+    ''' <summary>
+    ''' Starts the device stand-in on a free port of 127.0.0.1 with the data file text given
+    ''' (its format: the top of stubs/DeviceStandIn/mDeviceStandIn.vb) and returns it.
+    ''' </summary>
+    Public Function StartDevice(ByVal DataFileText As String, ByRef Port As Integer) As DeviceStandIn.DeviceStandIn
+        Dim DataFile As String = Path.Combine(NewFolder(), "device.txt")
+        File.WriteAllText(DataFile, DataFileText)
+        Port = FreePort()
+        Return DeviceStandIn.DeviceStandIn.Start(Port, DataFile)
+    End Function
+
+    ''' <summary>The sample data file of the device stand-in, without its other servers.</summary>
+    Public Function SampleDevice() As String
+        Dim Sample As String = Path.Combine(TheProgram.ProgramFolder, "..", "..", "..", "..", "stubs", "DeviceStandIn", "sample-device.txt")
+        Return String.Join(vbLf, File.ReadAllLines(Sample).Where(Function(L) Not L.StartsWith("selectlive") And Not L.StartsWith("http") And Not L.StartsWith("version-file")))
+    End Function
+
+    ''' <summary>
+    ''' A site saved in a new folder that reaches 127.0.0.1:Port over the Network connection, made
+    ''' and loaded as the program makes and loads sites; returns the site file.
+    ''' </summary>
+    Public Function OpenNetworkSite(ByVal Port As Integer) As String
+        MainWindow.tbSiteName.Text = "Test"
+        MainWindow.cbConnectionType.Text = "Network"
+        MainWindow.tbIPAddress.Text = "127.0.0.1"
+        MainWindow.tbIPPort.Text = Port.ToString
+        Dim SiteFile As String = Path.Combine(NewFolder(), "Test", "Test.SPLS")
+        Directory.CreateDirectory(Path.GetDirectoryName(SiteFile))
+        SP_LINK.mSite.SaveSiteToFile(SiteFile)
+        Assert.True(SP_LINK.mSite.LoadUserDefinedSite(SiteFile))
+        Return SiteFile
+    End Function
+
+    ''' <summary>Connects as File › Connect does and waits until the link is up.</summary>
+    Public Sub Connect()
+        MainWindow.subConnectToInverterFromFileMenu()
+        Assert.True(WaitFor(Function() SP_LINK.mGLOBALS.ConnectionStatus = SP_LINK.mGLOBALS.enConnectionStatus.Connected, 60), "not connected: " & SP_LINK.mGLOBALS.ConnectionStatus.ToString)
+    End Sub
 
     ''' <summary>A free TCP port of 127.0.0.1.</summary>
     Public Function FreePort() As Integer
