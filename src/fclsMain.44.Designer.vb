@@ -4107,7 +4107,7 @@ Partial Friend Class fclsMain
         Me.lblServiceRequiredStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
         Me.lblServiceRequiredStatusBar.Location = New System.Drawing.Point(844, 683)
         Me.lblServiceRequiredStatusBar.Name = "lblServiceRequiredStatusBar"
-        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(180, 13)
+        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(150, 13)
         'PictureBox8
         Me.PictureBox8.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox8.Name = "PictureBox8"
@@ -4908,31 +4908,37 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseFollowers.Location = New System.Drawing.Point(170, 88)
         Me.lblMultiPhaseFollowers.Name = "lblMultiPhaseFollowers"
         Me.lblMultiPhaseFollowers.Text = "Followers"
+        Me.lblMultiPhaseFollowers.Visible = False
         'lblMultiPhaseControllers
         Me.lblMultiPhaseControllers.AutoSize = True
         Me.lblMultiPhaseControllers.Location = New System.Drawing.Point(170, 30)
         Me.lblMultiPhaseControllers.Name = "lblMultiPhaseControllers"
         Me.lblMultiPhaseControllers.Text = "Controllers"
+        Me.lblMultiPhaseControllers.Visible = False
         'ListBoxSlaveL2
         Me.ListBoxSlaveL2.Location = New System.Drawing.Point(435, 84)
         Me.ListBoxSlaveL2.Name = "ListBoxSlaveL2"
         Me.ListBoxSlaveL2.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL2.TabIndex = 11
+        Me.ListBoxSlaveL2.Visible = False
         'ListBoxSlaveL4
         Me.ListBoxSlaveL4.Location = New System.Drawing.Point(705, 84)
         Me.ListBoxSlaveL4.Name = "ListBoxSlaveL4"
         Me.ListBoxSlaveL4.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL4.TabIndex = 12
+        Me.ListBoxSlaveL4.Visible = False
         'ListBoxSlaveL3
         Me.ListBoxSlaveL3.Location = New System.Drawing.Point(570, 84)
         Me.ListBoxSlaveL3.Name = "ListBoxSlaveL3"
         Me.ListBoxSlaveL3.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL3.TabIndex = 13
+        Me.ListBoxSlaveL3.Visible = False
         'ListBoxSlaveL1
         Me.ListBoxSlaveL1.Location = New System.Drawing.Point(300, 84)
         Me.ListBoxSlaveL1.Name = "ListBoxSlaveL1"
         Me.ListBoxSlaveL1.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL1.TabIndex = 14
+        Me.ListBoxSlaveL1.Visible = False
         'btnMultiPhaseScan
         Me.btnMultiPhaseScan.Location = New System.Drawing.Point(8, 244)
         Me.btnMultiPhaseScan.Name = "btnMultiPhaseScan"
@@ -5166,16 +5172,16 @@ Partial Friend Class fclsMain
         Me.tabcontSettings.Controls.Add(Me.tabIO)
         Me.tabcontSettings.Controls.Add(Me.tabConfigExpansionCard)
         Me.tabcontSettings.Controls.Add(Me.tabUnExposedSettings)
-        Me.tabcontSettings.Location = New System.Drawing.Point(3, 157)
+        Me.tabcontSettings.Location = New System.Drawing.Point(3, 160)
         Me.tabcontSettings.Name = "tabcontSettings"
-        Me.tabcontSettings.Size = New System.Drawing.Size(986, 468)
+        Me.tabcontSettings.Size = New System.Drawing.Size(986, 465)
         Me.tabcontSettings.TabIndex = 0
         'tabConfigExpansionCard
         Me.tabConfigExpansionCard.AutoScroll = True
-        Me.tabConfigExpansionCard.Controls.Add(Me.Panel22)
-        Me.tabConfigExpansionCard.Controls.Add(Me.pnlWiringDiagramConfig)
         Me.tabConfigExpansionCard.Controls.Add(Me.lblExpansionCardType)
         Me.tabConfigExpansionCard.Controls.Add(Me.cbExpansionCardType)
+        Me.tabConfigExpansionCard.Controls.Add(Me.Panel22)
+        Me.tabConfigExpansionCard.Controls.Add(Me.pnlWiringDiagramConfig)
         Me.tabConfigExpansionCard.Location = New System.Drawing.Point(4, 22)
         Me.tabConfigExpansionCard.Name = "tabConfigExpansionCard"
         Me.tabConfigExpansionCard.Size = New System.Drawing.Size(978, 442)
@@ -5515,7 +5521,7 @@ Partial Friend Class fclsMain
         'gbInverterConfig
         Me.gbInverterConfig.Controls.Add(Me.btnConfigureInverter)
         Me.gbInverterConfig.Controls.Add(Me.btnGetInvertersConfig)
-        Me.gbInverterConfig.Location = New System.Drawing.Point(689, 3)
+        Me.gbInverterConfig.Location = New System.Drawing.Point(383, 78)
         Me.gbInverterConfig.Name = "gbInverterConfig"
         Me.gbInverterConfig.Size = New System.Drawing.Size(300, 79)
         Me.gbInverterConfig.TabIndex = 1
@@ -5536,9 +5542,9 @@ Partial Friend Class fclsMain
         Me.gbConfigFile.Controls.Add(Me.lblConfigFileInConfig)
         Me.gbConfigFile.Controls.Add(Me.tbConfigFilePathInConfig)
         Me.gbConfigFile.Controls.Add(Me.btnReloadConfig)
-        Me.gbConfigFile.Location = New System.Drawing.Point(689, 85)
+        Me.gbConfigFile.Location = New System.Drawing.Point(689, 78)
         Me.gbConfigFile.Name = "gbConfigFile"
-        Me.gbConfigFile.Size = New System.Drawing.Size(300, 69)
+        Me.gbConfigFile.Size = New System.Drawing.Size(300, 79)
         Me.gbConfigFile.TabIndex = 2
         Me.gbConfigFile.Text = "Config File"
         'lblConfigFileInConfig
@@ -5578,108 +5584,108 @@ Partial Friend Class fclsMain
         Me.gbQuickStart.Controls.Add(Me.lblAdvancedMultiPhaseStructure)
         Me.gbQuickStart.Location = New System.Drawing.Point(3, 3)
         Me.gbQuickStart.Name = "gbQuickStart"
-        Me.gbQuickStart.Size = New System.Drawing.Size(680, 72)
+        Me.gbQuickStart.Size = New System.Drawing.Size(986, 72)
         Me.gbQuickStart.TabIndex = 3
         Me.gbQuickStart.Text = "Quick Start"
         'lblSoCMonitor
         Me.lblSoCMonitor.AutoSize = True
-        Me.lblSoCMonitor.Location = New System.Drawing.Point(462, 14)
+        Me.lblSoCMonitor.Location = New System.Drawing.Point(669, 16)
         Me.lblSoCMonitor.Name = "lblSoCMonitor"
         Me.lblSoCMonitor.Text = "SoC Monitor"
         'cbApplicationType
         Me.cbApplicationType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbApplicationType.Items.AddRange(New Object() {"Off Grid", "Mobile", "Solar Hybrid (On Grid)"})
-        Me.cbApplicationType.Location = New System.Drawing.Point(10, 45)
+        Me.cbApplicationType.Location = New System.Drawing.Point(15, 45)
         Me.cbApplicationType.Name = "cbApplicationType"
-        Me.cbApplicationType.Size = New System.Drawing.Size(99, 21)
+        Me.cbApplicationType.Size = New System.Drawing.Size(143, 21)
         Me.cbApplicationType.TabIndex = 1
         'cbBatteryType
         Me.cbBatteryType.Items.AddRange(New Object() {"Lead Acid Sealed", "Lead Acid Flooded"})
-        Me.cbBatteryType.Location = New System.Drawing.Point(218, 45)
+        Me.cbBatteryType.Location = New System.Drawing.Point(316, 45)
         Me.cbBatteryType.Name = "cbBatteryType"
-        Me.cbBatteryType.Size = New System.Drawing.Size(97, 21)
+        Me.cbBatteryType.Size = New System.Drawing.Size(140, 21)
         Me.cbBatteryType.TabIndex = 2
         'cbPrimaryMaxPowerUnits
         Me.cbPrimaryMaxPowerUnits.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbPrimaryMaxPowerUnits.Items.AddRange(New Object() {"kW", "A", "kVA"})
-        Me.cbPrimaryMaxPowerUnits.Location = New System.Drawing.Point(411, 45)
+        Me.cbPrimaryMaxPowerUnits.Location = New System.Drawing.Point(597, 45)
         Me.cbPrimaryMaxPowerUnits.Name = "cbPrimaryMaxPowerUnits"
-        Me.cbPrimaryMaxPowerUnits.Size = New System.Drawing.Size(41, 21)
+        Me.cbPrimaryMaxPowerUnits.Size = New System.Drawing.Size(59, 21)
         Me.cbPrimaryMaxPowerUnits.TabIndex = 3
         'cbSoCMonitor
         Me.cbSoCMonitor.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbSoCMonitor.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbSoCMonitor.Location = New System.Drawing.Point(462, 45)
+        Me.cbSoCMonitor.Location = New System.Drawing.Point(669, 45)
         Me.cbSoCMonitor.Name = "cbSoCMonitor"
-        Me.cbSoCMonitor.Size = New System.Drawing.Size(90, 21)
+        Me.cbSoCMonitor.Size = New System.Drawing.Size(130, 21)
         Me.cbSoCMonitor.TabIndex = 4
         'lblBatterySize
         Me.lblBatterySize.AutoSize = True
-        Me.lblBatterySize.Location = New System.Drawing.Point(561, 14)
+        Me.lblBatterySize.Location = New System.Drawing.Point(813, 16)
         Me.lblBatterySize.Name = "lblBatterySize"
         Me.lblBatterySize.Text = "Battery Size"
         'lblBatteryType
         Me.lblBatteryType.AutoSize = True
-        Me.lblBatteryType.Location = New System.Drawing.Point(218, 14)
+        Me.lblBatteryType.Location = New System.Drawing.Point(316, 16)
         Me.lblBatteryType.Name = "lblBatteryType"
         Me.lblBatteryType.Text = "Battery Type"
         'lblApplicationType
         Me.lblApplicationType.AutoSize = True
-        Me.lblApplicationType.Location = New System.Drawing.Point(10, 14)
+        Me.lblApplicationType.Location = New System.Drawing.Point(15, 16)
         Me.lblApplicationType.Name = "lblApplicationType"
         Me.lblApplicationType.Text = "Application Type"
         'nudBatterySize
-        Me.nudBatterySize.Location = New System.Drawing.Point(561, 45)
+        Me.nudBatterySize.Location = New System.Drawing.Point(813, 45)
         Me.nudBatterySize.Maximum = 10000D
         Me.nudBatterySize.Minimum = 20D
         Me.nudBatterySize.Name = "nudBatterySize"
-        Me.nudBatterySize.Size = New System.Drawing.Size(48, 21)
+        Me.nudBatterySize.Size = New System.Drawing.Size(69, 21)
         Me.nudBatterySize.TabIndex = 8
         'lblBatterySizeRange
         Me.lblBatterySizeRange.AutoSize = True
-        Me.lblBatterySizeRange.Location = New System.Drawing.Point(561, 30)
+        Me.lblBatterySizeRange.Location = New System.Drawing.Point(813, 30)
         Me.lblBatterySizeRange.Name = "lblBatterySizeRange"
         Me.lblBatterySizeRange.Text = "[20 - 10000 Ah]"
         'lblBatteryCellCount
         Me.lblBatteryCellCount.AutoSize = True
-        Me.lblBatteryCellCount.Location = New System.Drawing.Point(316, 49)
+        Me.lblBatteryCellCount.Location = New System.Drawing.Point(458, 49)
         Me.lblBatteryCellCount.Name = "lblBatteryCellCount"
         Me.lblBatteryCellCount.Text = "Battery Cell Count"
         'cbAdvancedMultiPhaseStructure
         Me.cbAdvancedMultiPhaseStructure.Items.AddRange(New Object() {"Disabled", "Two Phase (120°)", "Three Phase", "Split Phase (180°)"})
-        Me.cbAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(116, 45)
+        Me.cbAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(169, 45)
         Me.cbAdvancedMultiPhaseStructure.Name = "cbAdvancedMultiPhaseStructure"
-        Me.cbAdvancedMultiPhaseStructure.Size = New System.Drawing.Size(93, 21)
+        Me.cbAdvancedMultiPhaseStructure.Size = New System.Drawing.Size(135, 21)
         Me.cbAdvancedMultiPhaseStructure.TabIndex = 11
         'nudPrimaryMaxPower
         Me.nudPrimaryMaxPower.DecimalPlaces = 1
         Me.nudPrimaryMaxPower.Increment = 0.1D
-        Me.nudPrimaryMaxPower.Location = New System.Drawing.Point(360, 45)
+        Me.nudPrimaryMaxPower.Location = New System.Drawing.Point(523, 45)
         Me.nudPrimaryMaxPower.Maximum = 50D
         Me.nudPrimaryMaxPower.Minimum = 0.1D
         Me.nudPrimaryMaxPower.Name = "nudPrimaryMaxPower"
-        Me.nudPrimaryMaxPower.Size = New System.Drawing.Size(47, 21)
+        Me.nudPrimaryMaxPower.Size = New System.Drawing.Size(68, 21)
         Me.nudPrimaryMaxPower.TabIndex = 12
         'lblPrimaryMaxPowerRange
         Me.lblPrimaryMaxPowerRange.AutoSize = True
-        Me.lblPrimaryMaxPowerRange.Location = New System.Drawing.Point(360, 30)
+        Me.lblPrimaryMaxPowerRange.Location = New System.Drawing.Point(523, 30)
         Me.lblPrimaryMaxPowerRange.Name = "lblPrimaryMaxPowerRange"
         Me.lblPrimaryMaxPowerRange.Text = "[0.1 - 50.0 kW]"
         'lblPrimaryMaxPower
         Me.lblPrimaryMaxPower.AutoSize = True
-        Me.lblPrimaryMaxPower.Location = New System.Drawing.Point(360, 14)
+        Me.lblPrimaryMaxPower.Location = New System.Drawing.Point(523, 16)
         Me.lblPrimaryMaxPower.Name = "lblPrimaryMaxPower"
         Me.lblPrimaryMaxPower.Text = "Primary Max Power"
         'tbBatterySize
-        Me.tbBatterySize.Location = New System.Drawing.Point(613, 45)
+        Me.tbBatterySize.Location = New System.Drawing.Point(889, 45)
         Me.tbBatterySize.Name = "tbBatterySize"
-        Me.tbBatterySize.Size = New System.Drawing.Size(58, 21)
+        Me.tbBatterySize.Size = New System.Drawing.Size(84, 21)
         Me.tbBatterySize.TabIndex = 15
         'lblAdvancedMultiPhaseStructure
         Me.lblAdvancedMultiPhaseStructure.AutoSize = True
-        Me.lblAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(116, 14)
+        Me.lblAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(169, 16)
         Me.lblAdvancedMultiPhaseStructure.Name = "lblAdvancedMultiPhaseStructure"
-        Me.lblAdvancedMultiPhaseStructure.Text = "Advanced Multi Phase Structure"
+        Me.lblAdvancedMultiPhaseStructure.Text = "Phase Structure"
         'cbShowLegacySettings
         Me.cbShowLegacySettings.AutoSize = True
         Me.cbShowLegacySettings.Location = New System.Drawing.Point(232, 83)
@@ -8156,7 +8162,7 @@ Partial Friend Class fclsMain
         Me.lblMaxPeakACVoltage.Text = "Max Peak AC Voltage"
         'nudMaxPeakACVoltage
         Me.nudMaxPeakACVoltage.Location = New System.Drawing.Point(144, 20)
-        Me.nudMaxPeakACVoltage.Maximum = 200D
+        Me.nudMaxPeakACVoltage.Maximum = 400D
         Me.nudMaxPeakACVoltage.Minimum = 100D
         Me.nudMaxPeakACVoltage.Name = "nudMaxPeakACVoltage"
         Me.nudMaxPeakACVoltage.Size = New System.Drawing.Size(75, 20)
@@ -10560,7 +10566,7 @@ Partial Friend Class fclsMain
         Me.lblAcCoupledFrequencyRampLimitRange.AutoSize = True
         Me.lblAcCoupledFrequencyRampLimitRange.Location = New System.Drawing.Point(304, 126)
         Me.lblAcCoupledFrequencyRampLimitRange.Name = "lblAcCoupledFrequencyRampLimitRange"
-        Me.lblAcCoupledFrequencyRampLimitRange.Text = "[0.0 - 20.0 Hz]"
+        Me.lblAcCoupledFrequencyRampLimitRange.Text = "[40.0 - 70.0 Hz]"
         'lblAcCoupledFrequencyRampRate
         Me.lblAcCoupledFrequencyRampRate.AutoSize = True
         Me.lblAcCoupledFrequencyRampRate.Location = New System.Drawing.Point(8, 151)
@@ -10585,7 +10591,8 @@ Partial Friend Class fclsMain
         Me.nudAcCoupledFrequencyRampLimit.DecimalPlaces = 1
         Me.nudAcCoupledFrequencyRampLimit.Increment = 0.1D
         Me.nudAcCoupledFrequencyRampLimit.Location = New System.Drawing.Point(223, 123)
-        Me.nudAcCoupledFrequencyRampLimit.Maximum = 20D
+        Me.nudAcCoupledFrequencyRampLimit.Maximum = 70D
+        Me.nudAcCoupledFrequencyRampLimit.Minimum = 40D
         Me.nudAcCoupledFrequencyRampLimit.Name = "nudAcCoupledFrequencyRampLimit"
         Me.nudAcCoupledFrequencyRampLimit.Size = New System.Drawing.Size(75, 20)
         Me.nudAcCoupledFrequencyRampLimit.TabIndex = 15

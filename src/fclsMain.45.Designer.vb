@@ -77,7 +77,7 @@ Partial Friend Class fclsMain
         Me.gbKacoMode.Controls.Add(Me.nudIslandingPowerLimit)
         Me.gbKacoMode.Controls.Add(Me.gbKacoExportPreTrip)
         Me.gbKacoMode.Controls.Add(Me.lblIslandingPowerLimit)
-        Me.gbKacoMode.Location = New System.Drawing.Point(205, 3)
+        Me.gbKacoMode.Location = New System.Drawing.Point(205, 80)
         Me.gbKacoMode.Name = "gbKacoMode"
         Me.gbKacoMode.Size = New System.Drawing.Size(580, 155)
         Me.gbKacoMode.TabIndex = 1
@@ -172,7 +172,7 @@ Partial Friend Class fclsMain
         'gbMultipleChargers
         Me.gbMultipleChargers.Controls.Add(Me.lblMultipleChargers)
         Me.gbMultipleChargers.Controls.Add(Me.cbMultipleChargers)
-        Me.gbMultipleChargers.Location = New System.Drawing.Point(3, 164)
+        Me.gbMultipleChargers.Location = New System.Drawing.Point(3, 241)
         Me.gbMultipleChargers.Name = "gbMultipleChargers"
         Me.gbMultipleChargers.Size = New System.Drawing.Size(229, 49)
         Me.gbMultipleChargers.TabIndex = 2
@@ -193,7 +193,7 @@ Partial Friend Class fclsMain
         Me.gbMultiplePhase.Controls.Add(Me.lblMultiplePhase)
         Me.gbMultiplePhase.Controls.Add(Me.lblPhaseLabel)
         Me.gbMultiplePhase.Controls.Add(Me.cbMultiplePhase)
-        Me.gbMultiplePhase.Location = New System.Drawing.Point(232, 164)
+        Me.gbMultiplePhase.Location = New System.Drawing.Point(232, 241)
         Me.gbMultiplePhase.Name = "gbMultiplePhase"
         Me.gbMultiplePhase.Size = New System.Drawing.Size(231, 67)
         Me.gbMultiplePhase.TabIndex = 3
@@ -217,7 +217,7 @@ Partial Friend Class fclsMain
         'gbParallelConnectMode
         Me.gbParallelConnectMode.Controls.Add(Me.cbParallelConnectMode)
         Me.gbParallelConnectMode.Controls.Add(Me.lblParallelConnectMode)
-        Me.gbParallelConnectMode.Location = New System.Drawing.Point(463, 164)
+        Me.gbParallelConnectMode.Location = New System.Drawing.Point(463, 241)
         Me.gbParallelConnectMode.Name = "gbParallelConnectMode"
         Me.gbParallelConnectMode.Size = New System.Drawing.Size(310, 49)
         Me.gbParallelConnectMode.TabIndex = 4
@@ -242,7 +242,7 @@ Partial Friend Class fclsMain
         Me.gbStringInverterL1.Controls.Add(Me.lblNumberOfKacocsConnectedRange)
         Me.gbStringInverterL1.Controls.Add(Me.lblNumberOfKacosConnected)
         Me.gbStringInverterL1.Controls.Add(Me.nudNumberOfKacosConnected)
-        Me.gbStringInverterL1.Location = New System.Drawing.Point(463, 219)
+        Me.gbStringInverterL1.Location = New System.Drawing.Point(463, 296)
         Me.gbStringInverterL1.Name = "gbStringInverterL1"
         Me.gbStringInverterL1.Size = New System.Drawing.Size(422, 100)
         Me.gbStringInverterL1.TabIndex = 5
@@ -294,7 +294,7 @@ Partial Friend Class fclsMain
         Me.gbStringInverter_L4.Controls.Add(Me.lblNumberOfKacosConnected_L4)
         Me.gbStringInverter_L4.Controls.Add(Me.lblKacoFallback_L4)
         Me.gbStringInverter_L4.Controls.Add(Me.lblNumberOfKacocsConnectedRange_L4)
-        Me.gbStringInverter_L4.Location = New System.Drawing.Point(3, 237)
+        Me.gbStringInverter_L4.Location = New System.Drawing.Point(3, 314)
         Me.gbStringInverter_L4.Name = "gbStringInverter_L4"
         Me.gbStringInverter_L4.Size = New System.Drawing.Size(442, 100)
         Me.gbStringInverter_L4.TabIndex = 6
@@ -346,7 +346,7 @@ Partial Friend Class fclsMain
         Me.gbStringInverter_L3.Controls.Add(Me.lblNumberOfKacocsConnectedRange_L3)
         Me.gbStringInverter_L3.Controls.Add(Me.lblNumberOfKacosConnected_L3)
         Me.gbStringInverter_L3.Controls.Add(Me.cbKacoFallback_L3)
-        Me.gbStringInverter_L3.Location = New System.Drawing.Point(445, 325)
+        Me.gbStringInverter_L3.Location = New System.Drawing.Point(445, 402)
         Me.gbStringInverter_L3.Name = "gbStringInverter_L3"
         Me.gbStringInverter_L3.Size = New System.Drawing.Size(442, 100)
         Me.gbStringInverter_L3.TabIndex = 7
@@ -398,7 +398,7 @@ Partial Friend Class fclsMain
         Me.gbStringInverter_L2.Controls.Add(Me.cbKacoFallback_L2)
         Me.gbStringInverter_L2.Controls.Add(Me.lblNumberOfKacocsConnectedRange_L2)
         Me.gbStringInverter_L2.Controls.Add(Me.nudNumberOfKacosConnected_L2)
-        Me.gbStringInverter_L2.Location = New System.Drawing.Point(3, 343)
+        Me.gbStringInverter_L2.Location = New System.Drawing.Point(3, 420)
         Me.gbStringInverter_L2.Name = "gbStringInverter_L2"
         Me.gbStringInverter_L2.Size = New System.Drawing.Size(442, 100)
         Me.gbStringInverter_L2.TabIndex = 8
@@ -448,7 +448,7 @@ Partial Friend Class fclsMain
         Me.gbDcCoupling.Controls.Add(Me.lblMpptNumber)
         Me.gbDcCoupling.Controls.Add(Me.nudMpptNumber)
         Me.gbDcCoupling.Controls.Add(Me.cbMpptModel)
-        Me.gbDcCoupling.Location = New System.Drawing.Point(445, 431)
+        Me.gbDcCoupling.Location = New System.Drawing.Point(205, 3)
         Me.gbDcCoupling.Name = "gbDcCoupling"
         Me.gbDcCoupling.Size = New System.Drawing.Size(237, 74)
         Me.gbDcCoupling.TabIndex = 9
@@ -484,7 +484,7 @@ Partial Friend Class fclsMain
         'gbGenericAcCoupling
         Me.gbGenericAcCoupling.Controls.Add(Me.cbGenericAcCoupling)
         Me.gbGenericAcCoupling.Controls.Add(Me.lblGenericAcCoupling)
-        Me.gbGenericAcCoupling.Location = New System.Drawing.Point(682, 431)
+        Me.gbGenericAcCoupling.Location = New System.Drawing.Point(682, 508)
         Me.gbGenericAcCoupling.Name = "gbGenericAcCoupling"
         Me.gbGenericAcCoupling.Size = New System.Drawing.Size(242, 49)
         Me.gbGenericAcCoupling.TabIndex = 10
@@ -506,7 +506,7 @@ Partial Friend Class fclsMain
         Me.gbTime.Controls.Add(Me.lblYearToDateRollOverDate)
         Me.gbTime.Controls.Add(Me.lblDetailedDataLogInterval)
         Me.gbTime.Controls.Add(Me.lblYearToDateRollOverDateRange)
-        Me.gbTime.Location = New System.Drawing.Point(3, 449)
+        Me.gbTime.Location = New System.Drawing.Point(3, 526)
         Me.gbTime.Name = "gbTime"
         Me.gbTime.Size = New System.Drawing.Size(315, 74)
         Me.gbTime.TabIndex = 11
@@ -550,7 +550,7 @@ Partial Friend Class fclsMain
         Me.gbAlarm.Controls.Add(Me.lblBeeperControl)
         Me.gbAlarm.Controls.Add(Me.Label360)
         Me.gbAlarm.Controls.Add(Me.Label363)
-        Me.gbAlarm.Location = New System.Drawing.Point(318, 511)
+        Me.gbAlarm.Location = New System.Drawing.Point(318, 588)
         Me.gbAlarm.Name = "gbAlarm"
         Me.gbAlarm.Size = New System.Drawing.Size(289, 125)
         Me.gbAlarm.TabIndex = 12
@@ -620,7 +620,7 @@ Partial Friend Class fclsMain
         Me.gbAutoFaultRecovery.Controls.Add(Me.cbSystemFaultRecovery)
         Me.gbAutoFaultRecovery.Controls.Add(Me.lblUnitFaultRecovery)
         Me.gbAutoFaultRecovery.Controls.Add(Me.lblSystemFaultRecovery)
-        Me.gbAutoFaultRecovery.Location = New System.Drawing.Point(682, 486)
+        Me.gbAutoFaultRecovery.Location = New System.Drawing.Point(682, 563)
         Me.gbAutoFaultRecovery.Name = "gbAutoFaultRecovery"
         Me.gbAutoFaultRecovery.Size = New System.Drawing.Size(255, 75)
         Me.gbAutoFaultRecovery.TabIndex = 13
@@ -672,7 +672,7 @@ Partial Friend Class fclsMain
         Me.gbCommunication.Controls.Add(Me.lblPort2Baudrate)
         Me.gbCommunication.Controls.Add(Me.lblPort1DTRDCD)
         Me.gbCommunication.Controls.Add(Me.lblPort1Baudrate)
-        Me.gbCommunication.Location = New System.Drawing.Point(3, 529)
+        Me.gbCommunication.Location = New System.Drawing.Point(3, 606)
         Me.gbCommunication.Name = "gbCommunication"
         Me.gbCommunication.Size = New System.Drawing.Size(276, 309)
         Me.gbCommunication.TabIndex = 14
@@ -1467,7 +1467,7 @@ Partial Friend Class fclsMain
         Me.lblAcLoadKwCtrlAssertThresholdLabel.AutoSize = True
         Me.lblAcLoadKwCtrlAssertThresholdLabel.Location = New System.Drawing.Point(317, 75)
         Me.lblAcLoadKwCtrlAssertThresholdLabel.Name = "lblAcLoadKwCtrlAssertThresholdLabel"
-        Me.lblAcLoadKwCtrlAssertThresholdLabel.Text = "AC Load kW Ctrl Assert Threshold Label"
+        Me.lblAcLoadKwCtrlAssertThresholdLabel.Text = "[0.1 - 15.0 kW]"
         'lblAcLoadKwCtrlAssertThreshold
         Me.lblAcLoadKwCtrlAssertThreshold.AutoSize = True
         Me.lblAcLoadKwCtrlAssertThreshold.Location = New System.Drawing.Point(8, 75)
@@ -2155,7 +2155,7 @@ Partial Friend Class fclsMain
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L4.AutoSize = True
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L4.Location = New System.Drawing.Point(337, 100)
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L4.Name = "lblAcLoadKwCtrlAssertThresholdLabel_L4"
-        Me.lblAcLoadKwCtrlAssertThresholdLabel_L4.Text = "AC Load kW Ctrl Assert Threshold Label L4"
+        Me.lblAcLoadKwCtrlAssertThresholdLabel_L4.Text = "[0.0 - 100.0 kW]"
         'gbACLoadOutputs_L3
         Me.gbACLoadOutputs_L3.Controls.Add(Me.nudAcLoadKwhCtrlAssertThreshold_L3)
         Me.gbACLoadOutputs_L3.Controls.Add(Me.lblAcLoadKwhCtrlAssertThreshold_L3)
@@ -2228,7 +2228,7 @@ Partial Friend Class fclsMain
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L3.AutoSize = True
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L3.Location = New System.Drawing.Point(337, 100)
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L3.Name = "lblAcLoadKwCtrlAssertThresholdLabel_L3"
-        Me.lblAcLoadKwCtrlAssertThresholdLabel_L3.Text = "AC Load kW Ctrl Assert Threshold Label L3"
+        Me.lblAcLoadKwCtrlAssertThresholdLabel_L3.Text = "[0.0 - 100.0 kW]"
         'gbACLoadOutputs_L2
         Me.gbACLoadOutputs_L2.Controls.Add(Me.nudAcLoadKwhCtrlAssertThreshold_L2)
         Me.gbACLoadOutputs_L2.Controls.Add(Me.lblAcLoadKwhCtrlAssertThreshold_L2)
@@ -2301,7 +2301,7 @@ Partial Friend Class fclsMain
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L2.AutoSize = True
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L2.Location = New System.Drawing.Point(337, 100)
         Me.lblAcLoadKwCtrlAssertThresholdLabel_L2.Name = "lblAcLoadKwCtrlAssertThresholdLabel_L2"
-        Me.lblAcLoadKwCtrlAssertThresholdLabel_L2.Text = "AC Load kW Ctrl Assert Threshold Label L2"
+        Me.lblAcLoadKwCtrlAssertThresholdLabel_L2.Text = "[0.0 - 100.0 kW]"
         'gbRemoteAcInputContactor
         Me.gbRemoteAcInputContactor.Controls.Add(Me.lblRemoteAcInputContactor)
         Me.gbRemoteAcInputContactor.Controls.Add(Me.cbRemoteAcInputContactor)
@@ -5167,7 +5167,7 @@ Partial Friend Class fclsMain
         Me.gbACInputSafetyMonitor.Controls.Add(Me.btnACInputSafetyMonitorGetState)
         Me.gbACInputSafetyMonitor.Location = New System.Drawing.Point(210, 3)
         Me.gbACInputSafetyMonitor.Name = "gbACInputSafetyMonitor"
-        Me.gbACInputSafetyMonitor.Size = New System.Drawing.Size(603, 191)
+        Me.gbACInputSafetyMonitor.Size = New System.Drawing.Size(724, 265)
         Me.gbACInputSafetyMonitor.TabIndex = 0
         Me.gbACInputSafetyMonitor.Text = "AC Input Safety Monitor"
         'lblACInputSafetyMonitorPresentState
@@ -5217,12 +5217,12 @@ Partial Friend Class fclsMain
         Me.cbACInputDisconnection.TabIndex = 7
         Me.ToolTip1.SetToolTip(Me.cbACInputDisconnection, "AC Input Disconnection")
         'acismMultiPhaseACISM
-        Me.acismMultiPhaseACISM.Location = New System.Drawing.Point(8, 119)
+        Me.acismMultiPhaseACISM.Location = New System.Drawing.Point(8, 190)
         Me.acismMultiPhaseACISM.Name = "acismMultiPhaseACISM"
         Me.acismMultiPhaseACISM.Size = New System.Drawing.Size(300, 64)
         Me.acismMultiPhaseACISM.TabIndex = 8
         'PanelACISM
-        Me.PanelACISM.Location = New System.Drawing.Point(8, 119)
+        Me.PanelACISM.Location = New System.Drawing.Point(8, 190)
         Me.PanelACISM.Name = "PanelACISM"
         Me.PanelACISM.Size = New System.Drawing.Size(300, 64)
         Me.PanelACISM.TabIndex = 9
@@ -5237,7 +5237,7 @@ Partial Friend Class fclsMain
         Me.gbUserPassword.Controls.Add(Me.lblNewUserPassword)
         Me.gbUserPassword.Controls.Add(Me.btnSetLoginPassword)
         Me.gbUserPassword.Controls.Add(Me.lblNewUserPasswordRange)
-        Me.gbUserPassword.Location = New System.Drawing.Point(3, 200)
+        Me.gbUserPassword.Location = New System.Drawing.Point(3, 274)
         Me.gbUserPassword.Name = "gbUserPassword"
         Me.gbUserPassword.Size = New System.Drawing.Size(239, 76)
         Me.gbUserPassword.TabIndex = 1
@@ -5270,7 +5270,7 @@ Partial Friend Class fclsMain
         Me.gbExportLimit.Controls.Add(Me.lblExportLimitNewRange)
         Me.gbExportLimit.Controls.Add(Me.lblExportLimitPresent)
         Me.gbExportLimit.Controls.Add(Me.tbExportLimit)
-        Me.gbExportLimit.Location = New System.Drawing.Point(242, 200)
+        Me.gbExportLimit.Location = New System.Drawing.Point(242, 274)
         Me.gbExportLimit.Name = "gbExportLimit"
         Me.gbExportLimit.Size = New System.Drawing.Size(460, 76)
         Me.gbExportLimit.TabIndex = 2
@@ -5318,7 +5318,7 @@ Partial Friend Class fclsMain
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.lblActiveAntiIslandingSensitivityPercentNewRange)
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.lblActiveAntiIslandingSensitivityPercentPresent)
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.tbActiveAntiIslandingSensitivityPercent)
-        Me.gbActiveAntiIslandingSensitivityPercent.Location = New System.Drawing.Point(3, 282)
+        Me.gbActiveAntiIslandingSensitivityPercent.Location = New System.Drawing.Point(3, 356)
         Me.gbActiveAntiIslandingSensitivityPercent.Name = "gbActiveAntiIslandingSensitivityPercent"
         Me.gbActiveAntiIslandingSensitivityPercent.Size = New System.Drawing.Size(723, 76)
         Me.gbActiveAntiIslandingSensitivityPercent.TabIndex = 3
@@ -5363,7 +5363,7 @@ Partial Friend Class fclsMain
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.lblBatteryPlusKacoSupportLimitNewRange)
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.lblBatteryPlusKacoSupportLimitPresent)
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.tbBatteryPlusKacoSupportLimit)
-        Me.gbBatteryPlusKacoSupportLimit.Location = New System.Drawing.Point(3, 364)
+        Me.gbBatteryPlusKacoSupportLimit.Location = New System.Drawing.Point(3, 438)
         Me.gbBatteryPlusKacoSupportLimit.Name = "gbBatteryPlusKacoSupportLimit"
         Me.gbBatteryPlusKacoSupportLimit.Size = New System.Drawing.Size(789, 76)
         Me.gbBatteryPlusKacoSupportLimit.TabIndex = 4
@@ -5428,7 +5428,7 @@ Partial Friend Class fclsMain
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.btnSynchOverloadShutdownCountTrips)
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.lblSynchOverloadShutdownCountTripNewRange)
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.cbSynchOverloadShutdownCountTrips)
-        Me.gbSynchOverloadShutdownCountTrips.Location = New System.Drawing.Point(3, 446)
+        Me.gbSynchOverloadShutdownCountTrips.Location = New System.Drawing.Point(3, 520)
         Me.gbSynchOverloadShutdownCountTrips.Name = "gbSynchOverloadShutdownCountTrips"
         Me.gbSynchOverloadShutdownCountTrips.Size = New System.Drawing.Size(752, 76)
         Me.gbSynchOverloadShutdownCountTrips.TabIndex = 8
@@ -5481,7 +5481,7 @@ Partial Friend Class fclsMain
         Me.gbKacoLinkTest.Controls.Add(Me.tbKacoLink1)
         Me.gbKacoLinkTest.Controls.Add(Me.lblKacoLinkTest)
         Me.gbKacoLinkTest.Controls.Add(Me.picServiceWarning)
-        Me.gbKacoLinkTest.Location = New System.Drawing.Point(3, 528)
+        Me.gbKacoLinkTest.Location = New System.Drawing.Point(3, 602)
         Me.gbKacoLinkTest.Name = "gbKacoLinkTest"
         Me.gbKacoLinkTest.Size = New System.Drawing.Size(229, 231)
         Me.gbKacoLinkTest.TabIndex = 9
@@ -5558,7 +5558,7 @@ Partial Friend Class fclsMain
         Me.gbResetSchedule.Controls.Add(Me.btnResetSchedule)
         Me.gbResetSchedule.Controls.Add(Me.lblResetScheduleNewRange)
         Me.gbResetSchedule.Controls.Add(Me.dtpResetSchedule)
-        Me.gbResetSchedule.Location = New System.Drawing.Point(232, 528)
+        Me.gbResetSchedule.Location = New System.Drawing.Point(232, 602)
         Me.gbResetSchedule.Name = "gbResetSchedule"
         Me.gbResetSchedule.Size = New System.Drawing.Size(468, 76)
         Me.gbResetSchedule.TabIndex = 10
@@ -5604,7 +5604,7 @@ Partial Friend Class fclsMain
         Me.gbMpptID.Controls.Add(Me.nudMpptID)
         Me.gbMpptID.Controls.Add(Me.lblMpptIDRange)
         Me.gbMpptID.Controls.Add(Me.btnMpptID)
-        Me.gbMpptID.Location = New System.Drawing.Point(232, 610)
+        Me.gbMpptID.Location = New System.Drawing.Point(232, 684)
         Me.gbMpptID.Name = "gbMpptID"
         Me.gbMpptID.Size = New System.Drawing.Size(292, 51)
         Me.gbMpptID.TabIndex = 11
@@ -5638,7 +5638,7 @@ Partial Friend Class fclsMain
         Me.gbAllowPowerOverride.Controls.Add(Me.lblAllowPowerOverrideNew)
         Me.gbAllowPowerOverride.Controls.Add(Me.btnAllowPowerOverride)
         Me.gbAllowPowerOverride.Controls.Add(Me.lblAllowPowerOverrideNewRange)
-        Me.gbAllowPowerOverride.Location = New System.Drawing.Point(232, 667)
+        Me.gbAllowPowerOverride.Location = New System.Drawing.Point(232, 741)
         Me.gbAllowPowerOverride.Name = "gbAllowPowerOverride"
         Me.gbAllowPowerOverride.Size = New System.Drawing.Size(593, 76)
         Me.gbAllowPowerOverride.TabIndex = 12
@@ -5685,7 +5685,7 @@ Partial Friend Class fclsMain
         Me.gbIndependentGridDisconnect.Controls.Add(Me.lblIndependentGridDisconnectNew)
         Me.gbIndependentGridDisconnect.Controls.Add(Me.btnIndependentGridDisconnect)
         Me.gbIndependentGridDisconnect.Controls.Add(Me.lblIndependentGridDisconnectNewRange)
-        Me.gbIndependentGridDisconnect.Location = New System.Drawing.Point(232, 749)
+        Me.gbIndependentGridDisconnect.Location = New System.Drawing.Point(232, 823)
         Me.gbIndependentGridDisconnect.Name = "gbIndependentGridDisconnect"
         Me.gbIndependentGridDisconnect.Size = New System.Drawing.Size(686, 76)
         Me.gbIndependentGridDisconnect.TabIndex = 13
@@ -5729,7 +5729,7 @@ Partial Friend Class fclsMain
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.nudChargeEfficiencySS)
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.btnSetChargeEfficiencyIndex)
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.tbChargeEfficiencySS)
-        Me.gbChargeEfficiencyIndexSS.Location = New System.Drawing.Point(3, 765)
+        Me.gbChargeEfficiencyIndexSS.Location = New System.Drawing.Point(3, 839)
         Me.gbChargeEfficiencyIndexSS.Name = "gbChargeEfficiencyIndexSS"
         Me.gbChargeEfficiencyIndexSS.Size = New System.Drawing.Size(213, 76)
         Me.gbChargeEfficiencyIndexSS.TabIndex = 14
@@ -5759,7 +5759,7 @@ Partial Friend Class fclsMain
         Me.gbEmulatedInductancePercent.Controls.Add(Me.lblEmulatedInductancePercentNewRange)
         Me.gbEmulatedInductancePercent.Controls.Add(Me.lblEmulatedInductancePercentPresent)
         Me.gbEmulatedInductancePercent.Controls.Add(Me.tbEmulatedInductancePercent)
-        Me.gbEmulatedInductancePercent.Location = New System.Drawing.Point(216, 831)
+        Me.gbEmulatedInductancePercent.Location = New System.Drawing.Point(216, 905)
         Me.gbEmulatedInductancePercent.Name = "gbEmulatedInductancePercent"
         Me.gbEmulatedInductancePercent.Size = New System.Drawing.Size(539, 76)
         Me.gbEmulatedInductancePercent.TabIndex = 15
@@ -5801,7 +5801,7 @@ Partial Friend Class fclsMain
         Me.gbEqualiseRequest.Controls.Add(Me.btnChangeEqualiseState_InServiceTab)
         Me.gbEqualiseRequest.Controls.Add(Me.lblPresentEqualiseStatus)
         Me.gbEqualiseRequest.Controls.Add(Me.tbPresentEqualiseStatus)
-        Me.gbEqualiseRequest.Location = New System.Drawing.Point(3, 913)
+        Me.gbEqualiseRequest.Location = New System.Drawing.Point(3, 987)
         Me.gbEqualiseRequest.Name = "gbEqualiseRequest"
         Me.gbEqualiseRequest.Size = New System.Drawing.Size(268, 76)
         Me.gbEqualiseRequest.TabIndex = 16
@@ -5826,7 +5826,7 @@ Partial Friend Class fclsMain
         Me.gbSettingsPasscode.Controls.Add(Me.tbNewPasscode)
         Me.gbSettingsPasscode.Controls.Add(Me.tbNewPasscodeReTyped)
         Me.gbSettingsPasscode.Controls.Add(Me.btnSetPasscode)
-        Me.gbSettingsPasscode.Location = New System.Drawing.Point(271, 913)
+        Me.gbSettingsPasscode.Location = New System.Drawing.Point(271, 987)
         Me.gbSettingsPasscode.Name = "gbSettingsPasscode"
         Me.gbSettingsPasscode.Size = New System.Drawing.Size(306, 51)
         Me.gbSettingsPasscode.TabIndex = 17
@@ -5859,9 +5859,9 @@ Partial Friend Class fclsMain
         Me.gbRevAndModeSettings.Controls.Add(Me.pnlControlPCAModStatPlaceHolder)
         Me.gbRevAndModeSettings.Controls.Add(Me.mscUnitModStatus)
         Me.gbRevAndModeSettings.Controls.Add(Me.pnlUnitModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Location = New System.Drawing.Point(577, 913)
+        Me.gbRevAndModeSettings.Location = New System.Drawing.Point(577, 987)
         Me.gbRevAndModeSettings.Name = "gbRevAndModeSettings"
-        Me.gbRevAndModeSettings.Size = New System.Drawing.Size(276, 164)
+        Me.gbRevAndModeSettings.Size = New System.Drawing.Size(337, 164)
         Me.gbRevAndModeSettings.TabIndex = 18
         Me.gbRevAndModeSettings.Text = "Revision And Mode Settings"
         'tbPresentUnitRevision
@@ -5873,42 +5873,42 @@ Partial Friend Class fclsMain
         'mscPowerModule2PcaModStatus
         Me.mscPowerModule2PcaModStatus.Location = New System.Drawing.Point(8, 132)
         Me.mscPowerModule2PcaModStatus.Name = "mscPowerModule2PcaModStatus"
-        Me.mscPowerModule2PcaModStatus.Size = New System.Drawing.Size(140, 24)
+        Me.mscPowerModule2PcaModStatus.Size = New System.Drawing.Size(161, 19)
         Me.mscPowerModule2PcaModStatus.TabIndex = 1
         'pnlPM2ModStatPlaceHolder
         Me.pnlPM2ModStatPlaceHolder.Location = New System.Drawing.Point(8, 132)
         Me.pnlPM2ModStatPlaceHolder.Name = "pnlPM2ModStatPlaceHolder"
-        Me.pnlPM2ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlPM2ModStatPlaceHolder.Size = New System.Drawing.Size(161, 19)
         Me.pnlPM2ModStatPlaceHolder.TabIndex = 2
         'mscPowerModule1PcaModStatus
         Me.mscPowerModule1PcaModStatus.Location = New System.Drawing.Point(8, 103)
         Me.mscPowerModule1PcaModStatus.Name = "mscPowerModule1PcaModStatus"
-        Me.mscPowerModule1PcaModStatus.Size = New System.Drawing.Size(140, 24)
+        Me.mscPowerModule1PcaModStatus.Size = New System.Drawing.Size(161, 19)
         Me.mscPowerModule1PcaModStatus.TabIndex = 3
         'pnlPM1ModStatPlaceHolder
         Me.pnlPM1ModStatPlaceHolder.Location = New System.Drawing.Point(8, 103)
         Me.pnlPM1ModStatPlaceHolder.Name = "pnlPM1ModStatPlaceHolder"
-        Me.pnlPM1ModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlPM1ModStatPlaceHolder.Size = New System.Drawing.Size(161, 19)
         Me.pnlPM1ModStatPlaceHolder.TabIndex = 4
         'mscControlBoardPcaModStatus
         Me.mscControlBoardPcaModStatus.Location = New System.Drawing.Point(8, 74)
         Me.mscControlBoardPcaModStatus.Name = "mscControlBoardPcaModStatus"
-        Me.mscControlBoardPcaModStatus.Size = New System.Drawing.Size(140, 24)
+        Me.mscControlBoardPcaModStatus.Size = New System.Drawing.Size(161, 19)
         Me.mscControlBoardPcaModStatus.TabIndex = 5
         'pnlControlPCAModStatPlaceHolder
         Me.pnlControlPCAModStatPlaceHolder.Location = New System.Drawing.Point(8, 74)
         Me.pnlControlPCAModStatPlaceHolder.Name = "pnlControlPCAModStatPlaceHolder"
-        Me.pnlControlPCAModStatPlaceHolder.Size = New System.Drawing.Size(140, 24)
+        Me.pnlControlPCAModStatPlaceHolder.Size = New System.Drawing.Size(161, 19)
         Me.pnlControlPCAModStatPlaceHolder.TabIndex = 6
         'mscUnitModStatus
         Me.mscUnitModStatus.Location = New System.Drawing.Point(8, 45)
         Me.mscUnitModStatus.Name = "mscUnitModStatus"
-        Me.mscUnitModStatus.Size = New System.Drawing.Size(260, 24)
+        Me.mscUnitModStatus.Size = New System.Drawing.Size(321, 19)
         Me.mscUnitModStatus.TabIndex = 7
         'pnlUnitModStatPlaceHolder
         Me.pnlUnitModStatPlaceHolder.Location = New System.Drawing.Point(8, 45)
         Me.pnlUnitModStatPlaceHolder.Name = "pnlUnitModStatPlaceHolder"
-        Me.pnlUnitModStatPlaceHolder.Size = New System.Drawing.Size(260, 24)
+        Me.pnlUnitModStatPlaceHolder.Size = New System.Drawing.Size(321, 19)
         Me.pnlUnitModStatPlaceHolder.TabIndex = 8
         'gbSetDateTime
         Me.gbSetDateTime.Controls.Add(Me.rbComputerTime)
@@ -5929,7 +5929,7 @@ Partial Friend Class fclsMain
         Me.gbSetDateTime.Controls.Add(Me.dtpInverterTime)
         Me.gbSetDateTime.Controls.Add(Me.cbOffset)
         Me.gbSetDateTime.Controls.Add(Me.cbDisableAutoTimeSetting)
-        Me.gbSetDateTime.Location = New System.Drawing.Point(3, 995)
+        Me.gbSetDateTime.Location = New System.Drawing.Point(3, 1069)
         Me.gbSetDateTime.Name = "gbSetDateTime"
         Me.gbSetDateTime.Size = New System.Drawing.Size(424, 174)
         Me.gbSetDateTime.TabIndex = 19
@@ -5959,7 +5959,7 @@ Partial Friend Class fclsMain
         Me.lblOffset.Text = "Offset"
         'lblPresentDateTime
         Me.lblPresentDateTime.AutoSize = True
-        Me.lblPresentDateTime.Location = New System.Drawing.Point(8, 45)
+        Me.lblPresentDateTime.Location = New System.Drawing.Point(8, 43)
         Me.lblPresentDateTime.Name = "lblPresentDateTime"
         Me.lblPresentDateTime.Text = "Present Date Time"
         'tbInverterDate
@@ -6035,7 +6035,7 @@ Partial Friend Class fclsMain
         Me.gbServiceZeroShunts.Controls.Add(Me.tbIShunt2InServiceTab)
         Me.gbServiceZeroShunts.Controls.Add(Me.btnZeroShunt2_InServiceTab)
         Me.gbServiceZeroShunts.Controls.Add(Me.btnZeroShunt1_InServiceTab)
-        Me.gbServiceZeroShunts.Location = New System.Drawing.Point(427, 1083)
+        Me.gbServiceZeroShunts.Location = New System.Drawing.Point(427, 1157)
         Me.gbServiceZeroShunts.Name = "gbServiceZeroShunts"
         Me.gbServiceZeroShunts.Size = New System.Drawing.Size(210, 79)
         Me.gbServiceZeroShunts.TabIndex = 20
@@ -6074,7 +6074,7 @@ Partial Friend Class fclsMain
         Me.gbFan.Controls.Add(Me.nudFanType)
         Me.gbFan.Controls.Add(Me.lblPresentFanType)
         Me.gbFan.Controls.Add(Me.lblNewFanTypeRange)
-        Me.gbFan.Location = New System.Drawing.Point(427, 1168)
+        Me.gbFan.Location = New System.Drawing.Point(427, 1242)
         Me.gbFan.Name = "gbFan"
         Me.gbFan.Size = New System.Drawing.Size(374, 104)
         Me.gbFan.TabIndex = 21
@@ -6137,7 +6137,7 @@ Partial Friend Class fclsMain
         Me.gbResetSoC.Controls.Add(Me.lblInitialSoCRange)
         Me.gbResetSoC.Controls.Add(Me.lblPresentSoc)
         Me.gbResetSoC.Controls.Add(Me.tbBattSocPercent_inServiceTab)
-        Me.gbResetSoC.Location = New System.Drawing.Point(3, 1175)
+        Me.gbResetSoC.Location = New System.Drawing.Point(3, 1249)
         Me.gbResetSoC.Name = "gbResetSoC"
         Me.gbResetSoC.Size = New System.Drawing.Size(380, 76)
         Me.gbResetSoC.TabIndex = 22
@@ -6181,7 +6181,7 @@ Partial Friend Class fclsMain
         Me.gbExpansionCard.Controls.Add(Me.lblExpansionPresentState)
         Me.gbExpansionCard.Controls.Add(Me.btnSetExpansionState)
         Me.gbExpansionCard.Controls.Add(Me.tbPresentExpansionCardEnabled)
-        Me.gbExpansionCard.Location = New System.Drawing.Point(3, 1278)
+        Me.gbExpansionCard.Location = New System.Drawing.Point(3, 1352)
         Me.gbExpansionCard.Name = "gbExpansionCard"
         Me.gbExpansionCard.Size = New System.Drawing.Size(554, 76)
         Me.gbExpansionCard.TabIndex = 23
@@ -9694,7 +9694,7 @@ Partial Friend Class fclsMain
         Me.PanelTech.Controls.Add(Me.gbTechData_Power)
         Me.PanelTech.Location = New System.Drawing.Point(3, 279)
         Me.PanelTech.Name = "PanelTech"
-        Me.PanelTech.Size = New System.Drawing.Size(3544, 679)
+        Me.PanelTech.Size = New System.Drawing.Size(3544, 840)
         Me.PanelTech.TabIndex = 0
         'gbKaco_1
         Me.gbKaco_1.Controls.Add(Me.tbTechDataDcCurrentKaco1)
@@ -11335,7 +11335,7 @@ Partial Friend Class fclsMain
         Me.tbDisableSPLINKLoginPassword.TabIndex = 1
         'lblDisableSPLINKLoginPassword
         Me.lblDisableSPLINKLoginPassword.AutoSize = True
-        Me.lblDisableSPLINKLoginPassword.Location = New System.Drawing.Point(8, 48)
+        Me.lblDisableSPLINKLoginPassword.Location = New System.Drawing.Point(8, 41)
         Me.lblDisableSPLINKLoginPassword.Name = "lblDisableSPLINKLoginPassword"
         Me.lblDisableSPLINKLoginPassword.Text = "Disable Inverter Login Password"
         'tbCountryCode
@@ -11860,7 +11860,7 @@ Partial Friend Class fclsMain
         Me.gbBmsReadings.Controls.Add(Me.pnlBmsCellBalance)
         Me.gbBmsReadings.Location = New System.Drawing.Point(3, 126)
         Me.gbBmsReadings.Name = "gbBmsReadings"
-        Me.gbBmsReadings.Size = New System.Drawing.Size(426, 423)
+        Me.gbBmsReadings.Size = New System.Drawing.Size(477, 423)
         Me.gbBmsReadings.TabIndex = 2
         Me.gbBmsReadings.Text = "BMS Readings"
         'tbBmsModuleAlarm
@@ -12058,12 +12058,12 @@ Partial Friend Class fclsMain
         'mscBmsModuleCellBalance
         Me.mscBmsModuleCellBalance.Location = New System.Drawing.Point(188, 20)
         Me.mscBmsModuleCellBalance.Name = "mscBmsModuleCellBalance"
-        Me.mscBmsModuleCellBalance.Size = New System.Drawing.Size(230, 24)
+        Me.mscBmsModuleCellBalance.Size = New System.Drawing.Size(281, 19)
         Me.mscBmsModuleCellBalance.TabIndex = 32
         'pnlBmsCellBalance
         Me.pnlBmsCellBalance.Location = New System.Drawing.Point(188, 20)
         Me.pnlBmsCellBalance.Name = "pnlBmsCellBalance"
-        Me.pnlBmsCellBalance.Size = New System.Drawing.Size(230, 24)
+        Me.pnlBmsCellBalance.Size = New System.Drawing.Size(281, 19)
         Me.pnlBmsCellBalance.TabIndex = 33
         Me.pnlBmsCellBalance.ResumeLayout(False)
         Me.pnlBmsCellBalance.PerformLayout()
@@ -12660,9 +12660,9 @@ Partial Friend Class fclsMain
         'cbAdvancedMultiPhaseThreePhaseACSourceBalanced
         Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Items.AddRange(New Object() {"Disabled", "Balanced within 10%", "Balanced within 5%"})
-        Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Location = New System.Drawing.Point(309, 3)
+        Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Location = New System.Drawing.Point(318, 3)
         Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Name = "cbAdvancedMultiPhaseThreePhaseACSourceBalanced"
-        Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Size = New System.Drawing.Size(158, 21)
+        Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.Size = New System.Drawing.Size(145, 21)
         Me.cbAdvancedMultiPhaseThreePhaseACSourceBalanced.TabIndex = 13
         'gbMultiPhaseDCL1
         Me.gbMultiPhaseDCL1.Controls.Add(Me.lblMultiBatteryCurrentL1)
