@@ -1,0 +1,86 @@
+Imports SP_LINK
+
+''' <summary>
+''' The main window's settings pages hold what a configuration holds: its combo boxes carry the
+''' items the loaders select and its NumericUpDowns the ranges the stored values need, since the
+''' loaders drop a value they cannot show without a word.
+''' </summary>
+Public Class LayoutTests
+
+    <Fact>
+    Public Sub TheSettingsPagesShowWhatAConfigurationHolds()
+        Dim ConfigFile As String = Path.Combine(NewFolder(), "Test.SPLC")
+        Using Program As TheProgram = TheProgram.Start()
+            Program.Run(AddressOf DefaultsShowTheirValues, ConfigFile)
+            Program.Run(AddressOf LoadedConfigurationShowsItsValues, ConfigFile)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The defaults loaded at start-up, saved as the program saves a configuration, give back the
+    ''' default table but for the settings the loader itself works out or forces.
+    ''' </summary>
+    Private Shared Sub DefaultsShowTheirValues(ByVal ConfigFile As String)
+        ' Battery size and primary power come from the model, the CT ratio is 50 A while the CT is
+        ' off, the islanding limit comes from the battery, and Econo is off where the model has none.
+        Dim Worked() As String = {"BatterySize", "PrimaryMaxPower", "ExternalCTRatio", "IslandingKacoPowerLimit", "Econo"}
+        Assert.True(mConfig.subSaveConfigSettingsToFile(ConfigFile))
+        ' Saving made the file the current configuration; the defaults stay the current one.
+        mConfig.LoadDefaultConfigSettings()
+        Dim Saved() As String = File.ReadAllLines(ConfigFile)
+        Dim Defaults(,) As String = DefaultSettingsTemplate.DefaultConfigurationFile
+        Dim Lost As New List(Of String)
+        For Row As Integer = 4 To Defaults.GetLength(0) - 1
+            Dim Cells() As String = Saved(Row).Replace("""", "").Split(","c)
+            If Val(Cells(1)) <> Val(Defaults(Row, 1)) AndAlso Not Worked.Contains(Defaults(Row, 0)) Then Lost.Add(Defaults(Row, 0) & " " & Defaults(Row, 1) & " shown as " & Cells(1).Trim)
+        Next
+        Assert.Empty(Lost)
+    End Sub
+
+    ''' <summary>
+    ''' A configuration with other values on the Quick Start, AC source, power quality, charger,
+    ''' system, schedule and shunt pages, opened as File › Open configuration opens it.
+    ''' </summary>
+    Private Shared Sub LoadedConfigurationShowsItsValues(ByVal ConfigFile As String)
+        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
+        SetSetting(Lines, "ApplicationType", 2)
+        SetSetting(Lines, "BatteryType", 2)
+        SetSetting(Lines, "GeneratorSchedule1Day", 9)
+        SetSetting(Lines, "GeneratorMinimumRunTime", 45)
+        SetSetting(Lines, "DetailedDataLogInterval", 5)
+        SetSetting(Lines, "MaxPeakACVoltage", 150)
+        SetSetting(Lines, "Shunt1Name", 1)
+        SetSetting(Lines, "AcCoupledFrequencyRampLimit", 515)
+        SetSetting(Lines, "FloatV", 2300)
+        SetSetting(Lines, "SystemSchedule3ChargerLockout", 1)
+        SetSetting(Lines, "SystemSchedule3SoCStopCharging", 855)
+        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
+        Try
+            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, False))
+            With MainWindow
+                Assert.Equal("Solar Hybrid (On Grid)", .cbApplicationType.Text)
+                Assert.Equal("Lithium LiFePO4", .cbBatteryType.Text)
+                Assert.Equal("Saturday to Sunday", .cbGeneratorSchedule1Day.Text)
+                Assert.Equal(45D, .nudGeneratorMinimumRunTime.Value)
+                Assert.Equal("5 min", .cbDetailedDataLogInterval.Text)
+                Assert.Equal(150D, .nudMaxPeakACVoltage.Value)
+                Assert.Equal("Solar", .cbShunt1Name.Text)
+                Assert.Equal(51.5D, .nudAcCoupledFrequencyRampLimit.Value)
+                Assert.Equal(55.2D, .nudFloatV.Value)
+                Assert.Equal("Renewable Only", .cbSystemSchedule3ChargerLockout.Text)
+                Assert.Equal(85.5D, .nudSystemSchedule3SoCStopCharging.Value)
+            End With
+        Finally
+            ' Back to the defaults, so the file is not remembered as the current configuration.
+            mConfig.LoadDefaultConfigSettings()
+        End Try
+    End Sub
+
+    ''' <summary>Gives a setting of a saved configuration the same value in its four value sets.</summary>
+    Private Shared Sub SetSetting(ByVal Lines As List(Of String), ByVal Name As String, ByVal Value As Integer)
+        Dim Row As Integer = Lines.FindIndex(Function(L) L.StartsWith("""" & Name & """,", StringComparison.Ordinal))
+        Assert.True(Row >= 0, Name)
+        Lines(Row) = """" & Name & """" & String.Concat(Enumerable.Repeat(",""" & Value & """", 4))
+    End Sub
+
+End Class
