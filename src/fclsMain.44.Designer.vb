@@ -4008,7 +4008,7 @@ Partial Friend Class fclsMain
         Me.pnlPhaseDisplay.Controls.Add(Me.btnSelectL2)
         Me.pnlPhaseDisplay.Controls.Add(Me.btnSelectL1)
         Me.pnlPhaseDisplay.Controls.Add(Me.cbSelectSlave)
-        Me.pnlPhaseDisplay.Location = New System.Drawing.Point(702, 24)
+        Me.pnlPhaseDisplay.Location = New System.Drawing.Point(706, 24)
         Me.pnlPhaseDisplay.Name = "pnlPhaseDisplay"
         Me.pnlPhaseDisplay.Size = New System.Drawing.Size(294, 21)
         Me.pnlPhaseDisplay.TabIndex = 0
@@ -4048,7 +4048,7 @@ Partial Friend Class fclsMain
         Me.PanelHelpReminder.Controls.Add(Me.cbHelpReminderDoNotShow)
         Me.PanelHelpReminder.Controls.Add(Me.Label31)
         Me.PanelHelpReminder.Controls.Add(Me.Label488)
-        Me.PanelHelpReminder.Location = New System.Drawing.Point(440, 24)
+        Me.PanelHelpReminder.Location = New System.Drawing.Point(350, 24)
         Me.PanelHelpReminder.Name = "PanelHelpReminder"
         Me.PanelHelpReminder.Size = New System.Drawing.Size(355, 23)
         Me.PanelHelpReminder.TabIndex = 1

@@ -7694,173 +7694,173 @@ Partial Friend Class fclsMain
         Me.gbNow_DcSolar.TabIndex = 4
         Me.gbNow_DcSolar.Text = "Now DC Solar"
         'tbNowMpptAmps5
-        Me.tbNowMpptAmps5.Location = New System.Drawing.Point(8, 20)
+        Me.tbNowMpptAmps5.Location = New System.Drawing.Point(227, 120)
         Me.tbNowMpptAmps5.Name = "tbNowMpptAmps5"
         Me.tbNowMpptAmps5.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps5.TabIndex = 0
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps5, "Now MPPT Amps 5")
         'tbNowMpptAmps4
-        Me.tbNowMpptAmps4.Location = New System.Drawing.Point(8, 45)
+        Me.tbNowMpptAmps4.Location = New System.Drawing.Point(227, 95)
         Me.tbNowMpptAmps4.Name = "tbNowMpptAmps4"
         Me.tbNowMpptAmps4.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps4.TabIndex = 1
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps4, "Now MPPT Amps 4")
         'tbNowMpptAmps3
-        Me.tbNowMpptAmps3.Location = New System.Drawing.Point(8, 70)
+        Me.tbNowMpptAmps3.Location = New System.Drawing.Point(227, 70)
         Me.tbNowMpptAmps3.Name = "tbNowMpptAmps3"
         Me.tbNowMpptAmps3.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps3.TabIndex = 2
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps3, "Now MPPT Amps 3")
         'tbNowMpptAmps2
-        Me.tbNowMpptAmps2.Location = New System.Drawing.Point(8, 95)
+        Me.tbNowMpptAmps2.Location = New System.Drawing.Point(227, 45)
         Me.tbNowMpptAmps2.Name = "tbNowMpptAmps2"
         Me.tbNowMpptAmps2.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps2.TabIndex = 3
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps2, "Now MPPT Amps 2")
         'tbNowMpptAmps10
-        Me.tbNowMpptAmps10.Location = New System.Drawing.Point(8, 120)
+        Me.tbNowMpptAmps10.Location = New System.Drawing.Point(227, 245)
         Me.tbNowMpptAmps10.Name = "tbNowMpptAmps10"
         Me.tbNowMpptAmps10.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps10.TabIndex = 4
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps10, "Now MPPT Amps 10")
         'tbNowMpptAmps9
-        Me.tbNowMpptAmps9.Location = New System.Drawing.Point(8, 145)
+        Me.tbNowMpptAmps9.Location = New System.Drawing.Point(227, 220)
         Me.tbNowMpptAmps9.Name = "tbNowMpptAmps9"
         Me.tbNowMpptAmps9.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps9.TabIndex = 5
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps9, "Now MPPT Amps 9")
         'tbNowMpptAmps8
-        Me.tbNowMpptAmps8.Location = New System.Drawing.Point(8, 170)
+        Me.tbNowMpptAmps8.Location = New System.Drawing.Point(227, 195)
         Me.tbNowMpptAmps8.Name = "tbNowMpptAmps8"
         Me.tbNowMpptAmps8.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps8.TabIndex = 6
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps8, "Now MPPT Amps 8")
         'tbNowMpptAmps7
-        Me.tbNowMpptAmps7.Location = New System.Drawing.Point(8, 195)
+        Me.tbNowMpptAmps7.Location = New System.Drawing.Point(227, 170)
         Me.tbNowMpptAmps7.Name = "tbNowMpptAmps7"
         Me.tbNowMpptAmps7.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps7.TabIndex = 7
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps7, "Now MPPT Amps 7")
         'tbNowMpptAmps6
-        Me.tbNowMpptAmps6.Location = New System.Drawing.Point(8, 220)
+        Me.tbNowMpptAmps6.Location = New System.Drawing.Point(227, 145)
         Me.tbNowMpptAmps6.Name = "tbNowMpptAmps6"
         Me.tbNowMpptAmps6.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps6.TabIndex = 8
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps6, "Now MPPT Amps 6")
         'tbNowMpptAmps1
-        Me.tbNowMpptAmps1.Location = New System.Drawing.Point(8, 245)
+        Me.tbNowMpptAmps1.Location = New System.Drawing.Point(227, 20)
         Me.tbNowMpptAmps1.Name = "tbNowMpptAmps1"
         Me.tbNowMpptAmps1.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptAmps1.TabIndex = 9
         Me.ToolTip1.SetToolTip(Me.tbNowMpptAmps1, "Now MPPT Amps 1")
         'lblNowMpptPower1
         Me.lblNowMpptPower1.AutoSize = True
-        Me.lblNowMpptPower1.Location = New System.Drawing.Point(8, 273)
+        Me.lblNowMpptPower1.Location = New System.Drawing.Point(8, 23)
         Me.lblNowMpptPower1.Name = "lblNowMpptPower1"
         Me.lblNowMpptPower1.Text = "Now MPPT Power 1"
         'lblNowMpptPower10
         Me.lblNowMpptPower10.AutoSize = True
-        Me.lblNowMpptPower10.Location = New System.Drawing.Point(221, 23)
+        Me.lblNowMpptPower10.Location = New System.Drawing.Point(8, 248)
         Me.lblNowMpptPower10.Name = "lblNowMpptPower10"
         Me.lblNowMpptPower10.Text = "Now MPPT Power 10"
         'lblNowMpptPower2
         Me.lblNowMpptPower2.AutoSize = True
-        Me.lblNowMpptPower2.Location = New System.Drawing.Point(221, 48)
+        Me.lblNowMpptPower2.Location = New System.Drawing.Point(8, 48)
         Me.lblNowMpptPower2.Name = "lblNowMpptPower2"
         Me.lblNowMpptPower2.Text = "Now MPPT Power 2"
         'lblNowMpptPower3
         Me.lblNowMpptPower3.AutoSize = True
-        Me.lblNowMpptPower3.Location = New System.Drawing.Point(221, 73)
+        Me.lblNowMpptPower3.Location = New System.Drawing.Point(8, 73)
         Me.lblNowMpptPower3.Name = "lblNowMpptPower3"
         Me.lblNowMpptPower3.Text = "Now MPPT Power 3"
         'lblNowMpptPower4
         Me.lblNowMpptPower4.AutoSize = True
-        Me.lblNowMpptPower4.Location = New System.Drawing.Point(221, 98)
+        Me.lblNowMpptPower4.Location = New System.Drawing.Point(8, 98)
         Me.lblNowMpptPower4.Name = "lblNowMpptPower4"
         Me.lblNowMpptPower4.Text = "Now MPPT Power 4"
         'lblNowMpptPower5
         Me.lblNowMpptPower5.AutoSize = True
-        Me.lblNowMpptPower5.Location = New System.Drawing.Point(221, 123)
+        Me.lblNowMpptPower5.Location = New System.Drawing.Point(8, 123)
         Me.lblNowMpptPower5.Name = "lblNowMpptPower5"
         Me.lblNowMpptPower5.Text = "Now MPPT Power 5"
         'lblNowMpptPower6
         Me.lblNowMpptPower6.AutoSize = True
-        Me.lblNowMpptPower6.Location = New System.Drawing.Point(221, 148)
+        Me.lblNowMpptPower6.Location = New System.Drawing.Point(8, 148)
         Me.lblNowMpptPower6.Name = "lblNowMpptPower6"
         Me.lblNowMpptPower6.Text = "Now MPPT Power 6"
         'lblNowMpptPower7
         Me.lblNowMpptPower7.AutoSize = True
-        Me.lblNowMpptPower7.Location = New System.Drawing.Point(221, 173)
+        Me.lblNowMpptPower7.Location = New System.Drawing.Point(8, 173)
         Me.lblNowMpptPower7.Name = "lblNowMpptPower7"
         Me.lblNowMpptPower7.Text = "Now MPPT Power 7"
         'lblNowMpptPower8
         Me.lblNowMpptPower8.AutoSize = True
-        Me.lblNowMpptPower8.Location = New System.Drawing.Point(221, 198)
+        Me.lblNowMpptPower8.Location = New System.Drawing.Point(8, 198)
         Me.lblNowMpptPower8.Name = "lblNowMpptPower8"
         Me.lblNowMpptPower8.Text = "Now MPPT Power 8"
         'lblNowMpptPower9
         Me.lblNowMpptPower9.AutoSize = True
-        Me.lblNowMpptPower9.Location = New System.Drawing.Point(221, 223)
+        Me.lblNowMpptPower9.Location = New System.Drawing.Point(8, 223)
         Me.lblNowMpptPower9.Name = "lblNowMpptPower9"
         Me.lblNowMpptPower9.Text = "Now MPPT Power 9"
         'tbNowMpptPower1
-        Me.tbNowMpptPower1.Location = New System.Drawing.Point(131, 270)
+        Me.tbNowMpptPower1.Location = New System.Drawing.Point(131, 20)
         Me.tbNowMpptPower1.Name = "tbNowMpptPower1"
         Me.tbNowMpptPower1.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower1.TabIndex = 20
         'tbNowMpptPower10
-        Me.tbNowMpptPower10.Location = New System.Drawing.Point(344, 20)
+        Me.tbNowMpptPower10.Location = New System.Drawing.Point(131, 245)
         Me.tbNowMpptPower10.Name = "tbNowMpptPower10"
         Me.tbNowMpptPower10.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower10.TabIndex = 21
         'tbNowMpptPower2
-        Me.tbNowMpptPower2.Location = New System.Drawing.Point(344, 45)
+        Me.tbNowMpptPower2.Location = New System.Drawing.Point(131, 45)
         Me.tbNowMpptPower2.Name = "tbNowMpptPower2"
         Me.tbNowMpptPower2.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower2.TabIndex = 22
         'tbNowMpptPower3
-        Me.tbNowMpptPower3.Location = New System.Drawing.Point(344, 70)
+        Me.tbNowMpptPower3.Location = New System.Drawing.Point(131, 70)
         Me.tbNowMpptPower3.Name = "tbNowMpptPower3"
         Me.tbNowMpptPower3.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower3.TabIndex = 23
         'tbNowMpptPower4
-        Me.tbNowMpptPower4.Location = New System.Drawing.Point(344, 95)
+        Me.tbNowMpptPower4.Location = New System.Drawing.Point(131, 95)
         Me.tbNowMpptPower4.Name = "tbNowMpptPower4"
         Me.tbNowMpptPower4.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower4.TabIndex = 24
         'tbNowMpptPower5
-        Me.tbNowMpptPower5.Location = New System.Drawing.Point(344, 120)
+        Me.tbNowMpptPower5.Location = New System.Drawing.Point(131, 120)
         Me.tbNowMpptPower5.Name = "tbNowMpptPower5"
         Me.tbNowMpptPower5.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower5.TabIndex = 25
         'tbNowMpptPower6
-        Me.tbNowMpptPower6.Location = New System.Drawing.Point(344, 145)
+        Me.tbNowMpptPower6.Location = New System.Drawing.Point(131, 145)
         Me.tbNowMpptPower6.Name = "tbNowMpptPower6"
         Me.tbNowMpptPower6.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower6.TabIndex = 26
         'tbNowMpptPower7
-        Me.tbNowMpptPower7.Location = New System.Drawing.Point(344, 170)
+        Me.tbNowMpptPower7.Location = New System.Drawing.Point(131, 170)
         Me.tbNowMpptPower7.Name = "tbNowMpptPower7"
         Me.tbNowMpptPower7.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower7.TabIndex = 27
         'tbNowMpptPower8
-        Me.tbNowMpptPower8.Location = New System.Drawing.Point(344, 195)
+        Me.tbNowMpptPower8.Location = New System.Drawing.Point(131, 195)
         Me.tbNowMpptPower8.Name = "tbNowMpptPower8"
         Me.tbNowMpptPower8.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower8.TabIndex = 28
         'tbNowMpptPower9
-        Me.tbNowMpptPower9.Location = New System.Drawing.Point(344, 220)
+        Me.tbNowMpptPower9.Location = New System.Drawing.Point(131, 220)
         Me.tbNowMpptPower9.Name = "tbNowMpptPower9"
         Me.tbNowMpptPower9.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptPower9.TabIndex = 29
         'tbNowMpptTotalCapacity
-        Me.tbNowMpptTotalCapacity.Location = New System.Drawing.Point(221, 245)
+        Me.tbNowMpptTotalCapacity.Location = New System.Drawing.Point(227, 270)
         Me.tbNowMpptTotalCapacity.Name = "tbNowMpptTotalCapacity"
         Me.tbNowMpptTotalCapacity.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptTotalCapacity.TabIndex = 30
         Me.ToolTip1.SetToolTip(Me.tbNowMpptTotalCapacity, "Now MPPT Total Capacity")
         'tbNowMpptTotalPower
-        Me.tbNowMpptTotalPower.Location = New System.Drawing.Point(221, 270)
+        Me.tbNowMpptTotalPower.Location = New System.Drawing.Point(131, 270)
         Me.tbNowMpptTotalPower.Name = "tbNowMpptTotalPower"
         Me.tbNowMpptTotalPower.Size = New System.Drawing.Size(90, 20)
         Me.tbNowMpptTotalPower.TabIndex = 31
@@ -11712,43 +11712,42 @@ Partial Friend Class fclsMain
         Me.picBmsStatus1.Name = "picBmsStatus1"
         Me.picBmsStatus1.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus10
-        Me.picBmsStatus10.Location = New System.Drawing.Point(46, 20)
+        Me.picBmsStatus10.Location = New System.Drawing.Point(350, 20)
         Me.picBmsStatus10.Name = "picBmsStatus10"
         Me.picBmsStatus10.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus2
-        Me.picBmsStatus2.Location = New System.Drawing.Point(84, 20)
+        Me.picBmsStatus2.Location = New System.Drawing.Point(46, 20)
         Me.picBmsStatus2.Name = "picBmsStatus2"
         Me.picBmsStatus2.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus3
-        Me.picBmsStatus3.Location = New System.Drawing.Point(122, 20)
+        Me.picBmsStatus3.Location = New System.Drawing.Point(84, 20)
         Me.picBmsStatus3.Name = "picBmsStatus3"
         Me.picBmsStatus3.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus4
-        Me.picBmsStatus4.Location = New System.Drawing.Point(160, 20)
+        Me.picBmsStatus4.Location = New System.Drawing.Point(122, 20)
         Me.picBmsStatus4.Name = "picBmsStatus4"
         Me.picBmsStatus4.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus5
-        Me.picBmsStatus5.Location = New System.Drawing.Point(198, 20)
+        Me.picBmsStatus5.Location = New System.Drawing.Point(160, 20)
         Me.picBmsStatus5.Name = "picBmsStatus5"
         Me.picBmsStatus5.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus6
-        Me.picBmsStatus6.Location = New System.Drawing.Point(236, 20)
+        Me.picBmsStatus6.Location = New System.Drawing.Point(198, 20)
         Me.picBmsStatus6.Name = "picBmsStatus6"
         Me.picBmsStatus6.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus7
-        Me.picBmsStatus7.Location = New System.Drawing.Point(274, 20)
+        Me.picBmsStatus7.Location = New System.Drawing.Point(236, 20)
         Me.picBmsStatus7.Name = "picBmsStatus7"
         Me.picBmsStatus7.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus8
-        Me.picBmsStatus8.Location = New System.Drawing.Point(312, 20)
+        Me.picBmsStatus8.Location = New System.Drawing.Point(274, 20)
         Me.picBmsStatus8.Name = "picBmsStatus8"
         Me.picBmsStatus8.Size = New System.Drawing.Size(32, 32)
         'picBmsStatus9
-        Me.picBmsStatus9.Location = New System.Drawing.Point(350, 20)
+        Me.picBmsStatus9.Location = New System.Drawing.Point(312, 20)
         Me.picBmsStatus9.Name = "picBmsStatus9"
         Me.picBmsStatus9.Size = New System.Drawing.Size(32, 32)
         'gbBmsSelect
-        Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect10)
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect1)
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect2)
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect3)
@@ -11758,70 +11757,71 @@ Partial Friend Class fclsMain
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect7)
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect8)
         Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect9)
+        Me.gbBmsSelect.Controls.Add(Me.btnBmsDisplaySelect10)
         Me.gbBmsSelect.Location = New System.Drawing.Point(3, 69)
         Me.gbBmsSelect.Name = "gbBmsSelect"
         Me.gbBmsSelect.Size = New System.Drawing.Size(820, 51)
         Me.gbBmsSelect.TabIndex = 1
         Me.gbBmsSelect.Text = "BMS Select"
         'btnBmsDisplaySelect10
-        Me.btnBmsDisplaySelect10.Location = New System.Drawing.Point(8, 20)
+        Me.btnBmsDisplaySelect10.Location = New System.Drawing.Point(737, 20)
         Me.btnBmsDisplaySelect10.Name = "btnBmsDisplaySelect10"
         Me.btnBmsDisplaySelect10.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect10.TabIndex = 0
+        Me.btnBmsDisplaySelect10.TabIndex = 9
         Me.btnBmsDisplaySelect10.Text = "10"
         'btnBmsDisplaySelect1
-        Me.btnBmsDisplaySelect1.Location = New System.Drawing.Point(89, 20)
+        Me.btnBmsDisplaySelect1.Location = New System.Drawing.Point(8, 20)
         Me.btnBmsDisplaySelect1.Name = "btnBmsDisplaySelect1"
         Me.btnBmsDisplaySelect1.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect1.TabIndex = 1
+        Me.btnBmsDisplaySelect1.TabIndex = 0
         Me.btnBmsDisplaySelect1.Text = "1"
         'btnBmsDisplaySelect2
-        Me.btnBmsDisplaySelect2.Location = New System.Drawing.Point(170, 20)
+        Me.btnBmsDisplaySelect2.Location = New System.Drawing.Point(89, 20)
         Me.btnBmsDisplaySelect2.Name = "btnBmsDisplaySelect2"
         Me.btnBmsDisplaySelect2.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect2.TabIndex = 2
+        Me.btnBmsDisplaySelect2.TabIndex = 1
         Me.btnBmsDisplaySelect2.Text = "2"
         'btnBmsDisplaySelect3
-        Me.btnBmsDisplaySelect3.Location = New System.Drawing.Point(251, 20)
+        Me.btnBmsDisplaySelect3.Location = New System.Drawing.Point(170, 20)
         Me.btnBmsDisplaySelect3.Name = "btnBmsDisplaySelect3"
         Me.btnBmsDisplaySelect3.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect3.TabIndex = 3
+        Me.btnBmsDisplaySelect3.TabIndex = 2
         Me.btnBmsDisplaySelect3.Text = "3"
         'btnBmsDisplaySelect4
-        Me.btnBmsDisplaySelect4.Location = New System.Drawing.Point(332, 20)
+        Me.btnBmsDisplaySelect4.Location = New System.Drawing.Point(251, 20)
         Me.btnBmsDisplaySelect4.Name = "btnBmsDisplaySelect4"
         Me.btnBmsDisplaySelect4.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect4.TabIndex = 4
+        Me.btnBmsDisplaySelect4.TabIndex = 3
         Me.btnBmsDisplaySelect4.Text = "4"
         'btnBmsDisplaySelect5
-        Me.btnBmsDisplaySelect5.Location = New System.Drawing.Point(413, 20)
+        Me.btnBmsDisplaySelect5.Location = New System.Drawing.Point(332, 20)
         Me.btnBmsDisplaySelect5.Name = "btnBmsDisplaySelect5"
         Me.btnBmsDisplaySelect5.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect5.TabIndex = 5
+        Me.btnBmsDisplaySelect5.TabIndex = 4
         Me.btnBmsDisplaySelect5.Text = "5"
         'btnBmsDisplaySelect6
-        Me.btnBmsDisplaySelect6.Location = New System.Drawing.Point(494, 20)
+        Me.btnBmsDisplaySelect6.Location = New System.Drawing.Point(413, 20)
         Me.btnBmsDisplaySelect6.Name = "btnBmsDisplaySelect6"
         Me.btnBmsDisplaySelect6.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect6.TabIndex = 6
+        Me.btnBmsDisplaySelect6.TabIndex = 5
         Me.btnBmsDisplaySelect6.Text = "6"
         'btnBmsDisplaySelect7
-        Me.btnBmsDisplaySelect7.Location = New System.Drawing.Point(575, 20)
+        Me.btnBmsDisplaySelect7.Location = New System.Drawing.Point(494, 20)
         Me.btnBmsDisplaySelect7.Name = "btnBmsDisplaySelect7"
         Me.btnBmsDisplaySelect7.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect7.TabIndex = 7
+        Me.btnBmsDisplaySelect7.TabIndex = 6
         Me.btnBmsDisplaySelect7.Text = "7"
         'btnBmsDisplaySelect8
-        Me.btnBmsDisplaySelect8.Location = New System.Drawing.Point(656, 20)
+        Me.btnBmsDisplaySelect8.Location = New System.Drawing.Point(575, 20)
         Me.btnBmsDisplaySelect8.Name = "btnBmsDisplaySelect8"
         Me.btnBmsDisplaySelect8.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect8.TabIndex = 8
+        Me.btnBmsDisplaySelect8.TabIndex = 7
         Me.btnBmsDisplaySelect8.Text = "8"
         'btnBmsDisplaySelect9
-        Me.btnBmsDisplaySelect9.Location = New System.Drawing.Point(737, 20)
+        Me.btnBmsDisplaySelect9.Location = New System.Drawing.Point(656, 20)
         Me.btnBmsDisplaySelect9.Name = "btnBmsDisplaySelect9"
         Me.btnBmsDisplaySelect9.Size = New System.Drawing.Size(75, 23)
-        Me.btnBmsDisplaySelect9.TabIndex = 9
+        Me.btnBmsDisplaySelect9.TabIndex = 8
         Me.btnBmsDisplaySelect9.Text = "9"
         'gbBmsReadings
         Me.gbBmsReadings.Controls.Add(Me.tbBmsModuleAlarm)
