@@ -17,13 +17,14 @@ Public Class LayoutTests
     End Sub
 
     ''' <summary>
-    ''' The defaults loaded at start-up, saved as the program saves a configuration, give back the
-    ''' default table but for the settings the loader itself works out or forces.
+    ''' The defaults, loaded and saved as the program loads and saves a configuration, give back
+    ''' the default table but for the settings the loader itself works out or forces.
     ''' </summary>
     Private Shared Sub DefaultsShowTheirValues(ByVal ConfigFile As String)
         ' Battery size and primary power come from the model, the CT ratio is 50 A while the CT is
-        ' off, the islanding limit comes from the battery, and Econo is off where the model has none.
-        Dim Worked() As String = {"BatterySize", "PrimaryMaxPower", "ExternalCTRatio", "IslandingKacoPowerLimit", "Econo"}
+        ' off, and the islanding limit comes from the battery.
+        Dim Worked() As String = {"BatterySize", "PrimaryMaxPower", "ExternalCTRatio", "IslandingKacoPowerLimit"}
+        mConfig.LoadDefaultConfigSettings()
         Assert.True(mConfig.subSaveConfigSettingsToFile(ConfigFile))
         ' Saving made the file the current configuration; the defaults stay the current one.
         mConfig.LoadDefaultConfigSettings()
@@ -39,7 +40,9 @@ Public Class LayoutTests
 
     ''' <summary>
     ''' A configuration with other values on the Quick Start, AC source, power quality, charger,
-    ''' system, schedule and shunt pages, opened as File › Open configuration opens it.
+    ''' system, schedule and shunt pages, opened as File › Open configuration opens it. The pages
+    ''' holding changed settings get their star, which needs each label at the depth the
+    ''' highlighting walks up from it.
     ''' </summary>
     Private Shared Sub LoadedConfigurationShowsItsValues(ByVal ConfigFile As String)
         Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
@@ -56,7 +59,7 @@ Public Class LayoutTests
         SetSetting(Lines, "SystemSchedule3SoCStopCharging", 855)
         File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
         Try
-            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, False))
+            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
             With MainWindow
                 Assert.Equal("Solar Hybrid (On Grid)", .cbApplicationType.Text)
                 Assert.Equal("Lithium LiFePO4", .cbBatteryType.Text)
@@ -69,6 +72,9 @@ Public Class LayoutTests
                 Assert.Equal(55.2D, .nudFloatV.Value)
                 Assert.Equal("Renewable Only", .cbSystemSchedule3ChargerLockout.Text)
                 Assert.Equal(85.5D, .nudSystemSchedule3SoCStopCharging.Value)
+                For Each Page As TabPage In {.tabCharger, .tabAC_Source, .tabPowerQuality, .tabSystemSchedule, .tabSysSched3}
+                    Assert.EndsWith("*", Page.Text)
+                Next
             End With
         Finally
             ' Back to the defaults, so the file is not remembered as the current configuration.
