@@ -193,6 +193,10 @@ Partial Friend Class fclsMain
     Friend WithEvents dtpTimeSchedule3DeassertTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpTimeSchedule4AssertTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpTimeSchedule4DeassertTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents gbAcCoupledInstantTrip As System.Windows.Forms.GroupBox
     Friend WithEvents gbACHistory_ACSolar As System.Windows.Forms.GroupBox
     Friend WithEvents gbACSourcePowerControlSysSched1 As System.Windows.Forms.GroupBox

@@ -474,6 +474,7 @@ Partial Friend Class fclsMain
         Me.lblAbsoluteVoltageLimitRange = New System.Windows.Forms.Label()
         Me.cbSoftBattery = New SP_LINK.AntiScrollComboBox()
         Me.lblSoftBattery = New System.Windows.Forms.Label()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.gbAcCoupledInstantTrip = New System.Windows.Forms.GroupBox()
         Me.lblAcCoupledHighBatteryTripDelay = New System.Windows.Forms.Label()
         Me.lblAcCoupledHighBatteryTripDelayRange = New System.Windows.Forms.Label()
@@ -806,6 +807,7 @@ Partial Friend Class fclsMain
         Me.lblDisableSourcePreTrip = New System.Windows.Forms.Label()
         Me.cbDisableSourcePreTrip = New SP_LINK.AntiScrollComboBox()
         Me.lblACInputChargeAlert = New System.Windows.Forms.Label()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.nudACInputChargeAlert = New System.Windows.Forms.NumericUpDown()
         Me.gbPower = New System.Windows.Forms.GroupBox()
         Me.cbAlternateMaxPowerUnits = New SP_LINK.AntiScrollComboBox()
@@ -834,6 +836,7 @@ Partial Friend Class fclsMain
         Me.lblSoCRenewAssistPeriodStopSoC = New System.Windows.Forms.Label()
         Me.nudSoCRenewAssistPeriodStopSoC = New System.Windows.Forms.NumericUpDown()
         Me.lblLowSoCToStartGen = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.nudLowSoCToStartGenStartSoC = New System.Windows.Forms.NumericUpDown()
         Me.lblLowSoCToStartGenStopSoCRange = New System.Windows.Forms.Label()
         Me.lblLowSoCToStartGenStartSoCRange = New System.Windows.Forms.Label()
@@ -901,6 +904,7 @@ Partial Friend Class fclsMain
         Me.NumericUpDown52 = New System.Windows.Forms.NumericUpDown()
         Me.panelGenSchedStart = New System.Windows.Forms.Panel()
         Me.lblGenLockOut = New System.Windows.Forms.Label()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.cbGenLockOut = New SP_LINK.AntiScrollComboBox()
         Me.lblGenLockOutStartTime = New System.Windows.Forms.Label()
         Me.dtpGenLockOutStartTime = New System.Windows.Forms.DateTimePicker()
@@ -6236,6 +6240,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabBattery()
         Me.tabBattery.SuspendLayout()
         Me.PnlBatteryTab.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
         Me.gbSOCSettings.SuspendLayout()
         Me.gbMidPointMonitoring.SuspendLayout()
         Me.gbLimits.SuspendLayout()
@@ -6254,8 +6259,7 @@ Partial Friend Class fclsMain
         Me.PnlBatteryTab.Controls.Add(Me.gbSOCSettings)
         Me.PnlBatteryTab.Controls.Add(Me.gbMidPointMonitoring)
         Me.PnlBatteryTab.Controls.Add(Me.gbLimits)
-        Me.PnlBatteryTab.Controls.Add(Me.cbSoftBattery)
-        Me.PnlBatteryTab.Controls.Add(Me.lblSoftBattery)
+        Me.PnlBatteryTab.Controls.Add(Me.GroupBox4)
         Me.PnlBatteryTab.Controls.Add(Me.gbAcCoupledInstantTrip)
         Me.PnlBatteryTab.Controls.Add(Me.gbBattEqualise)
         Me.PnlBatteryTab.Controls.Add(Me.gbBatteryBmsScaling)
@@ -6691,15 +6695,23 @@ Partial Friend Class fclsMain
         Me.lblAbsoluteVoltageLimitRange.Location = New System.Drawing.Point(245, 23)
         Me.lblAbsoluteVoltageLimitRange.Name = "lblAbsoluteVoltageLimitRange"
         Me.lblAbsoluteVoltageLimitRange.Text = "[48.0 - 68.4 V]"
+        'GroupBox4
+        Me.GroupBox4.Controls.Add(Me.lblSoftBattery)
+        Me.GroupBox4.Controls.Add(Me.cbSoftBattery)
+        Me.GroupBox4.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(185, 48)
+        Me.GroupBox4.TabIndex = 0
+        Me.GroupBox4.Text = "Soft Battery"
         'cbSoftBattery
         Me.cbSoftBattery.Items.AddRange(New Object() {"Disabled", "Softness 1", "Softness 2", "Softness 3", "Softness 4", "Softness 5", "Softness 6"})
-        Me.cbSoftBattery.Location = New System.Drawing.Point(93, 3)
+        Me.cbSoftBattery.Location = New System.Drawing.Point(80, 17)
         Me.cbSoftBattery.Name = "cbSoftBattery"
         Me.cbSoftBattery.Size = New System.Drawing.Size(98, 21)
         Me.cbSoftBattery.TabIndex = 3
         'lblSoftBattery
         Me.lblSoftBattery.AutoSize = True
-        Me.lblSoftBattery.Location = New System.Drawing.Point(3, 7)
+        Me.lblSoftBattery.Location = New System.Drawing.Point(8, 20)
         Me.lblSoftBattery.Name = "lblSoftBattery"
         Me.lblSoftBattery.Text = "Soft Battery"
         'gbAcCoupledInstantTrip
@@ -7049,6 +7061,8 @@ Partial Friend Class fclsMain
         Me.gbMidPointMonitoring.PerformLayout()
         Me.gbSOCSettings.ResumeLayout(False)
         Me.gbSOCSettings.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
         Me.PnlBatteryTab.ResumeLayout(False)
         Me.PnlBatteryTab.PerformLayout()
         Me.tabBattery.ResumeLayout(False)
@@ -8109,6 +8123,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabACInput()
         Me.tabACInput.SuspendLayout()
         Me.panelACInput.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
         Me.gbAcSourceLogging.SuspendLayout()
         Me.gbGridCapacitySchedule.SuspendLayout()
         Me.gbAcChargerLockoutSchedule.SuspendLayout()
@@ -8131,8 +8146,7 @@ Partial Friend Class fclsMain
         Me.panelACInput.Controls.Add(Me.gbACExportPowerLimit)
         Me.panelACInput.Controls.Add(Me.gbAcceptableRange)
         Me.panelACInput.Controls.Add(Me.gbDisableSourcePretrip)
-        Me.panelACInput.Controls.Add(Me.lblACInputChargeAlert)
-        Me.panelACInput.Controls.Add(Me.nudACInputChargeAlert)
+        Me.panelACInput.Controls.Add(Me.GroupBox3)
         Me.panelACInput.Controls.Add(Me.gbPower)
         Me.panelACInput.Controls.Add(Me.gbACInputLockout)
         Me.panelACInput.Dock = System.Windows.Forms.DockStyle.Fill
@@ -9058,13 +9072,21 @@ Partial Friend Class fclsMain
         Me.cbDisableSourcePreTrip.Name = "cbDisableSourcePreTrip"
         Me.cbDisableSourcePreTrip.Size = New System.Drawing.Size(90, 21)
         Me.cbDisableSourcePreTrip.TabIndex = 1
+        'GroupBox3
+        Me.GroupBox3.Controls.Add(Me.lblACInputChargeAlert)
+        Me.GroupBox3.Controls.Add(Me.nudACInputChargeAlert)
+        Me.GroupBox3.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(216, 48)
+        Me.GroupBox3.TabIndex = 0
+        Me.GroupBox3.Text = "Charge Alert"
         'lblACInputChargeAlert
         Me.lblACInputChargeAlert.AutoSize = True
-        Me.lblACInputChargeAlert.Location = New System.Drawing.Point(3, 6)
+        Me.lblACInputChargeAlert.Location = New System.Drawing.Point(8, 20)
         Me.lblACInputChargeAlert.Name = "lblACInputChargeAlert"
         Me.lblACInputChargeAlert.Text = "AC Input Charge Alert"
         'nudACInputChargeAlert
-        Me.nudACInputChargeAlert.Location = New System.Drawing.Point(152, 3)
+        Me.nudACInputChargeAlert.Location = New System.Drawing.Point(134, 17)
         Me.nudACInputChargeAlert.Maximum = 1000D
         Me.nudACInputChargeAlert.Name = "nudACInputChargeAlert"
         Me.nudACInputChargeAlert.Size = New System.Drawing.Size(75, 20)
@@ -9182,6 +9204,8 @@ Partial Friend Class fclsMain
         Me.gbGridCapacitySchedule.PerformLayout()
         Me.gbAcSourceLogging.ResumeLayout(False)
         Me.gbAcSourceLogging.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
         Me.panelACInput.ResumeLayout(False)
         Me.panelACInput.PerformLayout()
         Me.tabACInput.ResumeLayout(False)
@@ -9195,6 +9219,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabGenAutoStart()
         Me.tabGenAutoStart.SuspendLayout()
         Me.panelGenAutoStart.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
         Me.gbOnSOCRenewableAssist.SuspendLayout()
         Me.gbOnSoCRenewablePreffered.SuspendLayout()
         Me.gbOnSoCNightAssist.SuspendLayout()
@@ -9211,20 +9236,7 @@ Partial Friend Class fclsMain
         'panelGenAutoStart
         Me.panelGenAutoStart.AutoScroll = True
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSOCRenewableAssist)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGen)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowSoCToStartGenStartSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStopSoCRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStartSoCRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStopSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStartSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowSoCToStartGenStopSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.cbLowSoCToStartGen)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenFullLoadRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenNoLoadRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenFullLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowBatteryToStartGenFullLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenNoLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowBatteryToStartGenNoLoad)
+        Me.panelGenAutoStart.Controls.Add(Me.GroupBox1)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCRenewablePreffered)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCNightAssist)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCNormal)
@@ -9310,67 +9322,87 @@ Partial Friend Class fclsMain
         Me.nudSoCRenewAssistPeriodStopSoC.Name = "nudSoCRenewAssistPeriodStopSoC"
         Me.nudSoCRenewAssistPeriodStopSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudSoCRenewAssistPeriodStopSoC.TabIndex = 9
+        'GroupBox1
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGen)
+        Me.GroupBox1.Controls.Add(Me.cbLowSoCToStartGen)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStartSoC)
+        Me.GroupBox1.Controls.Add(Me.nudLowSoCToStartGenStartSoC)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStartSoCRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStopSoC)
+        Me.GroupBox1.Controls.Add(Me.nudLowSoCToStartGenStopSoC)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStopSoCRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenFullLoad)
+        Me.GroupBox1.Controls.Add(Me.nudLowBatteryToStartGenFullLoad)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenFullLoadRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenNoLoad)
+        Me.GroupBox1.Controls.Add(Me.nudLowBatteryToStartGenNoLoad)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenNoLoadRange)
+        Me.GroupBox1.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(414, 146)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.Text = "On Low Battery"
         'lblLowSoCToStartGen
         Me.lblLowSoCToStartGen.AutoSize = True
-        Me.lblLowSoCToStartGen.Location = New System.Drawing.Point(3, 7)
+        Me.lblLowSoCToStartGen.Location = New System.Drawing.Point(8, 21)
         Me.lblLowSoCToStartGen.Name = "lblLowSoCToStartGen"
         Me.lblLowSoCToStartGen.Text = "Low SoC To Start Gen"
         'nudLowSoCToStartGenStartSoC
-        Me.nudLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(238, 29)
+        Me.nudLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(243, 43)
         Me.nudLowSoCToStartGenStartSoC.Name = "nudLowSoCToStartGenStartSoC"
         Me.nudLowSoCToStartGenStartSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudLowSoCToStartGenStartSoC.TabIndex = 2
         'lblLowSoCToStartGenStopSoCRange
         Me.lblLowSoCToStartGenStopSoCRange.AutoSize = True
-        Me.lblLowSoCToStartGenStopSoCRange.Location = New System.Drawing.Point(319, 57)
+        Me.lblLowSoCToStartGenStopSoCRange.Location = New System.Drawing.Point(324, 71)
         Me.lblLowSoCToStartGenStopSoCRange.Name = "lblLowSoCToStartGenStopSoCRange"
         Me.lblLowSoCToStartGenStopSoCRange.Text = "[0 - 100 %]"
         'lblLowSoCToStartGenStartSoCRange
         Me.lblLowSoCToStartGenStartSoCRange.AutoSize = True
-        Me.lblLowSoCToStartGenStartSoCRange.Location = New System.Drawing.Point(319, 32)
+        Me.lblLowSoCToStartGenStartSoCRange.Location = New System.Drawing.Point(324, 46)
         Me.lblLowSoCToStartGenStartSoCRange.Name = "lblLowSoCToStartGenStartSoCRange"
         Me.lblLowSoCToStartGenStartSoCRange.Text = "[0 - 100 %]"
         'lblLowSoCToStartGenStopSoC
         Me.lblLowSoCToStartGenStopSoC.AutoSize = True
-        Me.lblLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(3, 57)
+        Me.lblLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(8, 71)
         Me.lblLowSoCToStartGenStopSoC.Name = "lblLowSoCToStartGenStopSoC"
         Me.lblLowSoCToStartGenStopSoC.Text = "Low SoC To Start Gen Stop SoC"
         'lblLowSoCToStartGenStartSoC
         Me.lblLowSoCToStartGenStartSoC.AutoSize = True
-        Me.lblLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(3, 32)
+        Me.lblLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(8, 46)
         Me.lblLowSoCToStartGenStartSoC.Name = "lblLowSoCToStartGenStartSoC"
         Me.lblLowSoCToStartGenStartSoC.Text = "Low SoC To Start Gen Start SoC"
         'nudLowSoCToStartGenStopSoC
-        Me.nudLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(238, 54)
+        Me.nudLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(243, 68)
         Me.nudLowSoCToStartGenStopSoC.Name = "nudLowSoCToStartGenStopSoC"
         Me.nudLowSoCToStartGenStopSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudLowSoCToStartGenStopSoC.TabIndex = 7
         'cbLowSoCToStartGen
         Me.cbLowSoCToStartGen.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbLowSoCToStartGen.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbLowSoCToStartGen.Location = New System.Drawing.Point(238, 3)
+        Me.cbLowSoCToStartGen.Location = New System.Drawing.Point(243, 17)
         Me.cbLowSoCToStartGen.Name = "cbLowSoCToStartGen"
         Me.cbLowSoCToStartGen.Size = New System.Drawing.Size(90, 21)
         Me.cbLowSoCToStartGen.TabIndex = 8
         'lblLowBatteryToStartGenFullLoadRange
         Me.lblLowBatteryToStartGenFullLoadRange.AutoSize = True
-        Me.lblLowBatteryToStartGenFullLoadRange.Location = New System.Drawing.Point(319, 82)
+        Me.lblLowBatteryToStartGenFullLoadRange.Location = New System.Drawing.Point(324, 96)
         Me.lblLowBatteryToStartGenFullLoadRange.Name = "lblLowBatteryToStartGenFullLoadRange"
         Me.lblLowBatteryToStartGenFullLoadRange.Text = "[39.6 - 55.2 V]"
         'lblLowBatteryToStartGenNoLoadRange
         Me.lblLowBatteryToStartGenNoLoadRange.AutoSize = True
-        Me.lblLowBatteryToStartGenNoLoadRange.Location = New System.Drawing.Point(319, 107)
+        Me.lblLowBatteryToStartGenNoLoadRange.Location = New System.Drawing.Point(324, 121)
         Me.lblLowBatteryToStartGenNoLoadRange.Name = "lblLowBatteryToStartGenNoLoadRange"
         Me.lblLowBatteryToStartGenNoLoadRange.Text = "[39.6 - 55.2 V]"
         'lblLowBatteryToStartGenFullLoad
         Me.lblLowBatteryToStartGenFullLoad.AutoSize = True
-        Me.lblLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(3, 82)
+        Me.lblLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(8, 96)
         Me.lblLowBatteryToStartGenFullLoad.Name = "lblLowBatteryToStartGenFullLoad"
         Me.lblLowBatteryToStartGenFullLoad.Text = "Low Battery To Start Gen Full Load"
         'nudLowBatteryToStartGenFullLoad
         Me.nudLowBatteryToStartGenFullLoad.DecimalPlaces = 1
         Me.nudLowBatteryToStartGenFullLoad.Increment = 0.1D
-        Me.nudLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(238, 79)
+        Me.nudLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(243, 93)
         Me.nudLowBatteryToStartGenFullLoad.Maximum = 55.2D
         Me.nudLowBatteryToStartGenFullLoad.Minimum = 39.6D
         Me.nudLowBatteryToStartGenFullLoad.Name = "nudLowBatteryToStartGenFullLoad"
@@ -9378,13 +9410,13 @@ Partial Friend Class fclsMain
         Me.nudLowBatteryToStartGenFullLoad.TabIndex = 12
         'lblLowBatteryToStartGenNoLoad
         Me.lblLowBatteryToStartGenNoLoad.AutoSize = True
-        Me.lblLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(3, 107)
+        Me.lblLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(8, 121)
         Me.lblLowBatteryToStartGenNoLoad.Name = "lblLowBatteryToStartGenNoLoad"
         Me.lblLowBatteryToStartGenNoLoad.Text = "Low Battery To Start Gen No Load"
         'nudLowBatteryToStartGenNoLoad
         Me.nudLowBatteryToStartGenNoLoad.DecimalPlaces = 1
         Me.nudLowBatteryToStartGenNoLoad.Increment = 0.1D
-        Me.nudLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(238, 104)
+        Me.nudLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(243, 118)
         Me.nudLowBatteryToStartGenNoLoad.Maximum = 55.2D
         Me.nudLowBatteryToStartGenNoLoad.Minimum = 39.6D
         Me.nudLowBatteryToStartGenNoLoad.Name = "nudLowBatteryToStartGenNoLoad"
@@ -9745,6 +9777,8 @@ Partial Friend Class fclsMain
         Me.gbOnSoCRenewablePreffered.PerformLayout()
         Me.gbOnSOCRenewableAssist.ResumeLayout(False)
         Me.gbOnSOCRenewableAssist.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
         Me.panelGenAutoStart.ResumeLayout(False)
         Me.panelGenAutoStart.PerformLayout()
         Me.tabGenAutoStart.ResumeLayout(False)
@@ -9758,6 +9792,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabGenScheduleStart()
         Me.tabGenScheduleStart.SuspendLayout()
         Me.panelGenSchedStart.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
         Me.gbFallBackSchedule.SuspendLayout()
         Me.gbRunSchedule.SuspendLayout()
         'tabGenScheduleStart
@@ -9768,12 +9803,7 @@ Partial Friend Class fclsMain
         Me.tabGenScheduleStart.Text = "Generator Schedule"
         'panelGenSchedStart
         Me.panelGenSchedStart.AutoScroll = True
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOut)
-        Me.panelGenSchedStart.Controls.Add(Me.cbGenLockOut)
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOutStartTime)
-        Me.panelGenSchedStart.Controls.Add(Me.dtpGenLockOutStartTime)
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOutStopTime)
-        Me.panelGenSchedStart.Controls.Add(Me.dtpGenLockOutStopTime)
+        Me.panelGenSchedStart.Controls.Add(Me.GroupBox2)
         Me.panelGenSchedStart.Controls.Add(Me.gbFallBackSchedule)
         Me.panelGenSchedStart.Controls.Add(Me.gbRunSchedule)
         Me.panelGenSchedStart.Dock = System.Windows.Forms.DockStyle.Fill
@@ -9781,40 +9811,52 @@ Partial Friend Class fclsMain
         Me.panelGenSchedStart.Name = "panelGenSchedStart"
         Me.panelGenSchedStart.Size = New System.Drawing.Size(970, 416)
         Me.panelGenSchedStart.TabIndex = 0
+        'GroupBox2
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOut)
+        Me.GroupBox2.Controls.Add(Me.cbGenLockOut)
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOutStartTime)
+        Me.GroupBox2.Controls.Add(Me.dtpGenLockOutStartTime)
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOutStopTime)
+        Me.GroupBox2.Controls.Add(Me.dtpGenLockOutStopTime)
+        Me.GroupBox2.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(248, 95)
+        Me.GroupBox2.TabIndex = 0
+        Me.GroupBox2.Text = "Gen Lock Out"
         'lblGenLockOut
         Me.lblGenLockOut.AutoSize = True
-        Me.lblGenLockOut.Location = New System.Drawing.Point(3, 7)
+        Me.lblGenLockOut.Location = New System.Drawing.Point(8, 21)
         Me.lblGenLockOut.Name = "lblGenLockOut"
         Me.lblGenLockOut.Text = "Gen Lock Out"
         'cbGenLockOut
         Me.cbGenLockOut.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbGenLockOut.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbGenLockOut.Location = New System.Drawing.Point(165, 3)
+        Me.cbGenLockOut.Location = New System.Drawing.Point(150, 17)
         Me.cbGenLockOut.Name = "cbGenLockOut"
         Me.cbGenLockOut.Size = New System.Drawing.Size(90, 21)
         Me.cbGenLockOut.TabIndex = 1
         'lblGenLockOutStartTime
         Me.lblGenLockOutStartTime.AutoSize = True
-        Me.lblGenLockOutStartTime.Location = New System.Drawing.Point(3, 32)
+        Me.lblGenLockOutStartTime.Location = New System.Drawing.Point(8, 46)
         Me.lblGenLockOutStartTime.Name = "lblGenLockOutStartTime"
         Me.lblGenLockOutStartTime.Text = "Gen Lock Out Start Time"
         'dtpGenLockOutStartTime
         Me.dtpGenLockOutStartTime.CustomFormat = "HH:mm"
         Me.dtpGenLockOutStartTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpGenLockOutStartTime.Location = New System.Drawing.Point(165, 29)
+        Me.dtpGenLockOutStartTime.Location = New System.Drawing.Point(150, 43)
         Me.dtpGenLockOutStartTime.Name = "dtpGenLockOutStartTime"
         Me.dtpGenLockOutStartTime.ShowUpDown = True
         Me.dtpGenLockOutStartTime.Size = New System.Drawing.Size(70, 20)
         Me.dtpGenLockOutStartTime.TabIndex = 3
         'lblGenLockOutStopTime
         Me.lblGenLockOutStopTime.AutoSize = True
-        Me.lblGenLockOutStopTime.Location = New System.Drawing.Point(3, 57)
+        Me.lblGenLockOutStopTime.Location = New System.Drawing.Point(8, 71)
         Me.lblGenLockOutStopTime.Name = "lblGenLockOutStopTime"
         Me.lblGenLockOutStopTime.Text = "Gen Lock Out Stop Time"
         'dtpGenLockOutStopTime
         Me.dtpGenLockOutStopTime.CustomFormat = "HH:mm"
         Me.dtpGenLockOutStopTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpGenLockOutStopTime.Location = New System.Drawing.Point(165, 54)
+        Me.dtpGenLockOutStopTime.Location = New System.Drawing.Point(150, 68)
         Me.dtpGenLockOutStopTime.Name = "dtpGenLockOutStopTime"
         Me.dtpGenLockOutStopTime.ShowUpDown = True
         Me.dtpGenLockOutStopTime.Size = New System.Drawing.Size(70, 20)
@@ -10434,6 +10476,8 @@ Partial Friend Class fclsMain
         Me.gbRunSchedule.PerformLayout()
         Me.gbFallBackSchedule.ResumeLayout(False)
         Me.gbFallBackSchedule.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
         Me.panelGenSchedStart.ResumeLayout(False)
         Me.panelGenSchedStart.PerformLayout()
         Me.tabGenScheduleStart.ResumeLayout(False)

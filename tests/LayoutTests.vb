@@ -55,6 +55,7 @@ Public Class LayoutTests
         SetSetting(Lines, "Shunt1Name", 1)
         SetSetting(Lines, "AcCoupledFrequencyRampLimit", 515)
         SetSetting(Lines, "FloatV", 2300)
+        SetSetting(Lines, "LowBatteryToStartGenNoLoad", 1875)
         SetSetting(Lines, "SystemSchedule3ChargerLockout", 1)
         SetSetting(Lines, "SystemSchedule3SoCStopCharging", 855)
         File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
@@ -70,9 +71,10 @@ Public Class LayoutTests
                 Assert.Equal("Solar", .cbShunt1Name.Text)
                 Assert.Equal(51.5D, .nudAcCoupledFrequencyRampLimit.Value)
                 Assert.Equal(55.2D, .nudFloatV.Value)
+                Assert.Equal(45D, .nudLowBatteryToStartGenNoLoad.Value)
                 Assert.Equal("Renewable Only", .cbSystemSchedule3ChargerLockout.Text)
                 Assert.Equal(85.5D, .nudSystemSchedule3SoCStopCharging.Value)
-                For Each Page As TabPage In {.tabCharger, .tabAC_Source, .tabPowerQuality, .tabSystemSchedule, .tabSysSched3}
+                For Each Page As TabPage In {.tabCharger, .tabAC_Source, .tabGenAutoStart, .tabPowerQuality, .tabSystemSchedule, .tabSysSched3}
                     Assert.EndsWith("*", Page.Text)
                 Next
             End With
