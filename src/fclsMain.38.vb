@@ -477,16 +477,19 @@ Partial Friend Class fclsMain
 
 
             If PrintDialog.ShowDialog() = DialogResult.OK Then
+                ' Mono's printing reports no printable area: the whole paper stands in for it there.
+                Dim PrintableArea As RectangleF = PrintDoc.DefaultPageSettings.PrintableArea
+                If PrintableArea.IsEmpty Then PrintableArea = New RectangleF(0, 0, PrintDoc.DefaultPageSettings.PaperSize.Width, PrintDoc.DefaultPageSettings.PaperSize.Height)
                 ' Landscape is chosen when the printable area is taller than wide, matching the
                 ' wide image built below.
-                If PrintDoc.DefaultPageSettings.PrintableArea.Height > PrintDoc.DefaultPageSettings.PrintableArea.Width Then
+                If PrintableArea.Height > PrintableArea.Width Then
                     PrintDoc.DefaultPageSettings.Landscape = True
                 Else
                     PrintDoc.DefaultPageSettings.Landscape = False
                 End If
                 ' The captured panel is replaced by the full page image, which PrintDoc_PrintPage
                 ' draws.
-                PrintImg = MakeWiringDiagramBitmap(PrintImg, CInt(PrintDoc.DefaultPageSettings.PrintableArea.Width), CInt(PrintDoc.DefaultPageSettings.PrintableArea.Height))
+                PrintImg = MakeWiringDiagramBitmap(PrintImg, CInt(PrintableArea.Width), CInt(PrintableArea.Height))
                 PrintDoc.Print()
 
             End If

@@ -4201,7 +4201,6 @@ Partial Friend Class fclsMain
         'RecieveTimeOutTimer
         Me.RecieveTimeOutTimer.Interval = 1000
         'MainFormTimer
-        Me.MainFormTimer.Enabled = True
         Me.MainFormTimer.Interval = 125
         'tmrRe_enableQvPanel
         Me.tmrRe_enableQvPanel.Interval = 500
