@@ -3710,10 +3710,12 @@ Partial Friend Class fclsMain
         Me.mnuSiteSaveAs.Text = "Save &As..."
         'mnuEmaxxToolStripSeparator
         Me.mnuEmaxxToolStripSeparator.Name = "mnuEmaxxToolStripSeparator"
+        Me.mnuEmaxxToolStripSeparator.Visible = False
         'mnuEmaxxSettings
         Me.mnuEmaxxSettings.Name = "mnuEmaxxSettings"
         Me.mnuEmaxxSettings.Size = New System.Drawing.Size(150, 22)
         Me.mnuEmaxxSettings.Text = "E-Maxx Se&ttings"
+        Me.mnuEmaxxSettings.Visible = False
         'mnuUnitConfig
         Me.mnuUnitConfig.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuConfigNew, Me.mnuConfigOpen, Me.mnuConfigSave, Me.mnuConfigSaveAs})
         Me.mnuUnitConfig.Name = "mnuUnitConfig"
@@ -3757,6 +3759,7 @@ Partial Friend Class fclsMain
         Me.mnuDisconnect.Size = New System.Drawing.Size(117, 22)
         Me.mnuDisconnect.Text = "&Disconnect"
         'mnuAutoDisconect
+        Me.mnuAutoDisconect.CheckOnClick = True
         Me.mnuAutoDisconect.Name = "mnuAutoDisconect"
         Me.mnuAutoDisconect.Size = New System.Drawing.Size(150, 22)
         Me.mnuAutoDisconect.Text = "&Auto Disconnect"
@@ -3794,10 +3797,12 @@ Partial Friend Class fclsMain
         Me.mnuCustomDownload.Size = New System.Drawing.Size(170, 22)
         Me.mnuCustomDownload.Text = "&Custom Download..."
         'mnuDisconectOnDownloadCompletion
+        Me.mnuDisconectOnDownloadCompletion.CheckOnClick = True
         Me.mnuDisconectOnDownloadCompletion.Name = "mnuDisconectOnDownloadCompletion"
         Me.mnuDisconectOnDownloadCompletion.Size = New System.Drawing.Size(269, 22)
         Me.mnuDisconectOnDownloadCompletion.Text = "&Disconnect On Download Completion"
         'mnuDisplayAmps
+        Me.mnuDisplayAmps.CheckOnClick = True
         Me.mnuDisplayAmps.Name = "mnuDisplayAmps"
         Me.mnuDisplayAmps.Size = New System.Drawing.Size(130, 22)
         Me.mnuDisplayAmps.Text = "Display &Amps"
@@ -3829,6 +3834,7 @@ Partial Friend Class fclsMain
         Me.mnuHowToAccessHelp.Size = New System.Drawing.Size(170, 22)
         Me.mnuHowToAccessHelp.Text = "&How To Access Help"
         'mnuShowHelpOnStartUp
+        Me.mnuShowHelpOnStartUp.CheckOnClick = True
         Me.mnuShowHelpOnStartUp.Name = "mnuShowHelpOnStartUp"
         Me.mnuShowHelpOnStartUp.Size = New System.Drawing.Size(190, 22)
         Me.mnuShowHelpOnStartUp.Text = "&Show Help On Start Up"
@@ -5356,6 +5362,7 @@ Partial Friend Class fclsMain
         Me.lblExpansionCardType.Name = "lblExpansionCardType"
         Me.lblExpansionCardType.Text = "Expansion Card Type"
         'cbExpansionCardType
+        Me.cbExpansionCardType.Items.AddRange(New Object() {"Current Sum Card", "SP PRO Current Sum Card", "SP PRO 4 GPRS Modem", "SP PRO 4 Direct & GPRS Modem", "SP PRO Fridge Card", "SP PRO DigIn Card"})
         Me.cbExpansionCardType.Location = New System.Drawing.Point(139, 3)
         Me.cbExpansionCardType.Name = "cbExpansionCardType"
         Me.cbExpansionCardType.Size = New System.Drawing.Size(90, 21)

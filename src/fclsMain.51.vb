@@ -160,6 +160,19 @@ Partial Friend Class fclsMain
 
 #End Region
 
+#Region "File menu"
+
+    ''' <summary>
+    ''' File › Save All: the site as Site › Save does it, then its configuration as Configuration ›
+    ''' Save does, whose file is named after the site's folder. A site not saved (Save As cancelled)
+    ''' stops it.
+    ''' </summary>
+    Private Sub mnuSaveAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAll.Click
+        If fnSaveSiteOrSaveSiteAs(False) Then mConfig.fnSaveConfigOrSaveConfigAs(False, False)
+    End Sub
+
+#End Region
+
 #Region "Live readings refresh rate"
 
     ''' <summary>

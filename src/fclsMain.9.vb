@@ -114,7 +114,7 @@ Partial Friend Class fclsMain
         End If
     End Sub
 
-    Friend Sub CreateNewEmaxxSite()
+    Friend Sub CreateNewEmaxxSite() Handles mnuSiteNewEmaxx.Click
         If ConnectionStatus <> enConnectionStatus.Disconnected Then Exit Sub 'this can occur if the F11 key is pressed and this is not yet disabled.
 
         ' Same guards as mnuSiteNew_Click, but the EasyStart guide is never opened from here.
