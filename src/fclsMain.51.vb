@@ -111,6 +111,9 @@ Partial Friend Class fclsMain
     ''' acts during the connection (CheckTime), and /Max and /Min in GetLastWindowPostion.
     ''' </summary>
     Private Sub RunCommandLineActions()
+        ' Mono shows a window that Load minimised as a normal one and applies a new state only
+        ' after Shown, so /Min is applied again once Shown has run.
+        If FoundCLI_Minimise Then BeginInvoke(New MethodInvoker(Sub() WindowState = FormWindowState.Minimized))
         If FoundCLI_Download_SiteFile Then
             If CurrentSiteFileNameAndLoc <> "" Then
                 subConnectToInverterFromFileMenu(enConnectionPurpose.Normal)
