@@ -96,7 +96,9 @@ Partial Friend Class fclsMain
     ''' </summary>
     Private Sub fclsMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If NormalSpLinkStart And mnuShowHelpOnStartUp.Checked Then fclsHelpOnHelp.display(fclsHelpOnHelp.enViewMode.FromSPLINK)
-        RunCommandLineActions()
+        ' Mono applies a new window state only once Shown has run, so the command-line actions,
+        ' which maximise or minimise the window, run just after it.
+        BeginInvoke(New MethodInvoker(AddressOf RunCommandLineActions))
     End Sub
 
 #End Region
@@ -111,9 +113,8 @@ Partial Friend Class fclsMain
     ''' acts during the connection (CheckTime), and /Max and /Min in GetLastWindowPostion.
     ''' </summary>
     Private Sub RunCommandLineActions()
-        ' Mono shows a window that Load minimised as a normal one and applies a new state only
-        ' after Shown, so /Min is applied again once Shown has run.
-        If FoundCLI_Minimise Then BeginInvoke(New MethodInvoker(Sub() WindowState = FormWindowState.Minimized))
+        ' Mono shows a window that Load minimised as a normal one, so /Min is applied again.
+        If FoundCLI_Minimise Then WindowState = FormWindowState.Minimized
         If FoundCLI_Download_SiteFile Then
             If CurrentSiteFileNameAndLoc <> "" Then
                 subConnectToInverterFromFileMenu(enConnectionPurpose.Normal)
