@@ -5373,9 +5373,9 @@ Partial Friend Class fclsMain
         Me.lblExpansionCardType.Text = "Expansion Card Type"
         'cbExpansionCardType
         Me.cbExpansionCardType.Items.AddRange(New Object() {"Current Sum Card", "SP PRO Current Sum Card", "SP PRO 4 GPRS Modem", "SP PRO 4 Direct & GPRS Modem", "SP PRO Fridge Card", "SP PRO DigIn Card"})
-        Me.cbExpansionCardType.Location = New System.Drawing.Point(139, 3)
+        Me.cbExpansionCardType.Location = New System.Drawing.Point(3, 24)
         Me.cbExpansionCardType.Name = "cbExpansionCardType"
-        Me.cbExpansionCardType.Size = New System.Drawing.Size(90, 21)
+        Me.cbExpansionCardType.Size = New System.Drawing.Size(260, 21)
         Me.cbExpansionCardType.TabIndex = 3
         'tabUnExposedSettings
         Me.tabUnExposedSettings.AutoScroll = True
