@@ -435,7 +435,7 @@ Partial Module DefaultSettingsTemplate
             {"YearToDateRollOverDay", "1"}, _
             {"YearToDateRollOverMonth", "1"}, _
             {"", "0"}, _
-            {"MaxPeakACVoltage", "350"}, _
+            {"MaxPeakACVoltage", "125"}, _
             {"OveridePartialSoCStop", "0"}, _
             {"GeneratorFaultInputEdge", "0"}, _
             {"GeneratorLowFuelInputEdge", "0"}, _
