@@ -303,11 +303,14 @@ Module mFileAndFolderFunctions
                 CurrentPosition = 3
             End If
 
-            FirstBackslash = InStr((CurrentPosition + 1), FileName, "\", CompareMethod.Text)
+            ' A path with no backslash is searched for the system's own separator instead.
+            Dim Separator As String = If(InStr(FileName, "\") > 0, "\", IO.Path.DirectorySeparatorChar)
+
+            FirstBackslash = InStr((CurrentPosition + 1), FileName, Separator, CompareMethod.Text)
 
             ' Leaves CurrentPosition at the 1-based position of the last backslash.
             Do
-                OriginalPosition = InStr((CurrentPosition + 1), FileName, "\", CompareMethod.Text)
+                OriginalPosition = InStr((CurrentPosition + 1), FileName, Separator, CompareMethod.Text)
                 If OriginalPosition = 0 Then Exit Do
                 CurrentPosition = OriginalPosition
             Loop
