@@ -211,7 +211,9 @@ Partial Module DefaultSettingsTemplate
         }
 
         ' The battery block (&HC180 on), one row per register; voltages are millivolts per 2 V
-        ' cell. Columns 1 to 10 are the battery types as subLoadBatteryTypeDefaultsFromFile picks
+        ' cell, within the checks made before a configuration is saved (the absolute voltage limit
+        ' at most the high DC alert clear, the initial return voltage under 95 % of the float
+        ' return). Columns 1 to 10 are the battery types as subLoadBatteryTypeDefaultsFromFile picks
         ' them: Lead Acid Flooded, Lead Acid Sealed, Lithium LiFePO4, Custom, BMS - LG Chem,
         ' BMS - BYD, BMS - Sonnenschein, BMS - RedFlow ZBM2, BMS - Pylontech, Lithium genZ.
         BatterySettingDefaults = New String(,) { _
@@ -220,7 +222,7 @@ Partial Module DefaultSettingsTemplate
             {"LowDcShutDownRecovery", "2042", "2042", "2083", "2042", "2083", "2083", "2042", "2083", "2083", "2083"}, _
             {"HighDcAlert", "2500", "2458", "2333", "2458", "2333", "2333", "2458", "2333", "2333", "2333"}, _
             {"HighDcAlertClear", "2458", "2417", "2292", "2417", "2292", "2292", "2417", "2292", "2292", "2292"}, _
-            {"InitialReturnVoltage", "2083", "2083", "2125", "2083", "2125", "2125", "2083", "2125", "2125", "2125"}, _
+            {"InitialReturnVoltage", "2042", "2042", "2042", "2042", "2042", "2042", "2042", "2042", "2042", "2042"}, _
             {"MaximumChargeCapability", "200", "200", "500", "200", "500", "500", "200", "500", "500", "500"}, _
             {"InitialChargeV", "2450", "2400", "2300", "2400", "2300", "2300", "2400", "2300", "2300", "2300"}, _
             {"InitialChargeI", "20", "20", "50", "20", "50", "50", "20", "50", "50", "50"}, _
@@ -249,7 +251,7 @@ Partial Module DefaultSettingsTemplate
             {"BulkBatteryChargeEfficiency", "90", "90", "98", "90", "98", "98", "90", "98", "98", "98"}, _
             {"AbsorbBatteryChargeEfficiency", "85", "85", "98", "85", "98", "98", "85", "98", "98", "98"}, _
             {"MaxDaysBetweenPeriodicEqualise", "30", "30", "30", "30", "30", "30", "30", "30", "30", "30"}, _
-            {"AbsoluteVoltageLimit", "2583", "2542", "2375", "2542", "2375", "2375", "2542", "2375", "2375", "2375"}, _
+            {"AbsoluteVoltageLimit", "2458", "2417", "2292", "2417", "2292", "2292", "2417", "2292", "2292", "2292"}, _
             {"BackOffTemperature", "45", "45", "45", "45", "45", "45", "45", "45", "45", "45"}, _
             {"BackOffRate", "10", "10", "10", "10", "10", "10", "10", "10", "10", "10"}, _
             {"StopSoCOverridePeriodicFloat", "100", "100", "100", "100", "100", "100", "100", "100", "100", "100"}, _

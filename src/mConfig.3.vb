@@ -366,6 +366,9 @@ Partial Module mConfig
 
             'repeat for battery type
             Dim BatteryConfigOptionSelected As UShort = CType(Val(TempConfigArrayRead(5, 1)), UShort)
+            ' Sealed (type 0) lies in column 2 and Flooded (type 1) in column 1, as
+            ' subLoadBatteryTypeDefaultsFromFile picks them; the other types in column 1 + type.
+            If BatteryConfigOptionSelected < 2 Then BatteryConfigOptionSelected = CUShort(1 - BatteryConfigOptionSelected)
             For I = 0 To DefaultSettingsTemplate.BatterySettingDefaults.GetLength(0) - 1
                 TempCirConfigArrayRow(358 + I) = Val(DefaultSettingsTemplate.BatterySettingDefaults(I, 1 + BatteryConfigOptionSelected)).ToString
             Next

@@ -202,8 +202,9 @@ Module mFileAndFolderFunctions
         For Ctr2 As Integer = 0 To Dirs.Length - 1
 
             ' This is a prefix match on the source path, so "images" matches and so does any
-            ' sibling whose name starts with "images".
-            If Dirs(Ctr2).ToString.Contains(DirectoryToCopy.ToString & "\images") Then
+            ' sibling whose name starts with "images". GetDirectories joins the names on with the
+            ' system's separator.
+            If Dirs(Ctr2).ToString.Contains(DirectoryToCopy.ToString & IO.Path.DirectorySeparatorChar & "images") Then
 
                 subCopyDirectorieAndItsContents(Dirs(Ctr2), (NameAndLocToCopyTo & "\" & fnLastNameOfPath(Dirs(Ctr2))))
             End If
