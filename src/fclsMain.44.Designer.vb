@@ -3794,6 +3794,7 @@ Partial Friend Class fclsMain
         Me.mnuCustomDownload.Size = New System.Drawing.Size(170, 22)
         Me.mnuCustomDownload.Text = "&Custom Download..."
         'mnuDisconectOnDownloadCompletion
+        Me.mnuDisconectOnDownloadCompletion.CheckOnClick = True
         Me.mnuDisconectOnDownloadCompletion.Name = "mnuDisconectOnDownloadCompletion"
         Me.mnuDisconectOnDownloadCompletion.Size = New System.Drawing.Size(269, 22)
         Me.mnuDisconectOnDownloadCompletion.Text = "&Disconnect On Download Completion"

@@ -7,19 +7,7 @@ Public Class SiteTests
     Public Sub ANewSiteIsSavedOpenedRecalledAndCopied()
         Using New SiteRegistryKept
             Using Program As TheProgram = TheProgram.Start()
-                Dim Shots As New Threading.Thread(Sub()
-                                                      For i = 1 To 12
-                                                          Threading.Thread.Sleep(10000)
-                                                          Process.Start("import", "-window root /tmp/site2/t-" & i & ".png").WaitForExit()
-                                                      Next
-                                                  End Sub) With {.IsBackground = True}
-                Shots.Start()
-                Try
-                    Program.Run(AddressOf NewSiteRoundTrip, NewFolder())
-                Catch
-                    Process.Start("import", "-window root /tmp/site2/fail.png").WaitForExit()
-                    Throw
-                End Try
+                Program.Run(AddressOf NewSiteRoundTrip, NewFolder())
             End Using
         End Using
     End Sub
@@ -45,7 +33,9 @@ Public Class SiteTests
             .tbSelectLiveUsername.Text = "jo"
             .tbSelectLivePassword.Text = "s3cret pass"
             .tbBatteryInfo.Text = "48 V bank"
+            .nudBatterySize.Value = 900
         End With
+        ' A click on the site's picture chooses its image.
         WhenShown("Please Select An Image To Display As Your Site Image", Sub(Dialog) ChooseFile(Dialog, Picture))
         mSite.SelectSiteImage(MainWindow.picbSiteImagePreview, "Site")
 
@@ -71,11 +61,8 @@ Public Class SiteTests
 
         ' The recent-sites list in the Site menu opens it too.
         NewSite()
-        MainWindow.mruManager._refreshRecentFilesMenu()
-        For Each It In MainWindow.mnuSite.DropDownItems.OfType(Of ToolStripItem)
-            Console.WriteLine("MRU item: " & It.Text)
-        Next
-        MainWindow.mnuSite.DropDownItems.OfType(Of ToolStripItem).First(Function(Item) Item.Text.EndsWith(": Farm")).PerformClick()
+        MainWindow.mruManager._refreshRecentFilesMenu() ' as opening the Site menu does
+        MainWindow.mnuSite.DropDownItems.OfType(Of ToolStripItem).First(Function(Item) Item.Text.StartsWith("&0: ") And Item.Text.EndsWith(": Farm")).PerformClick()
         AssertFarmIsShown(SiteFolder)
 
         ' File › Save Site As copies the site's folder under its new name, its other pictures too.
@@ -90,8 +77,17 @@ Public Class SiteTests
         Assert.True(File.Exists(Path.Combine(CopyFolder, "Farm Config1.SPLC")))
         Assert.True(File.Exists(Path.Combine(CopyFolder, "images", "Farmhouse.jpg")))
         Assert.True(File.Exists(Path.Combine(CopyFolder, "images", "Barn.jpg")))
-        Assert.True(mSite.LoadUserDefinedSite(Path.Combine(CopyFolder, "Farm Copy.SPLS")))
+        Dim CopyFile As String = Path.Combine(CopyFolder, "Farm Copy.SPLS")
+        Assert.True(mSite.LoadUserDefinedSite(CopyFile))
         AssertFarmIsShown(CopyFolder)
+
+        ' A password this program did not encrypt costs only the password.
+        Dim Rows() As String = File.ReadAllLines(CopyFile)
+        Rows(Rows.Length - 1) = """Select.live Password:"",""not a password"""
+        File.WriteAllText(CopyFile, String.Join(vbCrLf, Rows))
+        Assert.True(mSite.LoadUserDefinedSite(CopyFile))
+        Assert.Equal("Farm", MainWindow.tbSiteName.Text)
+        Assert.Equal("", MainWindow.tbSelectLivePassword.Text)
     End Sub
 
     <Fact>
@@ -202,6 +198,7 @@ Public Class SiteTests
             Assert.Equal("jo", .tbSelectLiveUsername.Text)
             Assert.Equal("s3cret pass", .tbSelectLivePassword.Text)
             Assert.Equal("48 V bank", .tbBatteryInfo.Text)
+            Assert.Equal(900D, .nudBatterySize.Value)
             Assert.Equal(Path.Combine(SiteFolder, "images", "Farmhouse.jpg"), Path.GetFullPath(.picbSiteImagePreview.ImageLocation.Replace("\"c, "/"c)))
             Assert.Equal(Path.Combine(SiteFolder, "Farm Config1.SPLC"), Path.GetFullPath(.tbConfigFileWhichIsAssociatedToCurrentSite.Text.Replace("\"c, "/"c)))
         End With
