@@ -21,7 +21,9 @@ Public Class DownloadTests
                 Dim Before() As String = Directory.GetDirectories(Path.GetDirectoryName(SiteFile))
                 Dim CommandLine As New ProcessStartInfo("mono", """" & Path.Combine(TheProgram.ProgramFolder, "SPLINK.exe") & """ ""/PerformanceSite:" & SiteFile & """ /Download") With {.UseShellExecute = False}
                 Using Run As Process = Process.Start(CommandLine)
-                    Assert.True(Run.WaitForExit(120000), "The command-line download did not end.")
+                    Dim Ended As Boolean = Run.WaitForExit(120000)
+                    If Not Ended Then Run.Kill()
+                    Assert.True(Ended, "The command-line download did not end.")
                 End Using
                 Dim Folder As String = Directory.GetDirectories(Path.GetDirectoryName(SiteFile)).Except(Before).Single
                 Assert.Equal(6, Rows(Folder, "EventData").Length)
