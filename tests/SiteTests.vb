@@ -106,9 +106,9 @@ Public Class SiteTests
         ' Configuration › New, then settings away from the defaults, as the user changes them.
         MainWindow.mnuConfigNew.PerformClick()
         Dim Defaults As String = AllSettings()
-        WhenShown("SP LINK", Sub(Question) Press(Question, "Yes"))
+        WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
         MainWindow.cbApplicationType.Text = "Mobile"
-        WhenShown("SP LINK", Sub(Question) Press(Question, "Yes"))
+        WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
         MainWindow.cbBatteryType.Text = "Lead Acid Flooded"
         MainWindow.nudBatterySize.Value = 800
         Dim Chosen As String = AllSettings()
@@ -144,7 +144,7 @@ Public Class SiteTests
 
         MainWindow.mnuConfigNew.PerformClick()
         WhenShown("Please Select A Configuration File To Load", Sub(Dialog)
-                                                                      WhenShown("SP LINK", Sub(Question) Press(Question, "Yes"))
+                                                                      WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
                                                                       ChooseFile(Dialog, ConfigFile)
                                                                   End Sub)
         MainWindow.mnuConfigOpen.PerformClick()
@@ -180,7 +180,7 @@ Public Class SiteTests
     ''' is associated, an opened one once its paths are rebased onto its folder.
     ''' </summary>
     Private Shared Sub NewSite()
-        If mSite.SiteSettingHasChanged Then WhenShown("SP LINK", Sub(Question) Press(Question, "No"))
+        If mSite.SiteSettingHasChanged Then WhenShown("SP LINK", Sub(Question) PressButton(Question, "No"))
         WhenShown("Easy Start Guide", Sub(Guide) Guide.Close())
         MainWindow.mnuSiteNew.PerformClick()
     End Sub
@@ -237,7 +237,7 @@ Friend Module DialogAnswers
     ''' <summary>
     ''' Presses the button of a message box with the text given.
     ''' </summary>
-    Friend Sub Press(ByVal Window As Form, ByVal ButtonText As String)
+    Friend Sub PressButton(ByVal Window As Form, ByVal ButtonText As String)
         Dim Pressed As Button = AllControls(Window).OfType(Of Button).FirstOrDefault(Function(B) B.Text.Replace("&", "") = ButtonText)
         Assert.True(Pressed IsNot Nothing, "No " & ButtonText & " in: " & String.Join(" | ", AllControls(Window).Select(Function(C) C.Text)))
         Pressed.PerformClick()
