@@ -1,6 +1,10 @@
 Partial Friend Class fclsMain
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents mnuOpenSiteFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllEventData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllDetailedData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllDailySummaryData As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnActiveAntiIslandingSensitivityPercent As System.Windows.Forms.Button
     Friend WithEvents btnBatteryPlusKacoSupportLimit As System.Windows.Forms.Button
     Friend WithEvents btnBmsDisplaySelect1 As System.Windows.Forms.Button

@@ -40,6 +40,10 @@ Partial Friend Class fclsMain
         Me.PerformanceDataToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDownloadAll = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDownloadTodays = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllEventData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllDetailedData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllDailySummaryData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuOpenSiteFolder = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCustomDownload = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDisconectOnDownloadCompletion = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDisplayAmps = New System.Windows.Forms.ToolStripMenuItem()
@@ -3688,7 +3692,7 @@ Partial Friend Class fclsMain
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(45, 22)
         Me.FileToolStripMenuItem.Text = "&File"
         'mnuSite
-        Me.mnuSite.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSiteNew, Me.mnuSiteNewEmaxx, Me.mnuSiteOpen, Me.mnuSiteSave, Me.mnuSiteSaveAs, Me.mnuEmaxxToolStripSeparator, Me.mnuEmaxxSettings})
+        Me.mnuSite.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSiteNew, Me.mnuSiteNewEmaxx, Me.mnuSiteOpen, Me.mnuSiteSave, Me.mnuSiteSaveAs, Me.mnuOpenSiteFolder, Me.mnuEmaxxToolStripSeparator, Me.mnuEmaxxSettings})
         Me.mnuSite.Name = "mnuSite"
         Me.mnuSite.Size = New System.Drawing.Size(77, 22)
         Me.mnuSite.Text = "&Site"
@@ -3712,6 +3716,10 @@ Partial Friend Class fclsMain
         Me.mnuSiteSaveAs.Name = "mnuSiteSaveAs"
         Me.mnuSiteSaveAs.Size = New System.Drawing.Size(117, 22)
         Me.mnuSiteSaveAs.Text = "Save &As..."
+        'mnuOpenSiteFolder
+        Me.mnuOpenSiteFolder.Name = "mnuOpenSiteFolder"
+        Me.mnuOpenSiteFolder.Size = New System.Drawing.Size(117, 22)
+        Me.mnuOpenSiteFolder.Text = "Open Site &Folder"
         'mnuEmaxxToolStripSeparator
         Me.mnuEmaxxToolStripSeparator.Name = "mnuEmaxxToolStripSeparator"
         Me.mnuEmaxxToolStripSeparator.Visible = False
@@ -3784,7 +3792,7 @@ Partial Friend Class fclsMain
         Me.mnuModemProgrammer.Size = New System.Drawing.Size(203, 22)
         Me.mnuModemProgrammer.Text = "&Program Remote Modem..."
         'PerformanceDataToolStripMenuItem1
-        Me.PerformanceDataToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDownloadAll, Me.mnuDownloadTodays, Me.mnuCustomDownload, Me.mnuDisconectOnDownloadCompletion, Me.mnuDisplayAmps})
+        Me.PerformanceDataToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDownloadAll, Me.mnuDownloadAllEventData, Me.mnuDownloadAllDetailedData, Me.mnuDownloadAllDailySummaryData, Me.mnuDownloadTodays, Me.mnuCustomDownload, Me.mnuDisconectOnDownloadCompletion, Me.mnuDisplayAmps})
         Me.PerformanceDataToolStripMenuItem1.Name = "PerformanceDataToolStripMenuItem1"
         Me.PerformanceDataToolStripMenuItem1.Size = New System.Drawing.Size(125, 22)
         Me.PerformanceDataToolStripMenuItem1.Text = "&Performance Data"
@@ -3792,6 +3800,18 @@ Partial Friend Class fclsMain
         Me.mnuDownloadAll.Name = "mnuDownloadAll"
         Me.mnuDownloadAll.Size = New System.Drawing.Size(130, 22)
         Me.mnuDownloadAll.Text = "Download &All"
+        'mnuDownloadAllEventData
+        Me.mnuDownloadAllEventData.Name = "mnuDownloadAllEventData"
+        Me.mnuDownloadAllEventData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllEventData.Text = "Download All &Event Data"
+        'mnuDownloadAllDetailedData
+        Me.mnuDownloadAllDetailedData.Name = "mnuDownloadAllDetailedData"
+        Me.mnuDownloadAllDetailedData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllDetailedData.Text = "Download All De&tailed Data"
+        'mnuDownloadAllDailySummaryData
+        Me.mnuDownloadAllDailySummaryData.Name = "mnuDownloadAllDailySummaryData"
+        Me.mnuDownloadAllDailySummaryData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllDailySummaryData.Text = "Download All Daily &Summary Data"
         'mnuDownloadTodays
         Me.mnuDownloadTodays.Name = "mnuDownloadTodays"
         Me.mnuDownloadTodays.Size = New System.Drawing.Size(157, 22)

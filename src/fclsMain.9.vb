@@ -177,11 +177,11 @@ Partial Friend Class fclsMain
         fnSaveSiteOrSaveSiteAs(True)
     End Sub
 
-    Private Sub mnuOpenSiteFolder_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuOpenSiteFolder_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuOpenSiteFolder.MouseDown
         If e.Button = System.Windows.Forms.MouseButtons.Right Then DisplayHelpDoc(".indd:tpSite")
     End Sub
 
-    Private Sub mnuOpenSiteFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpenSiteFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenSiteFolder.Click
         ' Failures to open any of the three folders are silently ignored. The order of preference
         ' is the current site's folder, then the site root, then My Documents.
         Try
@@ -341,27 +341,27 @@ Partial Friend Class fclsMain
         subDownloadRawDataOfType(Me, enDownloadType.All, Nothing, Nothing, enDownloadPhase.All, False)
     End Sub
 
-    Private Sub mnuDownloadAllEventData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuDownloadAllEventData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuDownloadAllEventData.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then DisplayHelpDoc(".indd:mnPerformanceData")
     End Sub
 
-    Private Sub mnuDownloadAllEventData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuDownloadAllEventData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadAllEventData.Click
         subDownloadRawDataOfType(Me, enDownloadType.Events, Nothing, Nothing, enDownloadPhase.All, False)
     End Sub
 
-    Private Sub mnuDownloadAllDetailedData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuDownloadAllDetailedData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuDownloadAllDetailedData.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then DisplayHelpDoc(".indd:mnPerformanceData")
     End Sub
 
-    Private Sub mnuDownloadAllDetailedData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuDownloadAllDetailedData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadAllDetailedData.Click
         subDownloadRawDataOfType(Me, enDownloadType.ShortTerm, Nothing, Nothing, enDownloadPhase.All, False)
     End Sub
 
-    Private Sub mnuDownloadAllDailySummaryData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mnuDownloadAllDailySummaryData_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mnuDownloadAllDailySummaryData.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then DisplayHelpDoc(".indd:mnPerformanceData")
     End Sub
 
-    Private Sub mnuDownloadAllDailySummaryData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuDownloadAllDailySummaryData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadAllDailySummaryData.Click
         subDownloadRawDataOfType(Me, enDownloadType.LongTerm, Nothing, Nothing, enDownloadPhase.All, False)
     End Sub
 
