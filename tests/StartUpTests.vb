@@ -215,9 +215,15 @@ Public Class StartUpTests
     Public Sub TheHelpOptionShowsTheOptionsAndEnds()
         Using Run As Process = StartProcess("/?")
             Try
-                Dim Answer As Process = Process.Start("xdotool", "search --sync --name ""Command Line Options for SP LINK"" key --window %1 Return")
+                Dim Answer As Process = Process.Start("xdotool", "search --sync --name ""Command Line Options for SP LINK""")
                 Assert.True(Answer.WaitForExit(60000), "the options were not shown")
-                Assert.True(Run.WaitForExit(30000), "the program did not end")
+                ' The box may take the key only once it has drawn itself, so OK is pressed until
+                ' the program ends.
+                Dim Until As Date = Now.AddSeconds(60)
+                Do Until Run.WaitForExit(2000) Or Now > Until
+                    Process.Start("xdotool", "search --name ""Command Line Options for SP LINK"" key --window %1 Return").WaitForExit(10000)
+                Loop
+                Assert.True(Run.HasExited, "the program did not end")
                 Assert.Equal(0, Run.ExitCode)
             Finally
                 If Not Run.HasExited Then Run.Kill()
