@@ -23,8 +23,14 @@ Public Class clsSendBuffer
 
 #Region "Adding and taking requests"
 
+    ''' <summary>
+    ''' Queues a request, unless the same request from the same origin is already waiting: the
+    ''' regular polling queues its reads on every cycle, so while replies are slow or lost the
+    ''' queue holds each read once and the waiting ones keep their turn to be resent.
+    ''' </summary>
     Friend Sub AddRequestToEnd(ByVal Request As clsMessage)
         SyncLock Requests
+            If Requests.Exists(Function(Queued) Queued.GetFrom = Request.GetFrom AndAlso Queued.GetRequest.SequenceEqual(Request.GetRequest)) Then Exit Sub
             Requests.Add(Request)
         End SyncLock
     End Sub
@@ -132,10 +138,12 @@ Public Class clsSendBuffer
     End Sub
 
     ''' <summary>
-    ''' Lets the queue drain for up to TimeoutInMs (0 = not at all), keeping the form responsive,
-    ''' then discards whatever is left.
+    ''' Stops the regular polling (its callers set Open again when they are done), lets the queue
+    ''' drain for up to TimeoutInMs (0 = not at all), keeping the form responsive, then discards
+    ''' whatever is left.
     ''' </summary>
     Friend Sub FlushTxBuffer(ByVal TimeoutInMs As Integer)
+        Open = False
         Dim FlushStarted As DateTime = Now
         Do While GetLength() > 0 AndAlso (Now - FlushStarted).TotalMilliseconds < TimeoutInMs
             Application.DoEvents()

@@ -94,7 +94,7 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnCommsSystemPerformanceLaunch_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCommsSystemPerformanceLaunch_Click(sender As System.Object, e As System.EventArgs) Handles btnCommsSystemPerformanceLaunch.Click
         fclsCommunicationsSystemPerformance.Show()
     End Sub
 

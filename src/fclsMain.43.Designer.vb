@@ -13,6 +13,7 @@ Partial Friend Class fclsMain
     Friend WithEvents btnBmsDisplaySelect8 As System.Windows.Forms.Button
     Friend WithEvents btnBmsDisplaySelect9 As System.Windows.Forms.Button
     Friend WithEvents btnChangeEqualiseState_InServiceTab As System.Windows.Forms.Button
+    Friend WithEvents btnCommsSystemPerformanceLaunch As System.Windows.Forms.Button
     Friend WithEvents btnConvertSiteToOldSpPro As System.Windows.Forms.Button
     Friend WithEvents btnDebugWrite As System.Windows.Forms.Button
     Friend WithEvents btnEmulatedInductancePercent As System.Windows.Forms.Button

@@ -3633,6 +3633,7 @@ Partial Friend Class fclsMain
         Me.tbMultiInvFreq = New System.Windows.Forms.TextBox()
         Me.lblAdvancedMultiPhaseThreePhaseACSourceBalanced = New System.Windows.Forms.Label()
         Me.btnStopStartComms = New System.Windows.Forms.Button()
+        Me.btnCommsSystemPerformanceLaunch = New System.Windows.Forms.Button()
         Me.nudFactoryPasscode = New System.Windows.Forms.NumericUpDown()
         Me.chkFactoryPasscode = New System.Windows.Forms.CheckBox()
         Me.nudMainFormTimer = New System.Windows.Forms.NumericUpDown()

@@ -12866,6 +12866,7 @@ Partial Friend Class fclsMain
         'tabRAndDOnlyMode
         Me.tabRAndDOnlyMode.AutoScroll = True
         Me.tabRAndDOnlyMode.Controls.Add(Me.btnStopStartComms)
+        Me.tabRAndDOnlyMode.Controls.Add(Me.btnCommsSystemPerformanceLaunch)
         Me.tabRAndDOnlyMode.Controls.Add(Me.nudFactoryPasscode)
         Me.tabRAndDOnlyMode.Controls.Add(Me.chkFactoryPasscode)
         Me.tabRAndDOnlyMode.Controls.Add(Me.nudMainFormTimer)
@@ -12893,6 +12894,12 @@ Partial Friend Class fclsMain
         Me.btnStopStartComms.Size = New System.Drawing.Size(124, 23)
         Me.btnStopStartComms.TabIndex = 0
         Me.btnStopStartComms.Text = "Stop Start Comms"
+        'btnCommsSystemPerformanceLaunch
+        Me.btnCommsSystemPerformanceLaunch.Location = New System.Drawing.Point(84, 55)
+        Me.btnCommsSystemPerformanceLaunch.Name = "btnCommsSystemPerformanceLaunch"
+        Me.btnCommsSystemPerformanceLaunch.Size = New System.Drawing.Size(124, 23)
+        Me.btnCommsSystemPerformanceLaunch.TabIndex = 18
+        Me.btnCommsSystemPerformanceLaunch.Text = "Comms Performance"
         'nudFactoryPasscode
         Me.nudFactoryPasscode.Location = New System.Drawing.Point(3, 31)
         Me.nudFactoryPasscode.Maximum = 65535D

@@ -76,10 +76,11 @@ Partial Friend Class fclsMain
 
     ''' <summary>
     ''' Drops the connection, telling the user, when the link under it has gone: the serial port
-    ''' closed, the USB device released or the TCP or Select.live socket closed.
+    ''' closed, the USB device released or the TCP or Select.live socket closed. A link that the
+    ''' send routine has just dropped (lost replies) is left alone.
     ''' </summary>
     Private Sub CheckIfWeHaveCommsLink()
-        If ConnectionStatus = enConnectionStatus.Disconnecting Then Exit Sub
+        If ConnectionStatus = enConnectionStatus.Disconnecting Or ConnectionStatus = enConnectionStatus.Disconnected Then Exit Sub
         Dim LinkIsUp As Boolean
         If UseSerial Or UseFTDI_USB Then
             LinkIsUp = SerialPort_IsOpen()
