@@ -96,7 +96,9 @@ Partial Friend Class fclsMain
     ''' </summary>
     Private Sub fclsMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If NormalSpLinkStart And mnuShowHelpOnStartUp.Checked Then fclsHelpOnHelp.display(fclsHelpOnHelp.enViewMode.FromSPLINK)
-        RunCommandLineActions()
+        ' Mono applies a new window state only once Shown has run, so the command-line actions,
+        ' which maximise or minimise the window, run just after it.
+        BeginInvoke(New MethodInvoker(AddressOf RunCommandLineActions))
     End Sub
 
 #End Region
@@ -111,6 +113,8 @@ Partial Friend Class fclsMain
     ''' acts during the connection (CheckTime), and /Max and /Min in GetLastWindowPostion.
     ''' </summary>
     Private Sub RunCommandLineActions()
+        ' Mono shows a window that Load minimised as a normal one, so /Min is applied again.
+        If FoundCLI_Minimise Then WindowState = FormWindowState.Minimized
         If FoundCLI_Download_SiteFile Then
             If CurrentSiteFileNameAndLoc <> "" Then
                 subConnectToInverterFromFileMenu(enConnectionPurpose.Normal)
@@ -157,6 +161,19 @@ Partial Friend Class fclsMain
         If Detailed Then Return enDownloadType.ShortTerm
         Return enDownloadType.LongTerm
     End Function
+
+#End Region
+
+#Region "File menu"
+
+    ''' <summary>
+    ''' File › Save All: the site as Site › Save does it, then its configuration as Configuration ›
+    ''' Save does, whose file is named after the site's folder. A site not saved (Save As cancelled)
+    ''' stops it.
+    ''' </summary>
+    Private Sub mnuSaveAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAll.Click
+        If fnSaveSiteOrSaveSiteAs(False) Then mConfig.fnSaveConfigOrSaveConfigAs(False, False)
+    End Sub
 
 #End Region
 
