@@ -25,15 +25,19 @@
 '   [unit <n>]                        the register, record and clock lines after it belong to
 '                                     multi-phase unit n (gateway ID n, written to 0xDFDE); those
 '                                     before the first [unit] line belong to unit 0, the connected one
-'   selectlive-port = <port>          serve the Select.live hub (TLS) on 127.0.0.1:<port>
+'   selectlive-port = <port>          serve the Select.live hub (TLS) on 127.0.0.1:<port>; the
+'                                     program reaches it as devicehub.example:7528 once
+'                                     setup-machine.sh (beside this file) has set this machine up
 '   selectlive-certificate = <file>   its certificate with private key (.pfx without password; a
-'                                     relative path is taken from the data file's folder)
+'                                     relative path is taken from the data file's folder; that
+'                                     script makes tls/devicehub.pfx here)
 '   selectlive-user = <name>          the account's user name ...
 '   selectlive-password = <text>      ... and password
 '   selectlive-device = <serial> [READY|OFFLINE|BUSY]   a device of the account (READY if no state)
 '   arvio-port = <port>               serve the register protocol on 127.0.0.1:<port> as well (E-Maxx)
 '   http-port = <port>                answer HTTP GETs on 127.0.0.1:<port> (the update check, sent
-'                                     there as to a proxy) with the version file
+'                                     there as to a proxy: http_proxy=http://127.0.0.1:<port> in
+'                                     the program's environment) with the version file
 '   version-file = <text>             one line of that version file
 '
 ' What the registers do beyond being stored (all from the program's callers):
