@@ -1,6 +1,10 @@
 Partial Friend Class fclsMain
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents mnuOpenSiteFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllEventData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllDetailedData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadAllDailySummaryData As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnActiveAntiIslandingSensitivityPercent As System.Windows.Forms.Button
     Friend WithEvents btnBatteryPlusKacoSupportLimit As System.Windows.Forms.Button
     Friend WithEvents btnBmsDisplaySelect1 As System.Windows.Forms.Button
@@ -194,6 +198,10 @@ Partial Friend Class fclsMain
     Friend WithEvents dtpTimeSchedule3DeassertTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpTimeSchedule4AssertTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents dtpTimeSchedule4DeassertTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents gbAcCoupledInstantTrip As System.Windows.Forms.GroupBox
     Friend WithEvents gbACHistory_ACSolar As System.Windows.Forms.GroupBox
     Friend WithEvents gbACSourcePowerControlSysSched1 As System.Windows.Forms.GroupBox

@@ -40,6 +40,10 @@ Partial Friend Class fclsMain
         Me.PerformanceDataToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDownloadAll = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDownloadTodays = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllEventData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllDetailedData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuDownloadAllDailySummaryData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuOpenSiteFolder = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuCustomDownload = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDisconectOnDownloadCompletion = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDisplayAmps = New System.Windows.Forms.ToolStripMenuItem()
@@ -474,6 +478,7 @@ Partial Friend Class fclsMain
         Me.lblAbsoluteVoltageLimitRange = New System.Windows.Forms.Label()
         Me.cbSoftBattery = New SP_LINK.AntiScrollComboBox()
         Me.lblSoftBattery = New System.Windows.Forms.Label()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.gbAcCoupledInstantTrip = New System.Windows.Forms.GroupBox()
         Me.lblAcCoupledHighBatteryTripDelay = New System.Windows.Forms.Label()
         Me.lblAcCoupledHighBatteryTripDelayRange = New System.Windows.Forms.Label()
@@ -806,6 +811,7 @@ Partial Friend Class fclsMain
         Me.lblDisableSourcePreTrip = New System.Windows.Forms.Label()
         Me.cbDisableSourcePreTrip = New SP_LINK.AntiScrollComboBox()
         Me.lblACInputChargeAlert = New System.Windows.Forms.Label()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.nudACInputChargeAlert = New System.Windows.Forms.NumericUpDown()
         Me.gbPower = New System.Windows.Forms.GroupBox()
         Me.cbAlternateMaxPowerUnits = New SP_LINK.AntiScrollComboBox()
@@ -834,6 +840,7 @@ Partial Friend Class fclsMain
         Me.lblSoCRenewAssistPeriodStopSoC = New System.Windows.Forms.Label()
         Me.nudSoCRenewAssistPeriodStopSoC = New System.Windows.Forms.NumericUpDown()
         Me.lblLowSoCToStartGen = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.nudLowSoCToStartGenStartSoC = New System.Windows.Forms.NumericUpDown()
         Me.lblLowSoCToStartGenStopSoCRange = New System.Windows.Forms.Label()
         Me.lblLowSoCToStartGenStartSoCRange = New System.Windows.Forms.Label()
@@ -901,6 +908,7 @@ Partial Friend Class fclsMain
         Me.NumericUpDown52 = New System.Windows.Forms.NumericUpDown()
         Me.panelGenSchedStart = New System.Windows.Forms.Panel()
         Me.lblGenLockOut = New System.Windows.Forms.Label()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.cbGenLockOut = New SP_LINK.AntiScrollComboBox()
         Me.lblGenLockOutStartTime = New System.Windows.Forms.Label()
         Me.dtpGenLockOutStartTime = New System.Windows.Forms.DateTimePicker()
@@ -3685,7 +3693,7 @@ Partial Friend Class fclsMain
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(45, 22)
         Me.FileToolStripMenuItem.Text = "&File"
         'mnuSite
-        Me.mnuSite.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSiteNew, Me.mnuSiteNewEmaxx, Me.mnuSiteOpen, Me.mnuSiteSave, Me.mnuSiteSaveAs, Me.mnuEmaxxToolStripSeparator, Me.mnuEmaxxSettings})
+        Me.mnuSite.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSiteNew, Me.mnuSiteNewEmaxx, Me.mnuSiteOpen, Me.mnuSiteSave, Me.mnuSiteSaveAs, Me.mnuOpenSiteFolder, Me.mnuEmaxxToolStripSeparator, Me.mnuEmaxxSettings})
         Me.mnuSite.Name = "mnuSite"
         Me.mnuSite.Size = New System.Drawing.Size(77, 22)
         Me.mnuSite.Text = "&Site"
@@ -3709,6 +3717,10 @@ Partial Friend Class fclsMain
         Me.mnuSiteSaveAs.Name = "mnuSiteSaveAs"
         Me.mnuSiteSaveAs.Size = New System.Drawing.Size(117, 22)
         Me.mnuSiteSaveAs.Text = "Save &As..."
+        'mnuOpenSiteFolder
+        Me.mnuOpenSiteFolder.Name = "mnuOpenSiteFolder"
+        Me.mnuOpenSiteFolder.Size = New System.Drawing.Size(117, 22)
+        Me.mnuOpenSiteFolder.Text = "Open Site &Folder"
         'mnuEmaxxToolStripSeparator
         Me.mnuEmaxxToolStripSeparator.Name = "mnuEmaxxToolStripSeparator"
         Me.mnuEmaxxToolStripSeparator.Visible = False
@@ -3781,7 +3793,7 @@ Partial Friend Class fclsMain
         Me.mnuModemProgrammer.Size = New System.Drawing.Size(203, 22)
         Me.mnuModemProgrammer.Text = "&Program Remote Modem..."
         'PerformanceDataToolStripMenuItem1
-        Me.PerformanceDataToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDownloadAll, Me.mnuDownloadTodays, Me.mnuCustomDownload, Me.mnuDisconectOnDownloadCompletion, Me.mnuDisplayAmps})
+        Me.PerformanceDataToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDownloadAll, Me.mnuDownloadAllEventData, Me.mnuDownloadAllDetailedData, Me.mnuDownloadAllDailySummaryData, Me.mnuDownloadTodays, Me.mnuCustomDownload, Me.mnuDisconectOnDownloadCompletion, Me.mnuDisplayAmps})
         Me.PerformanceDataToolStripMenuItem1.Name = "PerformanceDataToolStripMenuItem1"
         Me.PerformanceDataToolStripMenuItem1.Size = New System.Drawing.Size(125, 22)
         Me.PerformanceDataToolStripMenuItem1.Text = "&Performance Data"
@@ -3789,6 +3801,18 @@ Partial Friend Class fclsMain
         Me.mnuDownloadAll.Name = "mnuDownloadAll"
         Me.mnuDownloadAll.Size = New System.Drawing.Size(130, 22)
         Me.mnuDownloadAll.Text = "Download &All"
+        'mnuDownloadAllEventData
+        Me.mnuDownloadAllEventData.Name = "mnuDownloadAllEventData"
+        Me.mnuDownloadAllEventData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllEventData.Text = "Download All &Event Data"
+        'mnuDownloadAllDetailedData
+        Me.mnuDownloadAllDetailedData.Name = "mnuDownloadAllDetailedData"
+        Me.mnuDownloadAllDetailedData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllDetailedData.Text = "Download All De&tailed Data"
+        'mnuDownloadAllDailySummaryData
+        Me.mnuDownloadAllDailySummaryData.Name = "mnuDownloadAllDailySummaryData"
+        Me.mnuDownloadAllDailySummaryData.Size = New System.Drawing.Size(157, 22)
+        Me.mnuDownloadAllDailySummaryData.Text = "Download All Daily &Summary Data"
         'mnuDownloadTodays
         Me.mnuDownloadTodays.Name = "mnuDownloadTodays"
         Me.mnuDownloadTodays.Size = New System.Drawing.Size(157, 22)
@@ -4015,7 +4039,7 @@ Partial Friend Class fclsMain
         Me.pnlPhaseDisplay.Controls.Add(Me.btnSelectL2)
         Me.pnlPhaseDisplay.Controls.Add(Me.btnSelectL1)
         Me.pnlPhaseDisplay.Controls.Add(Me.cbSelectSlave)
-        Me.pnlPhaseDisplay.Location = New System.Drawing.Point(702, 24)
+        Me.pnlPhaseDisplay.Location = New System.Drawing.Point(706, 24)
         Me.pnlPhaseDisplay.Name = "pnlPhaseDisplay"
         Me.pnlPhaseDisplay.Size = New System.Drawing.Size(294, 21)
         Me.pnlPhaseDisplay.TabIndex = 0
@@ -4055,7 +4079,7 @@ Partial Friend Class fclsMain
         Me.PanelHelpReminder.Controls.Add(Me.cbHelpReminderDoNotShow)
         Me.PanelHelpReminder.Controls.Add(Me.Label31)
         Me.PanelHelpReminder.Controls.Add(Me.Label488)
-        Me.PanelHelpReminder.Location = New System.Drawing.Point(440, 24)
+        Me.PanelHelpReminder.Location = New System.Drawing.Point(350, 24)
         Me.PanelHelpReminder.Name = "PanelHelpReminder"
         Me.PanelHelpReminder.Size = New System.Drawing.Size(355, 23)
         Me.PanelHelpReminder.TabIndex = 1
@@ -4114,7 +4138,7 @@ Partial Friend Class fclsMain
         Me.lblServiceRequiredStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
         Me.lblServiceRequiredStatusBar.Location = New System.Drawing.Point(844, 683)
         Me.lblServiceRequiredStatusBar.Name = "lblServiceRequiredStatusBar"
-        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(180, 13)
+        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(150, 13)
         'PictureBox8
         Me.PictureBox8.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox8.Name = "PictureBox8"
@@ -4914,31 +4938,37 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseFollowers.Location = New System.Drawing.Point(170, 88)
         Me.lblMultiPhaseFollowers.Name = "lblMultiPhaseFollowers"
         Me.lblMultiPhaseFollowers.Text = "Followers"
+        Me.lblMultiPhaseFollowers.Visible = False
         'lblMultiPhaseControllers
         Me.lblMultiPhaseControllers.AutoSize = True
         Me.lblMultiPhaseControllers.Location = New System.Drawing.Point(170, 30)
         Me.lblMultiPhaseControllers.Name = "lblMultiPhaseControllers"
         Me.lblMultiPhaseControllers.Text = "Controllers"
+        Me.lblMultiPhaseControllers.Visible = False
         'ListBoxSlaveL2
         Me.ListBoxSlaveL2.Location = New System.Drawing.Point(435, 84)
         Me.ListBoxSlaveL2.Name = "ListBoxSlaveL2"
         Me.ListBoxSlaveL2.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL2.TabIndex = 11
+        Me.ListBoxSlaveL2.Visible = False
         'ListBoxSlaveL4
         Me.ListBoxSlaveL4.Location = New System.Drawing.Point(705, 84)
         Me.ListBoxSlaveL4.Name = "ListBoxSlaveL4"
         Me.ListBoxSlaveL4.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL4.TabIndex = 12
+        Me.ListBoxSlaveL4.Visible = False
         'ListBoxSlaveL3
         Me.ListBoxSlaveL3.Location = New System.Drawing.Point(570, 84)
         Me.ListBoxSlaveL3.Name = "ListBoxSlaveL3"
         Me.ListBoxSlaveL3.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL3.TabIndex = 13
+        Me.ListBoxSlaveL3.Visible = False
         'ListBoxSlaveL1
         Me.ListBoxSlaveL1.Location = New System.Drawing.Point(300, 84)
         Me.ListBoxSlaveL1.Name = "ListBoxSlaveL1"
         Me.ListBoxSlaveL1.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL1.TabIndex = 14
+        Me.ListBoxSlaveL1.Visible = False
         'btnMultiPhaseScan
         Me.btnMultiPhaseScan.Location = New System.Drawing.Point(8, 244)
         Me.btnMultiPhaseScan.Name = "btnMultiPhaseScan"
@@ -5172,16 +5202,16 @@ Partial Friend Class fclsMain
         Me.tabcontSettings.Controls.Add(Me.tabIO)
         Me.tabcontSettings.Controls.Add(Me.tabConfigExpansionCard)
         Me.tabcontSettings.Controls.Add(Me.tabUnExposedSettings)
-        Me.tabcontSettings.Location = New System.Drawing.Point(3, 157)
+        Me.tabcontSettings.Location = New System.Drawing.Point(3, 160)
         Me.tabcontSettings.Name = "tabcontSettings"
-        Me.tabcontSettings.Size = New System.Drawing.Size(986, 468)
+        Me.tabcontSettings.Size = New System.Drawing.Size(986, 465)
         Me.tabcontSettings.TabIndex = 0
         'tabConfigExpansionCard
         Me.tabConfigExpansionCard.AutoScroll = True
-        Me.tabConfigExpansionCard.Controls.Add(Me.Panel22)
-        Me.tabConfigExpansionCard.Controls.Add(Me.pnlWiringDiagramConfig)
         Me.tabConfigExpansionCard.Controls.Add(Me.lblExpansionCardType)
         Me.tabConfigExpansionCard.Controls.Add(Me.cbExpansionCardType)
+        Me.tabConfigExpansionCard.Controls.Add(Me.Panel22)
+        Me.tabConfigExpansionCard.Controls.Add(Me.pnlWiringDiagramConfig)
         Me.tabConfigExpansionCard.Location = New System.Drawing.Point(4, 22)
         Me.tabConfigExpansionCard.Name = "tabConfigExpansionCard"
         Me.tabConfigExpansionCard.Size = New System.Drawing.Size(978, 442)
@@ -5364,9 +5394,9 @@ Partial Friend Class fclsMain
         Me.lblExpansionCardType.Text = "Expansion Card Type"
         'cbExpansionCardType
         Me.cbExpansionCardType.Items.AddRange(New Object() {"Current Sum Card", "SP PRO Current Sum Card", "SP PRO 4 GPRS Modem", "SP PRO 4 Direct & GPRS Modem", "SP PRO Fridge Card", "SP PRO DigIn Card"})
-        Me.cbExpansionCardType.Location = New System.Drawing.Point(139, 3)
+        Me.cbExpansionCardType.Location = New System.Drawing.Point(3, 24)
         Me.cbExpansionCardType.Name = "cbExpansionCardType"
-        Me.cbExpansionCardType.Size = New System.Drawing.Size(90, 21)
+        Me.cbExpansionCardType.Size = New System.Drawing.Size(260, 21)
         Me.cbExpansionCardType.TabIndex = 3
         'tabUnExposedSettings
         Me.tabUnExposedSettings.AutoScroll = True
@@ -5522,7 +5552,7 @@ Partial Friend Class fclsMain
         'gbInverterConfig
         Me.gbInverterConfig.Controls.Add(Me.btnConfigureInverter)
         Me.gbInverterConfig.Controls.Add(Me.btnGetInvertersConfig)
-        Me.gbInverterConfig.Location = New System.Drawing.Point(689, 3)
+        Me.gbInverterConfig.Location = New System.Drawing.Point(383, 78)
         Me.gbInverterConfig.Name = "gbInverterConfig"
         Me.gbInverterConfig.Size = New System.Drawing.Size(300, 79)
         Me.gbInverterConfig.TabIndex = 1
@@ -5543,9 +5573,9 @@ Partial Friend Class fclsMain
         Me.gbConfigFile.Controls.Add(Me.lblConfigFileInConfig)
         Me.gbConfigFile.Controls.Add(Me.tbConfigFilePathInConfig)
         Me.gbConfigFile.Controls.Add(Me.btnReloadConfig)
-        Me.gbConfigFile.Location = New System.Drawing.Point(689, 85)
+        Me.gbConfigFile.Location = New System.Drawing.Point(689, 78)
         Me.gbConfigFile.Name = "gbConfigFile"
-        Me.gbConfigFile.Size = New System.Drawing.Size(300, 69)
+        Me.gbConfigFile.Size = New System.Drawing.Size(300, 79)
         Me.gbConfigFile.TabIndex = 2
         Me.gbConfigFile.Text = "Config File"
         'lblConfigFileInConfig
@@ -5585,108 +5615,108 @@ Partial Friend Class fclsMain
         Me.gbQuickStart.Controls.Add(Me.lblAdvancedMultiPhaseStructure)
         Me.gbQuickStart.Location = New System.Drawing.Point(3, 3)
         Me.gbQuickStart.Name = "gbQuickStart"
-        Me.gbQuickStart.Size = New System.Drawing.Size(680, 72)
+        Me.gbQuickStart.Size = New System.Drawing.Size(986, 72)
         Me.gbQuickStart.TabIndex = 3
         Me.gbQuickStart.Text = "Quick Start"
         'lblSoCMonitor
         Me.lblSoCMonitor.AutoSize = True
-        Me.lblSoCMonitor.Location = New System.Drawing.Point(462, 14)
+        Me.lblSoCMonitor.Location = New System.Drawing.Point(669, 16)
         Me.lblSoCMonitor.Name = "lblSoCMonitor"
         Me.lblSoCMonitor.Text = "SoC Monitor"
         'cbApplicationType
         Me.cbApplicationType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbApplicationType.Items.AddRange(New Object() {"Off Grid", "Mobile", "Solar Hybrid (On Grid)"})
-        Me.cbApplicationType.Location = New System.Drawing.Point(10, 45)
+        Me.cbApplicationType.Location = New System.Drawing.Point(15, 45)
         Me.cbApplicationType.Name = "cbApplicationType"
-        Me.cbApplicationType.Size = New System.Drawing.Size(99, 21)
+        Me.cbApplicationType.Size = New System.Drawing.Size(143, 21)
         Me.cbApplicationType.TabIndex = 1
         'cbBatteryType
         Me.cbBatteryType.Items.AddRange(New Object() {"Lead Acid Sealed", "Lead Acid Flooded"})
-        Me.cbBatteryType.Location = New System.Drawing.Point(218, 45)
+        Me.cbBatteryType.Location = New System.Drawing.Point(316, 45)
         Me.cbBatteryType.Name = "cbBatteryType"
-        Me.cbBatteryType.Size = New System.Drawing.Size(97, 21)
+        Me.cbBatteryType.Size = New System.Drawing.Size(140, 21)
         Me.cbBatteryType.TabIndex = 2
         'cbPrimaryMaxPowerUnits
         Me.cbPrimaryMaxPowerUnits.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbPrimaryMaxPowerUnits.Items.AddRange(New Object() {"kW", "A", "kVA"})
-        Me.cbPrimaryMaxPowerUnits.Location = New System.Drawing.Point(411, 45)
+        Me.cbPrimaryMaxPowerUnits.Location = New System.Drawing.Point(597, 45)
         Me.cbPrimaryMaxPowerUnits.Name = "cbPrimaryMaxPowerUnits"
-        Me.cbPrimaryMaxPowerUnits.Size = New System.Drawing.Size(41, 21)
+        Me.cbPrimaryMaxPowerUnits.Size = New System.Drawing.Size(59, 21)
         Me.cbPrimaryMaxPowerUnits.TabIndex = 3
         'cbSoCMonitor
         Me.cbSoCMonitor.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbSoCMonitor.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbSoCMonitor.Location = New System.Drawing.Point(462, 45)
+        Me.cbSoCMonitor.Location = New System.Drawing.Point(669, 45)
         Me.cbSoCMonitor.Name = "cbSoCMonitor"
-        Me.cbSoCMonitor.Size = New System.Drawing.Size(90, 21)
+        Me.cbSoCMonitor.Size = New System.Drawing.Size(130, 21)
         Me.cbSoCMonitor.TabIndex = 4
         'lblBatterySize
         Me.lblBatterySize.AutoSize = True
-        Me.lblBatterySize.Location = New System.Drawing.Point(561, 14)
+        Me.lblBatterySize.Location = New System.Drawing.Point(813, 16)
         Me.lblBatterySize.Name = "lblBatterySize"
         Me.lblBatterySize.Text = "Battery Size"
         'lblBatteryType
         Me.lblBatteryType.AutoSize = True
-        Me.lblBatteryType.Location = New System.Drawing.Point(218, 14)
+        Me.lblBatteryType.Location = New System.Drawing.Point(316, 16)
         Me.lblBatteryType.Name = "lblBatteryType"
         Me.lblBatteryType.Text = "Battery Type"
         'lblApplicationType
         Me.lblApplicationType.AutoSize = True
-        Me.lblApplicationType.Location = New System.Drawing.Point(10, 14)
+        Me.lblApplicationType.Location = New System.Drawing.Point(15, 16)
         Me.lblApplicationType.Name = "lblApplicationType"
         Me.lblApplicationType.Text = "Application Type"
         'nudBatterySize
-        Me.nudBatterySize.Location = New System.Drawing.Point(561, 45)
+        Me.nudBatterySize.Location = New System.Drawing.Point(813, 45)
         Me.nudBatterySize.Maximum = 10000D
         Me.nudBatterySize.Minimum = 20D
         Me.nudBatterySize.Name = "nudBatterySize"
-        Me.nudBatterySize.Size = New System.Drawing.Size(48, 21)
+        Me.nudBatterySize.Size = New System.Drawing.Size(69, 21)
         Me.nudBatterySize.TabIndex = 8
         'lblBatterySizeRange
         Me.lblBatterySizeRange.AutoSize = True
-        Me.lblBatterySizeRange.Location = New System.Drawing.Point(561, 30)
+        Me.lblBatterySizeRange.Location = New System.Drawing.Point(813, 30)
         Me.lblBatterySizeRange.Name = "lblBatterySizeRange"
         Me.lblBatterySizeRange.Text = "[20 - 10000 Ah]"
         'lblBatteryCellCount
         Me.lblBatteryCellCount.AutoSize = True
-        Me.lblBatteryCellCount.Location = New System.Drawing.Point(316, 49)
+        Me.lblBatteryCellCount.Location = New System.Drawing.Point(458, 49)
         Me.lblBatteryCellCount.Name = "lblBatteryCellCount"
         Me.lblBatteryCellCount.Text = "Battery Cell Count"
         'cbAdvancedMultiPhaseStructure
         Me.cbAdvancedMultiPhaseStructure.Items.AddRange(New Object() {"Disabled", "Two Phase (120°)", "Three Phase", "Split Phase (180°)"})
-        Me.cbAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(116, 45)
+        Me.cbAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(169, 45)
         Me.cbAdvancedMultiPhaseStructure.Name = "cbAdvancedMultiPhaseStructure"
-        Me.cbAdvancedMultiPhaseStructure.Size = New System.Drawing.Size(93, 21)
+        Me.cbAdvancedMultiPhaseStructure.Size = New System.Drawing.Size(135, 21)
         Me.cbAdvancedMultiPhaseStructure.TabIndex = 11
         'nudPrimaryMaxPower
         Me.nudPrimaryMaxPower.DecimalPlaces = 1
         Me.nudPrimaryMaxPower.Increment = 0.1D
-        Me.nudPrimaryMaxPower.Location = New System.Drawing.Point(360, 45)
+        Me.nudPrimaryMaxPower.Location = New System.Drawing.Point(523, 45)
         Me.nudPrimaryMaxPower.Maximum = 50D
         Me.nudPrimaryMaxPower.Minimum = 0.1D
         Me.nudPrimaryMaxPower.Name = "nudPrimaryMaxPower"
-        Me.nudPrimaryMaxPower.Size = New System.Drawing.Size(47, 21)
+        Me.nudPrimaryMaxPower.Size = New System.Drawing.Size(68, 21)
         Me.nudPrimaryMaxPower.TabIndex = 12
         'lblPrimaryMaxPowerRange
         Me.lblPrimaryMaxPowerRange.AutoSize = True
-        Me.lblPrimaryMaxPowerRange.Location = New System.Drawing.Point(360, 30)
+        Me.lblPrimaryMaxPowerRange.Location = New System.Drawing.Point(523, 30)
         Me.lblPrimaryMaxPowerRange.Name = "lblPrimaryMaxPowerRange"
         Me.lblPrimaryMaxPowerRange.Text = "[0.1 - 50.0 kW]"
         'lblPrimaryMaxPower
         Me.lblPrimaryMaxPower.AutoSize = True
-        Me.lblPrimaryMaxPower.Location = New System.Drawing.Point(360, 14)
+        Me.lblPrimaryMaxPower.Location = New System.Drawing.Point(523, 16)
         Me.lblPrimaryMaxPower.Name = "lblPrimaryMaxPower"
         Me.lblPrimaryMaxPower.Text = "Primary Max Power"
         'tbBatterySize
-        Me.tbBatterySize.Location = New System.Drawing.Point(613, 45)
+        Me.tbBatterySize.Location = New System.Drawing.Point(889, 45)
         Me.tbBatterySize.Name = "tbBatterySize"
-        Me.tbBatterySize.Size = New System.Drawing.Size(58, 21)
+        Me.tbBatterySize.Size = New System.Drawing.Size(84, 21)
         Me.tbBatterySize.TabIndex = 15
         'lblAdvancedMultiPhaseStructure
         Me.lblAdvancedMultiPhaseStructure.AutoSize = True
-        Me.lblAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(116, 14)
+        Me.lblAdvancedMultiPhaseStructure.Location = New System.Drawing.Point(169, 16)
         Me.lblAdvancedMultiPhaseStructure.Name = "lblAdvancedMultiPhaseStructure"
-        Me.lblAdvancedMultiPhaseStructure.Text = "Advanced Multi Phase Structure"
+        Me.lblAdvancedMultiPhaseStructure.Text = "Phase Structure"
         'cbShowLegacySettings
         Me.cbShowLegacySettings.AutoSize = True
         Me.cbShowLegacySettings.Location = New System.Drawing.Point(232, 83)
@@ -6237,6 +6267,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabBattery()
         Me.tabBattery.SuspendLayout()
         Me.PnlBatteryTab.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
         Me.gbSOCSettings.SuspendLayout()
         Me.gbMidPointMonitoring.SuspendLayout()
         Me.gbLimits.SuspendLayout()
@@ -6255,8 +6286,7 @@ Partial Friend Class fclsMain
         Me.PnlBatteryTab.Controls.Add(Me.gbSOCSettings)
         Me.PnlBatteryTab.Controls.Add(Me.gbMidPointMonitoring)
         Me.PnlBatteryTab.Controls.Add(Me.gbLimits)
-        Me.PnlBatteryTab.Controls.Add(Me.cbSoftBattery)
-        Me.PnlBatteryTab.Controls.Add(Me.lblSoftBattery)
+        Me.PnlBatteryTab.Controls.Add(Me.GroupBox4)
         Me.PnlBatteryTab.Controls.Add(Me.gbAcCoupledInstantTrip)
         Me.PnlBatteryTab.Controls.Add(Me.gbBattEqualise)
         Me.PnlBatteryTab.Controls.Add(Me.gbBatteryBmsScaling)
@@ -6692,15 +6722,23 @@ Partial Friend Class fclsMain
         Me.lblAbsoluteVoltageLimitRange.Location = New System.Drawing.Point(245, 23)
         Me.lblAbsoluteVoltageLimitRange.Name = "lblAbsoluteVoltageLimitRange"
         Me.lblAbsoluteVoltageLimitRange.Text = "[48.0 - 68.4 V]"
+        'GroupBox4
+        Me.GroupBox4.Controls.Add(Me.lblSoftBattery)
+        Me.GroupBox4.Controls.Add(Me.cbSoftBattery)
+        Me.GroupBox4.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(185, 48)
+        Me.GroupBox4.TabIndex = 0
+        Me.GroupBox4.Text = "Soft Battery"
         'cbSoftBattery
         Me.cbSoftBattery.Items.AddRange(New Object() {"Disabled", "Softness 1", "Softness 2", "Softness 3", "Softness 4", "Softness 5", "Softness 6"})
-        Me.cbSoftBattery.Location = New System.Drawing.Point(93, 3)
+        Me.cbSoftBattery.Location = New System.Drawing.Point(80, 17)
         Me.cbSoftBattery.Name = "cbSoftBattery"
         Me.cbSoftBattery.Size = New System.Drawing.Size(98, 21)
         Me.cbSoftBattery.TabIndex = 3
         'lblSoftBattery
         Me.lblSoftBattery.AutoSize = True
-        Me.lblSoftBattery.Location = New System.Drawing.Point(3, 7)
+        Me.lblSoftBattery.Location = New System.Drawing.Point(8, 20)
         Me.lblSoftBattery.Name = "lblSoftBattery"
         Me.lblSoftBattery.Text = "Soft Battery"
         'gbAcCoupledInstantTrip
@@ -7050,6 +7088,8 @@ Partial Friend Class fclsMain
         Me.gbMidPointMonitoring.PerformLayout()
         Me.gbSOCSettings.ResumeLayout(False)
         Me.gbSOCSettings.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
         Me.PnlBatteryTab.ResumeLayout(False)
         Me.PnlBatteryTab.PerformLayout()
         Me.tabBattery.ResumeLayout(False)
@@ -8110,6 +8150,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabACInput()
         Me.tabACInput.SuspendLayout()
         Me.panelACInput.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
         Me.gbAcSourceLogging.SuspendLayout()
         Me.gbGridCapacitySchedule.SuspendLayout()
         Me.gbAcChargerLockoutSchedule.SuspendLayout()
@@ -8132,8 +8173,7 @@ Partial Friend Class fclsMain
         Me.panelACInput.Controls.Add(Me.gbACExportPowerLimit)
         Me.panelACInput.Controls.Add(Me.gbAcceptableRange)
         Me.panelACInput.Controls.Add(Me.gbDisableSourcePretrip)
-        Me.panelACInput.Controls.Add(Me.lblACInputChargeAlert)
-        Me.panelACInput.Controls.Add(Me.nudACInputChargeAlert)
+        Me.panelACInput.Controls.Add(Me.GroupBox3)
         Me.panelACInput.Controls.Add(Me.gbPower)
         Me.panelACInput.Controls.Add(Me.gbACInputLockout)
         Me.panelACInput.Dock = System.Windows.Forms.DockStyle.Fill
@@ -8163,7 +8203,7 @@ Partial Friend Class fclsMain
         Me.lblMaxPeakACVoltage.Text = "Max Peak AC Voltage"
         'nudMaxPeakACVoltage
         Me.nudMaxPeakACVoltage.Location = New System.Drawing.Point(144, 20)
-        Me.nudMaxPeakACVoltage.Maximum = 200D
+        Me.nudMaxPeakACVoltage.Maximum = 400D
         Me.nudMaxPeakACVoltage.Minimum = 100D
         Me.nudMaxPeakACVoltage.Name = "nudMaxPeakACVoltage"
         Me.nudMaxPeakACVoltage.Size = New System.Drawing.Size(75, 20)
@@ -9059,13 +9099,21 @@ Partial Friend Class fclsMain
         Me.cbDisableSourcePreTrip.Name = "cbDisableSourcePreTrip"
         Me.cbDisableSourcePreTrip.Size = New System.Drawing.Size(90, 21)
         Me.cbDisableSourcePreTrip.TabIndex = 1
+        'GroupBox3
+        Me.GroupBox3.Controls.Add(Me.lblACInputChargeAlert)
+        Me.GroupBox3.Controls.Add(Me.nudACInputChargeAlert)
+        Me.GroupBox3.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Size = New System.Drawing.Size(216, 48)
+        Me.GroupBox3.TabIndex = 0
+        Me.GroupBox3.Text = "Charge Alert"
         'lblACInputChargeAlert
         Me.lblACInputChargeAlert.AutoSize = True
-        Me.lblACInputChargeAlert.Location = New System.Drawing.Point(3, 6)
+        Me.lblACInputChargeAlert.Location = New System.Drawing.Point(8, 20)
         Me.lblACInputChargeAlert.Name = "lblACInputChargeAlert"
         Me.lblACInputChargeAlert.Text = "AC Input Charge Alert"
         'nudACInputChargeAlert
-        Me.nudACInputChargeAlert.Location = New System.Drawing.Point(152, 3)
+        Me.nudACInputChargeAlert.Location = New System.Drawing.Point(134, 17)
         Me.nudACInputChargeAlert.Maximum = 1000D
         Me.nudACInputChargeAlert.Name = "nudACInputChargeAlert"
         Me.nudACInputChargeAlert.Size = New System.Drawing.Size(75, 20)
@@ -9183,6 +9231,8 @@ Partial Friend Class fclsMain
         Me.gbGridCapacitySchedule.PerformLayout()
         Me.gbAcSourceLogging.ResumeLayout(False)
         Me.gbAcSourceLogging.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
         Me.panelACInput.ResumeLayout(False)
         Me.panelACInput.PerformLayout()
         Me.tabACInput.ResumeLayout(False)
@@ -9196,6 +9246,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabGenAutoStart()
         Me.tabGenAutoStart.SuspendLayout()
         Me.panelGenAutoStart.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
         Me.gbOnSOCRenewableAssist.SuspendLayout()
         Me.gbOnSoCRenewablePreffered.SuspendLayout()
         Me.gbOnSoCNightAssist.SuspendLayout()
@@ -9212,20 +9263,7 @@ Partial Friend Class fclsMain
         'panelGenAutoStart
         Me.panelGenAutoStart.AutoScroll = True
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSOCRenewableAssist)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGen)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowSoCToStartGenStartSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStopSoCRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStartSoCRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStopSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowSoCToStartGenStartSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowSoCToStartGenStopSoC)
-        Me.panelGenAutoStart.Controls.Add(Me.cbLowSoCToStartGen)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenFullLoadRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenNoLoadRange)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenFullLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowBatteryToStartGenFullLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.lblLowBatteryToStartGenNoLoad)
-        Me.panelGenAutoStart.Controls.Add(Me.nudLowBatteryToStartGenNoLoad)
+        Me.panelGenAutoStart.Controls.Add(Me.GroupBox1)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCRenewablePreffered)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCNightAssist)
         Me.panelGenAutoStart.Controls.Add(Me.gbOnSoCNormal)
@@ -9311,67 +9349,87 @@ Partial Friend Class fclsMain
         Me.nudSoCRenewAssistPeriodStopSoC.Name = "nudSoCRenewAssistPeriodStopSoC"
         Me.nudSoCRenewAssistPeriodStopSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudSoCRenewAssistPeriodStopSoC.TabIndex = 9
+        'GroupBox1
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGen)
+        Me.GroupBox1.Controls.Add(Me.cbLowSoCToStartGen)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStartSoC)
+        Me.GroupBox1.Controls.Add(Me.nudLowSoCToStartGenStartSoC)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStartSoCRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStopSoC)
+        Me.GroupBox1.Controls.Add(Me.nudLowSoCToStartGenStopSoC)
+        Me.GroupBox1.Controls.Add(Me.lblLowSoCToStartGenStopSoCRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenFullLoad)
+        Me.GroupBox1.Controls.Add(Me.nudLowBatteryToStartGenFullLoad)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenFullLoadRange)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenNoLoad)
+        Me.GroupBox1.Controls.Add(Me.nudLowBatteryToStartGenNoLoad)
+        Me.GroupBox1.Controls.Add(Me.lblLowBatteryToStartGenNoLoadRange)
+        Me.GroupBox1.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(414, 146)
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox1.Text = "On Low Battery"
         'lblLowSoCToStartGen
         Me.lblLowSoCToStartGen.AutoSize = True
-        Me.lblLowSoCToStartGen.Location = New System.Drawing.Point(3, 7)
+        Me.lblLowSoCToStartGen.Location = New System.Drawing.Point(8, 21)
         Me.lblLowSoCToStartGen.Name = "lblLowSoCToStartGen"
         Me.lblLowSoCToStartGen.Text = "Low SoC To Start Gen"
         'nudLowSoCToStartGenStartSoC
-        Me.nudLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(238, 29)
+        Me.nudLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(243, 43)
         Me.nudLowSoCToStartGenStartSoC.Name = "nudLowSoCToStartGenStartSoC"
         Me.nudLowSoCToStartGenStartSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudLowSoCToStartGenStartSoC.TabIndex = 2
         'lblLowSoCToStartGenStopSoCRange
         Me.lblLowSoCToStartGenStopSoCRange.AutoSize = True
-        Me.lblLowSoCToStartGenStopSoCRange.Location = New System.Drawing.Point(319, 57)
+        Me.lblLowSoCToStartGenStopSoCRange.Location = New System.Drawing.Point(324, 71)
         Me.lblLowSoCToStartGenStopSoCRange.Name = "lblLowSoCToStartGenStopSoCRange"
         Me.lblLowSoCToStartGenStopSoCRange.Text = "[0 - 100 %]"
         'lblLowSoCToStartGenStartSoCRange
         Me.lblLowSoCToStartGenStartSoCRange.AutoSize = True
-        Me.lblLowSoCToStartGenStartSoCRange.Location = New System.Drawing.Point(319, 32)
+        Me.lblLowSoCToStartGenStartSoCRange.Location = New System.Drawing.Point(324, 46)
         Me.lblLowSoCToStartGenStartSoCRange.Name = "lblLowSoCToStartGenStartSoCRange"
         Me.lblLowSoCToStartGenStartSoCRange.Text = "[0 - 100 %]"
         'lblLowSoCToStartGenStopSoC
         Me.lblLowSoCToStartGenStopSoC.AutoSize = True
-        Me.lblLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(3, 57)
+        Me.lblLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(8, 71)
         Me.lblLowSoCToStartGenStopSoC.Name = "lblLowSoCToStartGenStopSoC"
         Me.lblLowSoCToStartGenStopSoC.Text = "Low SoC To Start Gen Stop SoC"
         'lblLowSoCToStartGenStartSoC
         Me.lblLowSoCToStartGenStartSoC.AutoSize = True
-        Me.lblLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(3, 32)
+        Me.lblLowSoCToStartGenStartSoC.Location = New System.Drawing.Point(8, 46)
         Me.lblLowSoCToStartGenStartSoC.Name = "lblLowSoCToStartGenStartSoC"
         Me.lblLowSoCToStartGenStartSoC.Text = "Low SoC To Start Gen Start SoC"
         'nudLowSoCToStartGenStopSoC
-        Me.nudLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(238, 54)
+        Me.nudLowSoCToStartGenStopSoC.Location = New System.Drawing.Point(243, 68)
         Me.nudLowSoCToStartGenStopSoC.Name = "nudLowSoCToStartGenStopSoC"
         Me.nudLowSoCToStartGenStopSoC.Size = New System.Drawing.Size(75, 20)
         Me.nudLowSoCToStartGenStopSoC.TabIndex = 7
         'cbLowSoCToStartGen
         Me.cbLowSoCToStartGen.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbLowSoCToStartGen.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbLowSoCToStartGen.Location = New System.Drawing.Point(238, 3)
+        Me.cbLowSoCToStartGen.Location = New System.Drawing.Point(243, 17)
         Me.cbLowSoCToStartGen.Name = "cbLowSoCToStartGen"
         Me.cbLowSoCToStartGen.Size = New System.Drawing.Size(90, 21)
         Me.cbLowSoCToStartGen.TabIndex = 8
         'lblLowBatteryToStartGenFullLoadRange
         Me.lblLowBatteryToStartGenFullLoadRange.AutoSize = True
-        Me.lblLowBatteryToStartGenFullLoadRange.Location = New System.Drawing.Point(319, 82)
+        Me.lblLowBatteryToStartGenFullLoadRange.Location = New System.Drawing.Point(324, 96)
         Me.lblLowBatteryToStartGenFullLoadRange.Name = "lblLowBatteryToStartGenFullLoadRange"
         Me.lblLowBatteryToStartGenFullLoadRange.Text = "[39.6 - 55.2 V]"
         'lblLowBatteryToStartGenNoLoadRange
         Me.lblLowBatteryToStartGenNoLoadRange.AutoSize = True
-        Me.lblLowBatteryToStartGenNoLoadRange.Location = New System.Drawing.Point(319, 107)
+        Me.lblLowBatteryToStartGenNoLoadRange.Location = New System.Drawing.Point(324, 121)
         Me.lblLowBatteryToStartGenNoLoadRange.Name = "lblLowBatteryToStartGenNoLoadRange"
         Me.lblLowBatteryToStartGenNoLoadRange.Text = "[39.6 - 55.2 V]"
         'lblLowBatteryToStartGenFullLoad
         Me.lblLowBatteryToStartGenFullLoad.AutoSize = True
-        Me.lblLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(3, 82)
+        Me.lblLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(8, 96)
         Me.lblLowBatteryToStartGenFullLoad.Name = "lblLowBatteryToStartGenFullLoad"
         Me.lblLowBatteryToStartGenFullLoad.Text = "Low Battery To Start Gen Full Load"
         'nudLowBatteryToStartGenFullLoad
         Me.nudLowBatteryToStartGenFullLoad.DecimalPlaces = 1
         Me.nudLowBatteryToStartGenFullLoad.Increment = 0.1D
-        Me.nudLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(238, 79)
+        Me.nudLowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(243, 93)
         Me.nudLowBatteryToStartGenFullLoad.Maximum = 55.2D
         Me.nudLowBatteryToStartGenFullLoad.Minimum = 39.6D
         Me.nudLowBatteryToStartGenFullLoad.Name = "nudLowBatteryToStartGenFullLoad"
@@ -9379,13 +9437,13 @@ Partial Friend Class fclsMain
         Me.nudLowBatteryToStartGenFullLoad.TabIndex = 12
         'lblLowBatteryToStartGenNoLoad
         Me.lblLowBatteryToStartGenNoLoad.AutoSize = True
-        Me.lblLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(3, 107)
+        Me.lblLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(8, 121)
         Me.lblLowBatteryToStartGenNoLoad.Name = "lblLowBatteryToStartGenNoLoad"
         Me.lblLowBatteryToStartGenNoLoad.Text = "Low Battery To Start Gen No Load"
         'nudLowBatteryToStartGenNoLoad
         Me.nudLowBatteryToStartGenNoLoad.DecimalPlaces = 1
         Me.nudLowBatteryToStartGenNoLoad.Increment = 0.1D
-        Me.nudLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(238, 104)
+        Me.nudLowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(243, 118)
         Me.nudLowBatteryToStartGenNoLoad.Maximum = 55.2D
         Me.nudLowBatteryToStartGenNoLoad.Minimum = 39.6D
         Me.nudLowBatteryToStartGenNoLoad.Name = "nudLowBatteryToStartGenNoLoad"
@@ -9746,6 +9804,8 @@ Partial Friend Class fclsMain
         Me.gbOnSoCRenewablePreffered.PerformLayout()
         Me.gbOnSOCRenewableAssist.ResumeLayout(False)
         Me.gbOnSOCRenewableAssist.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
         Me.panelGenAutoStart.ResumeLayout(False)
         Me.panelGenAutoStart.PerformLayout()
         Me.tabGenAutoStart.ResumeLayout(False)
@@ -9759,6 +9819,7 @@ Partial Friend Class fclsMain
     Private Sub InitializeTabGenScheduleStart()
         Me.tabGenScheduleStart.SuspendLayout()
         Me.panelGenSchedStart.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
         Me.gbFallBackSchedule.SuspendLayout()
         Me.gbRunSchedule.SuspendLayout()
         'tabGenScheduleStart
@@ -9769,12 +9830,7 @@ Partial Friend Class fclsMain
         Me.tabGenScheduleStart.Text = "Generator Schedule"
         'panelGenSchedStart
         Me.panelGenSchedStart.AutoScroll = True
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOut)
-        Me.panelGenSchedStart.Controls.Add(Me.cbGenLockOut)
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOutStartTime)
-        Me.panelGenSchedStart.Controls.Add(Me.dtpGenLockOutStartTime)
-        Me.panelGenSchedStart.Controls.Add(Me.lblGenLockOutStopTime)
-        Me.panelGenSchedStart.Controls.Add(Me.dtpGenLockOutStopTime)
+        Me.panelGenSchedStart.Controls.Add(Me.GroupBox2)
         Me.panelGenSchedStart.Controls.Add(Me.gbFallBackSchedule)
         Me.panelGenSchedStart.Controls.Add(Me.gbRunSchedule)
         Me.panelGenSchedStart.Dock = System.Windows.Forms.DockStyle.Fill
@@ -9782,40 +9838,52 @@ Partial Friend Class fclsMain
         Me.panelGenSchedStart.Name = "panelGenSchedStart"
         Me.panelGenSchedStart.Size = New System.Drawing.Size(970, 416)
         Me.panelGenSchedStart.TabIndex = 0
+        'GroupBox2
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOut)
+        Me.GroupBox2.Controls.Add(Me.cbGenLockOut)
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOutStartTime)
+        Me.GroupBox2.Controls.Add(Me.dtpGenLockOutStartTime)
+        Me.GroupBox2.Controls.Add(Me.lblGenLockOutStopTime)
+        Me.GroupBox2.Controls.Add(Me.dtpGenLockOutStopTime)
+        Me.GroupBox2.Location = New System.Drawing.Point(3, 3)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(248, 95)
+        Me.GroupBox2.TabIndex = 0
+        Me.GroupBox2.Text = "Gen Lock Out"
         'lblGenLockOut
         Me.lblGenLockOut.AutoSize = True
-        Me.lblGenLockOut.Location = New System.Drawing.Point(3, 7)
+        Me.lblGenLockOut.Location = New System.Drawing.Point(8, 21)
         Me.lblGenLockOut.Name = "lblGenLockOut"
         Me.lblGenLockOut.Text = "Gen Lock Out"
         'cbGenLockOut
         Me.cbGenLockOut.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbGenLockOut.Items.AddRange(New Object() {"Disabled", "Enabled"})
-        Me.cbGenLockOut.Location = New System.Drawing.Point(165, 3)
+        Me.cbGenLockOut.Location = New System.Drawing.Point(150, 17)
         Me.cbGenLockOut.Name = "cbGenLockOut"
         Me.cbGenLockOut.Size = New System.Drawing.Size(90, 21)
         Me.cbGenLockOut.TabIndex = 1
         'lblGenLockOutStartTime
         Me.lblGenLockOutStartTime.AutoSize = True
-        Me.lblGenLockOutStartTime.Location = New System.Drawing.Point(3, 32)
+        Me.lblGenLockOutStartTime.Location = New System.Drawing.Point(8, 46)
         Me.lblGenLockOutStartTime.Name = "lblGenLockOutStartTime"
         Me.lblGenLockOutStartTime.Text = "Gen Lock Out Start Time"
         'dtpGenLockOutStartTime
         Me.dtpGenLockOutStartTime.CustomFormat = "HH:mm"
         Me.dtpGenLockOutStartTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpGenLockOutStartTime.Location = New System.Drawing.Point(165, 29)
+        Me.dtpGenLockOutStartTime.Location = New System.Drawing.Point(150, 43)
         Me.dtpGenLockOutStartTime.Name = "dtpGenLockOutStartTime"
         Me.dtpGenLockOutStartTime.ShowUpDown = True
         Me.dtpGenLockOutStartTime.Size = New System.Drawing.Size(70, 20)
         Me.dtpGenLockOutStartTime.TabIndex = 3
         'lblGenLockOutStopTime
         Me.lblGenLockOutStopTime.AutoSize = True
-        Me.lblGenLockOutStopTime.Location = New System.Drawing.Point(3, 57)
+        Me.lblGenLockOutStopTime.Location = New System.Drawing.Point(8, 71)
         Me.lblGenLockOutStopTime.Name = "lblGenLockOutStopTime"
         Me.lblGenLockOutStopTime.Text = "Gen Lock Out Stop Time"
         'dtpGenLockOutStopTime
         Me.dtpGenLockOutStopTime.CustomFormat = "HH:mm"
         Me.dtpGenLockOutStopTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpGenLockOutStopTime.Location = New System.Drawing.Point(165, 54)
+        Me.dtpGenLockOutStopTime.Location = New System.Drawing.Point(150, 68)
         Me.dtpGenLockOutStopTime.Name = "dtpGenLockOutStopTime"
         Me.dtpGenLockOutStopTime.ShowUpDown = True
         Me.dtpGenLockOutStopTime.Size = New System.Drawing.Size(70, 20)
@@ -10435,6 +10503,8 @@ Partial Friend Class fclsMain
         Me.gbRunSchedule.PerformLayout()
         Me.gbFallBackSchedule.ResumeLayout(False)
         Me.gbFallBackSchedule.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
         Me.panelGenSchedStart.ResumeLayout(False)
         Me.panelGenSchedStart.PerformLayout()
         Me.tabGenScheduleStart.ResumeLayout(False)
@@ -10567,7 +10637,7 @@ Partial Friend Class fclsMain
         Me.lblAcCoupledFrequencyRampLimitRange.AutoSize = True
         Me.lblAcCoupledFrequencyRampLimitRange.Location = New System.Drawing.Point(304, 126)
         Me.lblAcCoupledFrequencyRampLimitRange.Name = "lblAcCoupledFrequencyRampLimitRange"
-        Me.lblAcCoupledFrequencyRampLimitRange.Text = "[0.0 - 20.0 Hz]"
+        Me.lblAcCoupledFrequencyRampLimitRange.Text = "[40.0 - 70.0 Hz]"
         'lblAcCoupledFrequencyRampRate
         Me.lblAcCoupledFrequencyRampRate.AutoSize = True
         Me.lblAcCoupledFrequencyRampRate.Location = New System.Drawing.Point(8, 151)
@@ -10592,7 +10662,8 @@ Partial Friend Class fclsMain
         Me.nudAcCoupledFrequencyRampLimit.DecimalPlaces = 1
         Me.nudAcCoupledFrequencyRampLimit.Increment = 0.1D
         Me.nudAcCoupledFrequencyRampLimit.Location = New System.Drawing.Point(223, 123)
-        Me.nudAcCoupledFrequencyRampLimit.Maximum = 20D
+        Me.nudAcCoupledFrequencyRampLimit.Maximum = 70D
+        Me.nudAcCoupledFrequencyRampLimit.Minimum = 40D
         Me.nudAcCoupledFrequencyRampLimit.Name = "nudAcCoupledFrequencyRampLimit"
         Me.nudAcCoupledFrequencyRampLimit.Size = New System.Drawing.Size(75, 20)
         Me.nudAcCoupledFrequencyRampLimit.TabIndex = 15

@@ -202,8 +202,9 @@ Module mFileAndFolderFunctions
         For Ctr2 As Integer = 0 To Dirs.Length - 1
 
             ' This is a prefix match on the source path, so "images" matches and so does any
-            ' sibling whose name starts with "images".
-            If Dirs(Ctr2).ToString.Contains(DirectoryToCopy.ToString & "\images") Then
+            ' sibling whose name starts with "images". GetDirectories joins the names on with the
+            ' system's separator.
+            If Dirs(Ctr2).ToString.Contains(DirectoryToCopy.ToString & IO.Path.DirectorySeparatorChar & "images") Then
 
                 subCopyDirectorieAndItsContents(Dirs(Ctr2), (NameAndLocToCopyTo & "\" & fnLastNameOfPath(Dirs(Ctr2))))
             End If
@@ -303,11 +304,14 @@ Module mFileAndFolderFunctions
                 CurrentPosition = 3
             End If
 
-            FirstBackslash = InStr((CurrentPosition + 1), FileName, "\", CompareMethod.Text)
+            ' A path with no backslash is searched for the system's own separator instead.
+            Dim Separator As String = If(InStr(FileName, "\") > 0, "\", IO.Path.DirectorySeparatorChar)
+
+            FirstBackslash = InStr((CurrentPosition + 1), FileName, Separator, CompareMethod.Text)
 
             ' Leaves CurrentPosition at the 1-based position of the last backslash.
             Do
-                OriginalPosition = InStr((CurrentPosition + 1), FileName, "\", CompareMethod.Text)
+                OriginalPosition = InStr((CurrentPosition + 1), FileName, Separator, CompareMethod.Text)
                 If OriginalPosition = 0 Then Exit Do
                 CurrentPosition = OriginalPosition
             Loop
