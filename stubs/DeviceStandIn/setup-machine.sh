@@ -26,7 +26,7 @@ fi
 # The authority joins the machine's trusted certificates, and Mono's store is synced with them.
 if ! cmp -s tls/authority.crt /usr/local/share/ca-certificates/device-stand-in.crt; then
     cp tls/authority.crt /usr/local/share/ca-certificates/device-stand-in.crt
-    update-ca-certificates >/dev/null
+    update-ca-certificates >/dev/null 2>&1
 fi
 cert-sync --quiet /etc/ssl/certs/ca-certificates.crt
 
