@@ -38,6 +38,7 @@ Public Class UsbTests
         Assert.True(UseFTDI_USB)
         Assert.Equal("123456", MainWindow.tbSerialNumber.Text)
         MainWindow.MainTabControl.SelectedTab = MainWindow.tabDisplayData
+        MainWindow.DataViewTabControl.SelectedTab = MainWindow.tabNow
         Assert.True(WaitFor(Function() MainWindow.tbBattSocPercent.Text = "85.0 %", 30), "battery SoC: " & MainWindow.tbBattSocPercent.Text)
     End Sub
 
