@@ -508,7 +508,17 @@ Partial Friend Class fclsMain
             If ConnectionStatus = enConnectionStatus.Connected Then
                 ' Scan results are applied only once they are ready and no scan is blocking them.
                 If mMultiPhase.MultiPhase_SerialScanResultsReady And mMultiPhase.Multiphase_BlockAcismScanOrSerialScan = False Then
-                    mMultiPhase.UpdateSerialScanResults()
+                    ' The scan waits for replies that this Tick sends and receives, and Mono raises
+                    ' no Tick while one runs, so the scan runs from the message loop after it; the
+                    ' flag keeps a second scan out until it is done.
+                    BeginInvoke(New MethodInvoker(Sub()
+                                                      Try
+                                                          mMultiPhase.UpdateSerialScanResults()
+                                                      Finally
+                                                          BufferFlushingRoutine_IsRunning = False
+                                                      End Try
+                                                  End Sub))
+                    Exit Sub
                 End If
             End If
             BufferFlushingRoutine_IsRunning = False

@@ -5167,7 +5167,7 @@ Partial Friend Class fclsMain
         Me.gbACInputSafetyMonitor.Controls.Add(Me.btnACInputSafetyMonitorGetState)
         Me.gbACInputSafetyMonitor.Location = New System.Drawing.Point(210, 3)
         Me.gbACInputSafetyMonitor.Name = "gbACInputSafetyMonitor"
-        Me.gbACInputSafetyMonitor.Size = New System.Drawing.Size(603, 191)
+        Me.gbACInputSafetyMonitor.Size = New System.Drawing.Size(603, 272)
         Me.gbACInputSafetyMonitor.TabIndex = 0
         Me.gbACInputSafetyMonitor.Text = "AC Input Safety Monitor"
         'lblACInputSafetyMonitorPresentState
@@ -5189,7 +5189,7 @@ Partial Friend Class fclsMain
         Me.btnSetACInputSafetyMonitorState.Text = "Set AC Input Safety Monitor State"
         'lblE_N_Warning
         Me.lblE_N_Warning.AutoSize = True
-        Me.lblE_N_Warning.Location = New System.Drawing.Point(8, 101)
+        Me.lblE_N_Warning.Location = New System.Drawing.Point(8, 187)
         Me.lblE_N_Warning.Name = "lblE_N_Warning"
         Me.lblE_N_Warning.Text = "E N Warning"
         'lblStateOfActualSwitch
@@ -5237,7 +5237,7 @@ Partial Friend Class fclsMain
         Me.gbUserPassword.Controls.Add(Me.lblNewUserPassword)
         Me.gbUserPassword.Controls.Add(Me.btnSetLoginPassword)
         Me.gbUserPassword.Controls.Add(Me.lblNewUserPasswordRange)
-        Me.gbUserPassword.Location = New System.Drawing.Point(3, 200)
+        Me.gbUserPassword.Location = New System.Drawing.Point(3, 281)
         Me.gbUserPassword.Name = "gbUserPassword"
         Me.gbUserPassword.Size = New System.Drawing.Size(239, 76)
         Me.gbUserPassword.TabIndex = 1
@@ -5270,7 +5270,7 @@ Partial Friend Class fclsMain
         Me.gbExportLimit.Controls.Add(Me.lblExportLimitNewRange)
         Me.gbExportLimit.Controls.Add(Me.lblExportLimitPresent)
         Me.gbExportLimit.Controls.Add(Me.tbExportLimit)
-        Me.gbExportLimit.Location = New System.Drawing.Point(242, 200)
+        Me.gbExportLimit.Location = New System.Drawing.Point(242, 281)
         Me.gbExportLimit.Name = "gbExportLimit"
         Me.gbExportLimit.Size = New System.Drawing.Size(460, 76)
         Me.gbExportLimit.TabIndex = 2
@@ -5318,7 +5318,7 @@ Partial Friend Class fclsMain
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.lblActiveAntiIslandingSensitivityPercentNewRange)
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.lblActiveAntiIslandingSensitivityPercentPresent)
         Me.gbActiveAntiIslandingSensitivityPercent.Controls.Add(Me.tbActiveAntiIslandingSensitivityPercent)
-        Me.gbActiveAntiIslandingSensitivityPercent.Location = New System.Drawing.Point(3, 282)
+        Me.gbActiveAntiIslandingSensitivityPercent.Location = New System.Drawing.Point(3, 363)
         Me.gbActiveAntiIslandingSensitivityPercent.Name = "gbActiveAntiIslandingSensitivityPercent"
         Me.gbActiveAntiIslandingSensitivityPercent.Size = New System.Drawing.Size(723, 76)
         Me.gbActiveAntiIslandingSensitivityPercent.TabIndex = 3
@@ -5363,7 +5363,7 @@ Partial Friend Class fclsMain
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.lblBatteryPlusKacoSupportLimitNewRange)
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.lblBatteryPlusKacoSupportLimitPresent)
         Me.gbBatteryPlusKacoSupportLimit.Controls.Add(Me.tbBatteryPlusKacoSupportLimit)
-        Me.gbBatteryPlusKacoSupportLimit.Location = New System.Drawing.Point(3, 364)
+        Me.gbBatteryPlusKacoSupportLimit.Location = New System.Drawing.Point(3, 445)
         Me.gbBatteryPlusKacoSupportLimit.Name = "gbBatteryPlusKacoSupportLimit"
         Me.gbBatteryPlusKacoSupportLimit.Size = New System.Drawing.Size(789, 76)
         Me.gbBatteryPlusKacoSupportLimit.TabIndex = 4
@@ -5428,7 +5428,7 @@ Partial Friend Class fclsMain
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.btnSynchOverloadShutdownCountTrips)
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.lblSynchOverloadShutdownCountTripNewRange)
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.cbSynchOverloadShutdownCountTrips)
-        Me.gbSynchOverloadShutdownCountTrips.Location = New System.Drawing.Point(3, 446)
+        Me.gbSynchOverloadShutdownCountTrips.Location = New System.Drawing.Point(3, 527)
         Me.gbSynchOverloadShutdownCountTrips.Name = "gbSynchOverloadShutdownCountTrips"
         Me.gbSynchOverloadShutdownCountTrips.Size = New System.Drawing.Size(752, 76)
         Me.gbSynchOverloadShutdownCountTrips.TabIndex = 8
@@ -5481,7 +5481,7 @@ Partial Friend Class fclsMain
         Me.gbKacoLinkTest.Controls.Add(Me.tbKacoLink1)
         Me.gbKacoLinkTest.Controls.Add(Me.lblKacoLinkTest)
         Me.gbKacoLinkTest.Controls.Add(Me.picServiceWarning)
-        Me.gbKacoLinkTest.Location = New System.Drawing.Point(3, 528)
+        Me.gbKacoLinkTest.Location = New System.Drawing.Point(3, 609)
         Me.gbKacoLinkTest.Name = "gbKacoLinkTest"
         Me.gbKacoLinkTest.Size = New System.Drawing.Size(229, 231)
         Me.gbKacoLinkTest.TabIndex = 9
@@ -5558,7 +5558,7 @@ Partial Friend Class fclsMain
         Me.gbResetSchedule.Controls.Add(Me.btnResetSchedule)
         Me.gbResetSchedule.Controls.Add(Me.lblResetScheduleNewRange)
         Me.gbResetSchedule.Controls.Add(Me.dtpResetSchedule)
-        Me.gbResetSchedule.Location = New System.Drawing.Point(232, 528)
+        Me.gbResetSchedule.Location = New System.Drawing.Point(232, 609)
         Me.gbResetSchedule.Name = "gbResetSchedule"
         Me.gbResetSchedule.Size = New System.Drawing.Size(468, 76)
         Me.gbResetSchedule.TabIndex = 10
@@ -5604,7 +5604,7 @@ Partial Friend Class fclsMain
         Me.gbMpptID.Controls.Add(Me.nudMpptID)
         Me.gbMpptID.Controls.Add(Me.lblMpptIDRange)
         Me.gbMpptID.Controls.Add(Me.btnMpptID)
-        Me.gbMpptID.Location = New System.Drawing.Point(232, 610)
+        Me.gbMpptID.Location = New System.Drawing.Point(232, 691)
         Me.gbMpptID.Name = "gbMpptID"
         Me.gbMpptID.Size = New System.Drawing.Size(292, 51)
         Me.gbMpptID.TabIndex = 11
@@ -5638,7 +5638,7 @@ Partial Friend Class fclsMain
         Me.gbAllowPowerOverride.Controls.Add(Me.lblAllowPowerOverrideNew)
         Me.gbAllowPowerOverride.Controls.Add(Me.btnAllowPowerOverride)
         Me.gbAllowPowerOverride.Controls.Add(Me.lblAllowPowerOverrideNewRange)
-        Me.gbAllowPowerOverride.Location = New System.Drawing.Point(232, 667)
+        Me.gbAllowPowerOverride.Location = New System.Drawing.Point(232, 748)
         Me.gbAllowPowerOverride.Name = "gbAllowPowerOverride"
         Me.gbAllowPowerOverride.Size = New System.Drawing.Size(593, 76)
         Me.gbAllowPowerOverride.TabIndex = 12
@@ -5685,7 +5685,7 @@ Partial Friend Class fclsMain
         Me.gbIndependentGridDisconnect.Controls.Add(Me.lblIndependentGridDisconnectNew)
         Me.gbIndependentGridDisconnect.Controls.Add(Me.btnIndependentGridDisconnect)
         Me.gbIndependentGridDisconnect.Controls.Add(Me.lblIndependentGridDisconnectNewRange)
-        Me.gbIndependentGridDisconnect.Location = New System.Drawing.Point(232, 749)
+        Me.gbIndependentGridDisconnect.Location = New System.Drawing.Point(232, 830)
         Me.gbIndependentGridDisconnect.Name = "gbIndependentGridDisconnect"
         Me.gbIndependentGridDisconnect.Size = New System.Drawing.Size(686, 76)
         Me.gbIndependentGridDisconnect.TabIndex = 13
@@ -5729,7 +5729,7 @@ Partial Friend Class fclsMain
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.nudChargeEfficiencySS)
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.btnSetChargeEfficiencyIndex)
         Me.gbChargeEfficiencyIndexSS.Controls.Add(Me.tbChargeEfficiencySS)
-        Me.gbChargeEfficiencyIndexSS.Location = New System.Drawing.Point(3, 765)
+        Me.gbChargeEfficiencyIndexSS.Location = New System.Drawing.Point(3, 846)
         Me.gbChargeEfficiencyIndexSS.Name = "gbChargeEfficiencyIndexSS"
         Me.gbChargeEfficiencyIndexSS.Size = New System.Drawing.Size(213, 76)
         Me.gbChargeEfficiencyIndexSS.TabIndex = 14
@@ -5759,7 +5759,7 @@ Partial Friend Class fclsMain
         Me.gbEmulatedInductancePercent.Controls.Add(Me.lblEmulatedInductancePercentNewRange)
         Me.gbEmulatedInductancePercent.Controls.Add(Me.lblEmulatedInductancePercentPresent)
         Me.gbEmulatedInductancePercent.Controls.Add(Me.tbEmulatedInductancePercent)
-        Me.gbEmulatedInductancePercent.Location = New System.Drawing.Point(216, 831)
+        Me.gbEmulatedInductancePercent.Location = New System.Drawing.Point(216, 912)
         Me.gbEmulatedInductancePercent.Name = "gbEmulatedInductancePercent"
         Me.gbEmulatedInductancePercent.Size = New System.Drawing.Size(539, 76)
         Me.gbEmulatedInductancePercent.TabIndex = 15
@@ -5801,7 +5801,7 @@ Partial Friend Class fclsMain
         Me.gbEqualiseRequest.Controls.Add(Me.btnChangeEqualiseState_InServiceTab)
         Me.gbEqualiseRequest.Controls.Add(Me.lblPresentEqualiseStatus)
         Me.gbEqualiseRequest.Controls.Add(Me.tbPresentEqualiseStatus)
-        Me.gbEqualiseRequest.Location = New System.Drawing.Point(3, 913)
+        Me.gbEqualiseRequest.Location = New System.Drawing.Point(3, 994)
         Me.gbEqualiseRequest.Name = "gbEqualiseRequest"
         Me.gbEqualiseRequest.Size = New System.Drawing.Size(268, 76)
         Me.gbEqualiseRequest.TabIndex = 16
@@ -5826,7 +5826,7 @@ Partial Friend Class fclsMain
         Me.gbSettingsPasscode.Controls.Add(Me.tbNewPasscode)
         Me.gbSettingsPasscode.Controls.Add(Me.tbNewPasscodeReTyped)
         Me.gbSettingsPasscode.Controls.Add(Me.btnSetPasscode)
-        Me.gbSettingsPasscode.Location = New System.Drawing.Point(271, 913)
+        Me.gbSettingsPasscode.Location = New System.Drawing.Point(271, 994)
         Me.gbSettingsPasscode.Name = "gbSettingsPasscode"
         Me.gbSettingsPasscode.Size = New System.Drawing.Size(306, 51)
         Me.gbSettingsPasscode.TabIndex = 17
@@ -5859,7 +5859,7 @@ Partial Friend Class fclsMain
         Me.gbRevAndModeSettings.Controls.Add(Me.pnlControlPCAModStatPlaceHolder)
         Me.gbRevAndModeSettings.Controls.Add(Me.mscUnitModStatus)
         Me.gbRevAndModeSettings.Controls.Add(Me.pnlUnitModStatPlaceHolder)
-        Me.gbRevAndModeSettings.Location = New System.Drawing.Point(577, 913)
+        Me.gbRevAndModeSettings.Location = New System.Drawing.Point(577, 994)
         Me.gbRevAndModeSettings.Name = "gbRevAndModeSettings"
         Me.gbRevAndModeSettings.Size = New System.Drawing.Size(276, 164)
         Me.gbRevAndModeSettings.TabIndex = 18
@@ -5929,7 +5929,7 @@ Partial Friend Class fclsMain
         Me.gbSetDateTime.Controls.Add(Me.dtpInverterTime)
         Me.gbSetDateTime.Controls.Add(Me.cbOffset)
         Me.gbSetDateTime.Controls.Add(Me.cbDisableAutoTimeSetting)
-        Me.gbSetDateTime.Location = New System.Drawing.Point(3, 995)
+        Me.gbSetDateTime.Location = New System.Drawing.Point(3, 1076)
         Me.gbSetDateTime.Name = "gbSetDateTime"
         Me.gbSetDateTime.Size = New System.Drawing.Size(424, 174)
         Me.gbSetDateTime.TabIndex = 19
@@ -6035,7 +6035,7 @@ Partial Friend Class fclsMain
         Me.gbServiceZeroShunts.Controls.Add(Me.tbIShunt2InServiceTab)
         Me.gbServiceZeroShunts.Controls.Add(Me.btnZeroShunt2_InServiceTab)
         Me.gbServiceZeroShunts.Controls.Add(Me.btnZeroShunt1_InServiceTab)
-        Me.gbServiceZeroShunts.Location = New System.Drawing.Point(427, 1083)
+        Me.gbServiceZeroShunts.Location = New System.Drawing.Point(427, 1164)
         Me.gbServiceZeroShunts.Name = "gbServiceZeroShunts"
         Me.gbServiceZeroShunts.Size = New System.Drawing.Size(210, 79)
         Me.gbServiceZeroShunts.TabIndex = 20
@@ -6074,7 +6074,7 @@ Partial Friend Class fclsMain
         Me.gbFan.Controls.Add(Me.nudFanType)
         Me.gbFan.Controls.Add(Me.lblPresentFanType)
         Me.gbFan.Controls.Add(Me.lblNewFanTypeRange)
-        Me.gbFan.Location = New System.Drawing.Point(427, 1168)
+        Me.gbFan.Location = New System.Drawing.Point(427, 1249)
         Me.gbFan.Name = "gbFan"
         Me.gbFan.Size = New System.Drawing.Size(374, 104)
         Me.gbFan.TabIndex = 21
@@ -6137,7 +6137,7 @@ Partial Friend Class fclsMain
         Me.gbResetSoC.Controls.Add(Me.lblInitialSoCRange)
         Me.gbResetSoC.Controls.Add(Me.lblPresentSoc)
         Me.gbResetSoC.Controls.Add(Me.tbBattSocPercent_inServiceTab)
-        Me.gbResetSoC.Location = New System.Drawing.Point(3, 1175)
+        Me.gbResetSoC.Location = New System.Drawing.Point(3, 1256)
         Me.gbResetSoC.Name = "gbResetSoC"
         Me.gbResetSoC.Size = New System.Drawing.Size(380, 76)
         Me.gbResetSoC.TabIndex = 22
@@ -6181,7 +6181,7 @@ Partial Friend Class fclsMain
         Me.gbExpansionCard.Controls.Add(Me.lblExpansionPresentState)
         Me.gbExpansionCard.Controls.Add(Me.btnSetExpansionState)
         Me.gbExpansionCard.Controls.Add(Me.tbPresentExpansionCardEnabled)
-        Me.gbExpansionCard.Location = New System.Drawing.Point(3, 1278)
+        Me.gbExpansionCard.Location = New System.Drawing.Point(3, 1359)
         Me.gbExpansionCard.Name = "gbExpansionCard"
         Me.gbExpansionCard.Size = New System.Drawing.Size(554, 76)
         Me.gbExpansionCard.TabIndex = 23

@@ -378,6 +378,8 @@ Partial Friend Class fclsMain
             Case enFrom.Read_DisplayedDataTab_Now_Tech_MPPT
                 subDisplayData_Now_Tech_MPPT(Words, False)
             Case enFrom.Read_DisplayedDataTab_BMS
+                ' Word 0 is the BMS watchdog, which runs while a BMS talks to the inverter.
+                InverterBmsIsAttached = fnTriBool(Words(0))
                 subDisplayData_Bms(Words, False)
             Case enFrom.Read_DisplayedDataTab_BMS_Module
                 subDisplayData_BmsModules(Words, False)

@@ -311,13 +311,15 @@ Module mGLOBALS
     Friend UnitApplicationType As enUnitApp
 
     'Used to show and hide Quick View text boxes
-    Friend tb2_inQuickViewShouldBeVisible As Boolean
-    Friend tb3_inQuickViewShouldBeVisible As Boolean
-    Friend tb5_inQuickViewShouldBeVisible As Boolean
+    ' Only the shunt boxes (6 and 7) are ever hidden, by subUpdateDataFieldNames_QuickViewTAb; the
+    ' others show their readings.
+    Friend tb2_inQuickViewShouldBeVisible As Boolean = True
+    Friend tb3_inQuickViewShouldBeVisible As Boolean = True
+    Friend tb5_inQuickViewShouldBeVisible As Boolean = True
     Friend tb6_inQuickViewShouldBeVisible As Boolean
     Friend tb7_inQuickViewShouldBeVisible As Boolean
-    Friend tb8_inQuickViewShouldBeVisible As Boolean
-    Friend tb10_inQuickViewShouldBeVisible As Boolean
+    Friend tb8_inQuickViewShouldBeVisible As Boolean = True
+    Friend tb10_inQuickViewShouldBeVisible As Boolean = True
 
 
     'Firmware update variables
