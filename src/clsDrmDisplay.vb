@@ -53,7 +53,7 @@ Public Class clsDrmDisplay
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        clsModStatusControl.DrawBitCells(e.Graphics, Font, NumberOfOptions, 0, CommandFlags, HasValue, SystemColors.Highlight, Enabled)
+        clsModStatusControl.DrawBitCells(e.Graphics, Font, ClientSize, NumberOfOptions, 0, CommandFlags, HasValue, SystemColors.Highlight, Enabled)
     End Sub
 
 End Class

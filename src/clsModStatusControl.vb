@@ -69,24 +69,33 @@ Public Class clsModStatusControl
     End Sub
 
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        Dim Cell As Integer = e.X \ CellWidth
+        Dim Cell As Integer = e.X \ fnCellWidth(Width, NumberOfMods)
         ProposedModStatus = If(Cell < NumberOfMods, ModStatus Xor CUShort(1 << Cell), ModStatus)
         MyBase.OnMouseDown(e)
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        DrawBitCells(e.Graphics, Font, NumberOfMods, 1, ModStatus, HasValue, ModStatusHighlightColour, Enabled)
+        DrawBitCells(e.Graphics, Font, ClientSize, NumberOfMods, 1, ModStatus, HasValue, ModStatusHighlightColour, Enabled)
     End Sub
 
     ''' <summary>
-    ''' Draws Count cells side by side, numbered from FirstNumber; cell i is filled with SetColour
-    ''' when ShowValue is True and bit i of Value is set.
+    ''' The width of each of Count cells across a control Width pixels wide (the form sizes the
+    ''' controls to their placeholders).
     ''' </summary>
-    Friend Shared Sub DrawBitCells(ByVal g As Graphics, ByVal Font As Font, ByVal Count As Integer, ByVal FirstNumber As Integer, ByVal Value As UShort, ByVal ShowValue As Boolean, ByVal SetColour As Color, ByVal Enabled As Boolean)
+    Friend Shared Function fnCellWidth(ByVal Width As Integer, ByVal Count As Integer) As Integer
+        Return Math.Max(1, (Width - 1) \ Count)
+    End Function
+
+    ''' <summary>
+    ''' Draws Count cells side by side across Area, numbered from FirstNumber; cell i is filled
+    ''' with SetColour when ShowValue is True and bit i of Value is set.
+    ''' </summary>
+    Friend Shared Sub DrawBitCells(ByVal g As Graphics, ByVal Font As Font, ByVal Area As Size, ByVal Count As Integer, ByVal FirstNumber As Integer, ByVal Value As UShort, ByVal ShowValue As Boolean, ByVal SetColour As Color, ByVal Enabled As Boolean)
         Dim TextColour As Color = If(Enabled, SystemColors.ControlText, SystemColors.GrayText)
+        Dim Width As Integer = fnCellWidth(Area.Width, Count)
         For Cell As Integer = 0 To Count - 1
-            Dim Box As New Rectangle(Cell * CellWidth, 0, CellWidth, CellHeight)
+            Dim Box As New Rectangle(Cell * Width, 0, Width, Math.Max(1, Area.Height - 1))
             If ShowValue AndAlso (Value And (1 << Cell)) <> 0 Then
                 Using Fill As New SolidBrush(SetColour)
                     g.FillRectangle(Fill, Box)

@@ -1130,7 +1130,7 @@ Module mGLOBALS
     End Function
 #End Region
 
-    Friend ModStatusHighlightColour As Color
+    Friend ModStatusHighlightColour As Color = SystemColors.Highlight
     Friend Colour_DisplayTextBackHighlight As Color
     Friend Colour_DisplayTextBackWarning As Color = Color.Orange
     Friend Colour_DisplayTextBackNormal As Color = SystemColors.Control

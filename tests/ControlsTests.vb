@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports SP_LINK
 
@@ -48,8 +49,8 @@ Public Class ControlsTests
     <Fact>
     Public Sub ModStatusShowsTheBoardWordAndRightClickGivesItsHelp()
         Dim Port As Integer
-        ' Unit mod status 5 (mods 1 and 3), power module 1 mod status &H8001 (mods 1 and 16).
-        Dim Device = StartDevice(SampleDevice() & vbLf & "0xA061 = 5" & vbLf & "0xA069 = 0x8001", Port)
+        ' Unit mod status &H8001 (mods 1 and 16), power module 1 mod status &H81 (mods 1 and 8).
+        Dim Device = StartDevice(SampleDevice() & vbLf & "0xA061 = 0x8001" & vbLf & "0xA069 = 0x81", Port)
         Try
             Using Program As TheProgram = TheProgram.Start()
                 Program.Run(AddressOf RightClickModStatus, Port)
@@ -63,11 +64,20 @@ Public Class ControlsTests
         OpenNetworkSite(Port)
         Connect()
         With MainWindow
-            Assert.Equal(5US, .mscUnitModStatus.Value)
-            Assert.Equal(&H8001US, .mscPowerModule1PcaModStatus.Value)
+            Assert.Equal(&H8001US, .mscUnitModStatus.Value)
+            Assert.Equal(&H81US, .mscPowerModule1PcaModStatus.Value)
 
             .MainTabControl.SelectedTab = .tabServiceSettings
             .tabServiceSettings.ScrollControlIntoView(.mscUnitModStatus)
+            ' Sixteen cells across the control: the first and the last are filled, the second not
+            ' (looked at near their top right corner, clear of the numbers).
+            Dim Cell As Integer = (.mscUnitModStatus.Width - 1) \ 16
+            Using Picture As New Bitmap(.mscUnitModStatus.Width, .mscUnitModStatus.Height)
+                .mscUnitModStatus.DrawToBitmap(Picture, New Rectangle(Point.Empty, Picture.Size))
+                Assert.Equal(ModStatusHighlightColour.ToArgb, Picture.GetPixel(Cell - 3, 3).ToArgb)
+                Assert.NotEqual(ModStatusHighlightColour.ToArgb, Picture.GetPixel(2 * Cell - 3, 3).ToArgb)
+                Assert.Equal(ModStatusHighlightColour.ToArgb, Picture.GetPixel(16 * Cell - 3, 3).ToArgb)
+            End Using
             ' The help viewer keeps its place in the registry when it closes; it is put back.
             Dim Places() As String = {"HelpLeft", "HelpTop", "HelpWidth", "HelpHeight", "HelpWindowState"}
             Dim PlacesBefore() As Integer = Places.Select(Function(Place) mRegistry.GetRegistryValueDWord(Place, 9999, "WindowState")).ToArray()
@@ -83,7 +93,7 @@ Public Class ControlsTests
                 Next
             End Try
             ' A right-click asks for help only: the word read stays.
-            Assert.Equal(5US, .mscUnitModStatus.Value)
+            Assert.Equal(&H8001US, .mscUnitModStatus.Value)
         End With
     End Sub
 
