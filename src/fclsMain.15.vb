@@ -462,12 +462,12 @@ Partial Class fclsMain
                 TimeToReset(0) = fnGetTimeValue(dtpResetSchedule)
                 TypeOfScheduling(0) = &HB055  ' &HB055 is the word for Reset, so a value of 45141 sets for RESET
 
-                ' 41975	0xA037	R/W	U16	Scheduled Restart Time
-                subSetServiceSetting(False, enServiceSettingTarget.EntireArray, "Scheduled Restart Time", &HA037, TimeToReset, False)
+                ' 41975	0xA3F7	R/W	U16	Scheduled Restart Time
+                subSetServiceSetting(False, enServiceSettingTarget.EntireArray, "Scheduled Restart Time", &HA3F7, TimeToReset, False)
             End If
 
-            ' 41974	0xA036	R/W	Enumerated Scheduled Restart Enabled Reset = 0xB055 or None = any other value if time = 0 , None = any other value if time is not zero
-            subSetServiceSetting(False, enServiceSettingTarget.EntireArray, "Scheduled Restart Enabled", &HA036, TypeOfScheduling, False)
+            ' 41974	0xA3F6	R/W	Enumerated Scheduled Restart Enabled Reset = 0xB055 or None = any other value if time = 0 , None = any other value if time is not zero
+            subSetServiceSetting(False, enServiceSettingTarget.EntireArray, "Scheduled Restart Enabled", &HA3F6, TypeOfScheduling, False)
 
         End If
     End Sub

@@ -332,8 +332,10 @@ Partial Friend Class fclsMain
         End If
 
         splashScreen.ReportConfigOrServiceSettingProgress("Please wait... verifying passcode", "", 200)
-        ' The text sent is stored even if the inverter later rejects it.
+        ' The text sent is stored even if the inverter later rejects it; once accepted, it is sent
+        ' again without asking until LastPasscodeTimeout from now.
         LastPasscodeSentToInverter = splashScreen.tbPassword.Text
+        LastPasscodeSentTime = Now
 
         'Hide the textbox so that the user cannot add any more text
         splashScreen.tbPassword.Hide()

@@ -508,7 +508,12 @@ Partial Friend Class fclsMain
             If ConnectionStatus = enConnectionStatus.Connected Then
                 ' Scan results are applied only once they are ready and no scan is blocking them.
                 If mMultiPhase.MultiPhase_SerialScanResultsReady And mMultiPhase.Multiphase_BlockAcismScanOrSerialScan = False Then
-                    mMultiPhase.UpdateSerialScanResults()
+                    ' The scan waits for replies that later ticks send and take in, and Mono starts
+                    ' no tick while one is running, so the scan runs from the message queue once
+                    ' this tick is over. The flag is cleared now so the next tick does not queue it
+                    ' again.
+                    mMultiPhase.MultiPhase_SerialScanResultsReady = False
+                    BeginInvoke(New MethodInvoker(AddressOf mMultiPhase.UpdateSerialScanResults))
                 End If
             End If
             BufferFlushingRoutine_IsRunning = False

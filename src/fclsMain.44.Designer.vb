@@ -4013,30 +4013,35 @@ Partial Friend Class fclsMain
         Me.pnlPhaseDisplay.Size = New System.Drawing.Size(294, 21)
         Me.pnlPhaseDisplay.TabIndex = 0
         'btnSelectL4
+        Me.btnSelectL4.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSelectL4.Location = New System.Drawing.Point(132, 0)
         Me.btnSelectL4.Name = "btnSelectL4"
         Me.btnSelectL4.Size = New System.Drawing.Size(44, 21)
         Me.btnSelectL4.TabIndex = 0
         Me.btnSelectL4.Text = "L4"
         'btnSelectL3
+        Me.btnSelectL3.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSelectL3.Location = New System.Drawing.Point(88, 0)
         Me.btnSelectL3.Name = "btnSelectL3"
         Me.btnSelectL3.Size = New System.Drawing.Size(44, 21)
         Me.btnSelectL3.TabIndex = 1
         Me.btnSelectL3.Text = "L3"
         'btnSelectL2
+        Me.btnSelectL2.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSelectL2.Location = New System.Drawing.Point(44, 0)
         Me.btnSelectL2.Name = "btnSelectL2"
         Me.btnSelectL2.Size = New System.Drawing.Size(44, 21)
         Me.btnSelectL2.TabIndex = 2
         Me.btnSelectL2.Text = "L2"
         'btnSelectL1
+        Me.btnSelectL1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSelectL1.Location = New System.Drawing.Point(0, 0)
         Me.btnSelectL1.Name = "btnSelectL1"
         Me.btnSelectL1.Size = New System.Drawing.Size(44, 21)
         Me.btnSelectL1.TabIndex = 3
         Me.btnSelectL1.Text = "L1"
         'cbSelectSlave
+        Me.cbSelectSlave.Items.AddRange(New Object() {"Master", "Replica", "Replica 2", "Replica 3"})
         Me.cbSelectSlave.Location = New System.Drawing.Point(176, 0)
         Me.cbSelectSlave.Name = "cbSelectSlave"
         Me.cbSelectSlave.Size = New System.Drawing.Size(116, 21)
@@ -4859,26 +4864,36 @@ Partial Friend Class fclsMain
         Me.TabMulti.TabIndex = 3
         Me.TabMulti.Text = "Multi Phase"
         'ListBoxMultiPhaseDetected
+        Me.ListBoxMultiPhaseDetected.AllowDrop = True
+        Me.ListBoxMultiPhaseDetected.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMultiPhaseDetected.Location = New System.Drawing.Point(8, 26)
         Me.ListBoxMultiPhaseDetected.Name = "ListBoxMultiPhaseDetected"
         Me.ListBoxMultiPhaseDetected.Size = New System.Drawing.Size(150, 212)
         Me.ListBoxMultiPhaseDetected.TabIndex = 0
         'ListBoxMasterL2
+        Me.ListBoxMasterL2.AllowDrop = True
+        Me.ListBoxMasterL2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMasterL2.Location = New System.Drawing.Point(435, 26)
         Me.ListBoxMasterL2.Name = "ListBoxMasterL2"
         Me.ListBoxMasterL2.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxMasterL2.TabIndex = 1
         'ListBoxMasterL4
+        Me.ListBoxMasterL4.AllowDrop = True
+        Me.ListBoxMasterL4.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMasterL4.Location = New System.Drawing.Point(705, 26)
         Me.ListBoxMasterL4.Name = "ListBoxMasterL4"
         Me.ListBoxMasterL4.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxMasterL4.TabIndex = 2
         'ListBoxMasterL3
+        Me.ListBoxMasterL3.AllowDrop = True
+        Me.ListBoxMasterL3.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMasterL3.Location = New System.Drawing.Point(570, 26)
         Me.ListBoxMasterL3.Name = "ListBoxMasterL3"
         Me.ListBoxMasterL3.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxMasterL3.TabIndex = 3
         'ListBoxMasterL1
+        Me.ListBoxMasterL1.AllowDrop = True
+        Me.ListBoxMasterL1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMasterL1.Location = New System.Drawing.Point(300, 26)
         Me.ListBoxMasterL1.Name = "ListBoxMasterL1"
         Me.ListBoxMasterL1.Size = New System.Drawing.Size(128, 56)
@@ -4914,21 +4929,29 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseControllers.Name = "lblMultiPhaseControllers"
         Me.lblMultiPhaseControllers.Text = "Controllers"
         'ListBoxSlaveL2
+        Me.ListBoxSlaveL2.AllowDrop = True
+        Me.ListBoxSlaveL2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxSlaveL2.Location = New System.Drawing.Point(435, 84)
         Me.ListBoxSlaveL2.Name = "ListBoxSlaveL2"
         Me.ListBoxSlaveL2.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL2.TabIndex = 11
         'ListBoxSlaveL4
+        Me.ListBoxSlaveL4.AllowDrop = True
+        Me.ListBoxSlaveL4.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxSlaveL4.Location = New System.Drawing.Point(705, 84)
         Me.ListBoxSlaveL4.Name = "ListBoxSlaveL4"
         Me.ListBoxSlaveL4.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL4.TabIndex = 12
         'ListBoxSlaveL3
+        Me.ListBoxSlaveL3.AllowDrop = True
+        Me.ListBoxSlaveL3.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxSlaveL3.Location = New System.Drawing.Point(570, 84)
         Me.ListBoxSlaveL3.Name = "ListBoxSlaveL3"
         Me.ListBoxSlaveL3.Size = New System.Drawing.Size(128, 56)
         Me.ListBoxSlaveL3.TabIndex = 13
         'ListBoxSlaveL1
+        Me.ListBoxSlaveL1.AllowDrop = True
+        Me.ListBoxSlaveL1.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxSlaveL1.Location = New System.Drawing.Point(300, 84)
         Me.ListBoxSlaveL1.Name = "ListBoxSlaveL1"
         Me.ListBoxSlaveL1.Size = New System.Drawing.Size(128, 56)
@@ -5016,6 +5039,7 @@ Partial Friend Class fclsMain
         Me.Label4.Name = "Label4"
         Me.Label4.Visible = False
         'ListBoxMultiPhaseNoResponse
+        Me.ListBoxMultiPhaseNoResponse.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.ListBoxMultiPhaseNoResponse.Location = New System.Drawing.Point(8, 124)
         Me.ListBoxMultiPhaseNoResponse.Name = "ListBoxMultiPhaseNoResponse"
         Me.ListBoxMultiPhaseNoResponse.Size = New System.Drawing.Size(130, 82)
@@ -5041,10 +5065,10 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseLegendCommissioned.Name = "lblMultiPhaseLegendCommissioned"
         Me.lblMultiPhaseLegendCommissioned.Text = "Commissioned"
         'pnlMultiPhaseLegendUnassigned
-        Me.pnlMultiPhaseLegendUnassigned.Controls.Add(Me.lblMultiPhaseLegendAssigned)
+        Me.pnlMultiPhaseLegendUnassigned.Controls.Add(Me.lblMultiPhaseLegendUnassigned)
         Me.pnlMultiPhaseLegendUnassigned.Location = New System.Drawing.Point(3, 3)
         Me.pnlMultiPhaseLegendUnassigned.Name = "pnlMultiPhaseLegendUnassigned"
-        Me.pnlMultiPhaseLegendUnassigned.Size = New System.Drawing.Size(63, 19)
+        Me.pnlMultiPhaseLegendUnassigned.Size = New System.Drawing.Size(76, 19)
         Me.pnlMultiPhaseLegendUnassigned.TabIndex = 1
         'lblMultiPhaseLegendAssigned
         Me.lblMultiPhaseLegendAssigned.AutoSize = True
@@ -5052,10 +5076,11 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseLegendAssigned.Name = "lblMultiPhaseLegendAssigned"
         Me.lblMultiPhaseLegendAssigned.Text = "Assigned"
         'pnlMultiPhaseLegendAssigned
-        Me.pnlMultiPhaseLegendAssigned.Controls.Add(Me.lblMultiPhaseLegendUnassigned)
-        Me.pnlMultiPhaseLegendAssigned.Location = New System.Drawing.Point(72, 3)
+        Me.pnlMultiPhaseLegendAssigned.BackColor = System.Drawing.Color.Yellow
+        Me.pnlMultiPhaseLegendAssigned.Controls.Add(Me.lblMultiPhaseLegendAssigned)
+        Me.pnlMultiPhaseLegendAssigned.Location = New System.Drawing.Point(85, 3)
         Me.pnlMultiPhaseLegendAssigned.Name = "pnlMultiPhaseLegendAssigned"
-        Me.pnlMultiPhaseLegendAssigned.Size = New System.Drawing.Size(76, 19)
+        Me.pnlMultiPhaseLegendAssigned.Size = New System.Drawing.Size(63, 19)
         Me.pnlMultiPhaseLegendAssigned.TabIndex = 2
         'lblMultiPhaseLegendUnassigned
         Me.lblMultiPhaseLegendUnassigned.AutoSize = True
@@ -5063,6 +5088,7 @@ Partial Friend Class fclsMain
         Me.lblMultiPhaseLegendUnassigned.Name = "lblMultiPhaseLegendUnassigned"
         Me.lblMultiPhaseLegendUnassigned.Text = "Unassigned"
         'pnlMultiPhaseLegendCommissioned
+        Me.pnlMultiPhaseLegendCommissioned.BackColor = System.Drawing.Color.LightGreen
         Me.pnlMultiPhaseLegendCommissioned.Location = New System.Drawing.Point(154, 3)
         Me.pnlMultiPhaseLegendCommissioned.Name = "pnlMultiPhaseLegendCommissioned"
         Me.pnlMultiPhaseLegendCommissioned.Size = New System.Drawing.Size(16, 16)

@@ -5421,6 +5421,7 @@ Partial Friend Class fclsMain
         Me.lblInstallerOnlySS_CodeIncorrect.Location = New System.Drawing.Point(3, 31)
         Me.lblInstallerOnlySS_CodeIncorrect.Name = "lblInstallerOnlySS_CodeIncorrect"
         Me.lblInstallerOnlySS_CodeIncorrect.Text = "Installer Only Code Incorrect"
+        Me.lblInstallerOnlySS_CodeIncorrect.Visible = False
         'gbSynchOverloadShutdownCountTrips
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.lblSynchOverloadShutdownCountTripPresent)
         Me.gbSynchOverloadShutdownCountTrips.Controls.Add(Me.tbSynchOverloadShutdownCountTrips)

@@ -349,6 +349,10 @@ Partial Friend Class fclsMain
                 SubUpdateDataForDisplayInQuickViewTab(Words)
             Case enFrom.Read_RandDReadDebug
                 UpdateDebugDisplay(Words)
+            Case enFrom.Write_EnableRandDReadDebug
+                ' The memory view passcode (StartMemView) or a debug write has been taken, so
+                ' DebugReadMemory may read again.
+                RAndDDebugReadIsEnabled = True
 
             ' ---- Data view tabs ----
             Case enFrom.Read_DisplayedDataTab_NowTab
@@ -455,8 +459,10 @@ Partial Friend Class fclsMain
                           optMultiPhaseSlave3L1, optMultiPhaseSlave3L2, optMultiPhaseSlave3L3, optMultiPhaseSlave3L4}
         End If
         ConnectedInverterPhase = Phase
-        lblPhaseLabel.Visible = Phase >= 1 AndAlso Phase <= PhaseNames.Length
-        lblPhaseLabel.Text = If(lblPhaseLabel.Visible, PhaseNames(Phase - 1), "")
+        ' Visible reads False while the label's parent is hidden, so the test is kept apart.
+        Dim Known As Boolean = Phase >= 1 AndAlso Phase <= PhaseNames.Length
+        lblPhaseLabel.Visible = Known
+        lblPhaseLabel.Text = If(Known, PhaseNames(Phase - 1), "")
     End Sub
 
     ''' <summary>

@@ -77,11 +77,14 @@ Partial Friend Class fclsMain
     ''' Takes the R&amp;D-only pages off the form unless R&amp;D mode is on (RAndDModeEnabled, set
     ''' once at start-up): tabRAndDOnlyMode from the main tabs and tabRAndDOnlyData from the data
     ''' view tabs. A page off its tab control has no Parent, which is how the tab code tests it.
+    ''' In R&amp;D mode the factory features are switched on instead, the factory passcode among them.
     ''' </summary>
     Private Sub subInitRandDOnlyMode()
         If Not RAndDModeEnabled Then
             tabRAndDOnlyMode.Parent = Nothing
             DataViewTabControl.TabPages.RemoveByKey("tabRAndDOnlyData")
+        Else
+            EnableFactoryExtraFeatures()
         End If
     End Sub
 
