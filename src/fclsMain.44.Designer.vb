@@ -7911,7 +7911,6 @@ Partial Friend Class fclsMain
         Me.panelGenControllerSettings.AutoScroll = True
         Me.panelGenControllerSettings.Controls.Add(Me.gbGeneratorSignalTiming)
         Me.panelGenControllerSettings.Controls.Add(Me.gbGeneratorControl)
-        Me.panelGenControllerSettings.Controls.Add(Me.gbGridFailGeneratorBackup)
         Me.panelGenControllerSettings.Dock = System.Windows.Forms.DockStyle.Fill
         Me.panelGenControllerSettings.Location = New System.Drawing.Point(0, 0)
         Me.panelGenControllerSettings.Name = "panelGenControllerSettings"
@@ -8081,7 +8080,7 @@ Partial Friend Class fclsMain
         Me.gbGridFailGeneratorBackup.Controls.Add(Me.lblBackupSelectOutput)
         Me.gbGridFailGeneratorBackup.Controls.Add(Me.cbBackupSelectOutput)
         Me.gbGridFailGeneratorBackup.Controls.Add(Me.cbGridFailBackupEnable)
-        Me.gbGridFailGeneratorBackup.Location = New System.Drawing.Point(399, 84)
+        Me.gbGridFailGeneratorBackup.Location = New System.Drawing.Point(421, 1639)
         Me.gbGridFailGeneratorBackup.Name = "gbGridFailGeneratorBackup"
         Me.gbGridFailGeneratorBackup.Size = New System.Drawing.Size(369, 153)
         Me.gbGridFailGeneratorBackup.TabIndex = 2

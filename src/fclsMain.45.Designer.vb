@@ -945,6 +945,7 @@ Partial Friend Class fclsMain
         Me.tabIoControl.Controls.Add(Me.gbACLoadOutputs_L3)
         Me.tabIoControl.Controls.Add(Me.gbACLoadOutputs_L2)
         Me.tabIoControl.Controls.Add(Me.gbRemoteAcInputContactor)
+        Me.tabIoControl.Controls.Add(Me.gbGridFailGeneratorBackup)
         Me.tabIoControl.Location = New System.Drawing.Point(4, 22)
         Me.tabIoControl.Name = "tabIoControl"
         Me.tabIoControl.Size = New System.Drawing.Size(970, 416)
