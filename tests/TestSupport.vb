@@ -90,13 +90,13 @@ Public NotInheritable Class TheProgram
     End Function
 
     ''' <summary>
-    ''' Ends the program. Its domain stays loaded: unloading it runs Mono's Windows Forms
-    ''' finalizers against a display connection already gone, which ends the whole process.
+    ''' Puts the program to rest (ProgramDriver.Quit). Its domain stays loaded: unloading it runs
+    ''' Mono's Windows Forms finalizers against a display connection already gone, which ends the
+    ''' whole process.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             Driver.Quit()
-            MainThread.Join(10000)
         Catch ex As Exception
         End Try
     End Sub
@@ -155,11 +155,17 @@ Public NotInheritable Class ProgramDriver
         Return Failure
     End Function
 
-    ''' <summary>Ends the program without the questions its close would ask.</summary>
+    ''' <summary>
+    ''' Puts the program to rest without the questions its close would ask: its timer, which runs
+    ''' all its comms, stops and its windows hide. Its message loop and display connection stay up,
+    ''' since Mono's Windows Forms finalizers crash the process once a domain's display is closed.
+    ''' </summary>
     Public Sub Quit()
         MainWindow.BeginInvoke(New MethodInvoker(Sub()
                                                           MainWindow.MainFormTimer.Stop()
-                                                          Application.Exit()
+                                                          For Each Window As Form In Application.OpenForms.Cast(Of Form).ToList
+                                                              Window.Hide()
+                                                          Next
                                                       End Sub))
     End Sub
 
