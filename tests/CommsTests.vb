@@ -12,17 +12,9 @@ Public Class CommsTests
 
     <Fact>
     Public Sub ConnectsShowsTheReadingsAndDisconnects()
-        Dim Port As Integer
-        Dim Device = StartDevice(SampleDevice(), Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf ConnectReadAndDisconnect, Port)
-            End Using
-            ' The program leaves port 1 (the one it talks to) saying it has gone.
-            Assert.Equal(1US, Device.UnitAt(0).ReadWord(AddSPLinkDisconnectingComms1))
-        Finally
-            Device.Stop()
-        End Try
+        Dim Device = RunAgainstDevice(SampleDevice(), AddressOf ConnectReadAndDisconnect)
+        ' The program leaves port 1 (the one it talks to) saying it has gone.
+        Assert.Equal(1US, Device.UnitAt(0).ReadWord(AddSPLinkDisconnectingComms1))
     End Sub
 
     ''' <summary>
@@ -65,17 +57,9 @@ Public Class CommsTests
 
     <Fact>
     Public Sub WritesTheConfigurationAndKeepsTheLinkAliveWhileThePasscodeIsTyped()
-        Dim Port As Integer
-        Dim Device = StartDevice(ConfiguredDevice(), Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf GetChangeAndSetConfiguration, Port)
-            End Using
-            ' 60.0 V over 24 cells.
-            Assert.Equal(2500US, Device.UnitAt(0).ReadWord(AddHighDcAlert))
-        Finally
-            Device.Stop()
-        End Try
+        Dim Device = RunAgainstDevice(ConfiguredDevice(), AddressOf GetChangeAndSetConfiguration)
+        ' 60.0 V over 24 cells.
+        Assert.Equal(2500US, Device.UnitAt(0).ReadWord(AddHighDcAlert))
     End Sub
 
     ''' <summary>
@@ -119,15 +103,7 @@ Public Class CommsTests
 
     <Fact>
     Public Sub LogsInWithThePasswordAndIsRefusedWithAnother()
-        Dim Port As Integer
-        Dim Device = StartDevice(SampleDevice() & vbLf & "0xC0C5 = ""open sesame""", Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf LogIn, Port)
-            End Using
-        Finally
-            Device.Stop()
-        End Try
+        RunAgainstDevice(SampleDevice() & vbLf & "0xC0C5 = ""open sesame""", AddressOf LogIn)
     End Sub
 
     Private Shared Sub LogIn(ByVal Port As Integer)
@@ -148,15 +124,7 @@ Public Class CommsTests
 
     <Fact>
     Public Sub ALostReplyIsResentThenTheLinkIsDropped()
-        Dim Port As Integer
-        Dim Device = StartDevice(SampleDevice(), Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf LoseTheReplies, Port)
-            End Using
-        Finally
-            Device.Stop()
-        End Try
+        RunAgainstDevice(SampleDevice(), AddressOf LoseTheReplies)
     End Sub
 
     ''' <summary>

@@ -48,16 +48,8 @@ Public Class ControlsTests
 
     <Fact>
     Public Sub ModStatusShowsTheBoardWordAndRightClickGivesItsHelp()
-        Dim Port As Integer
         ' Unit mod status &H8001 (mods 1 and 16), power module 1 mod status &H81 (mods 1 and 8).
-        Dim Device = StartDevice(SampleDevice() & vbLf & "0xA061 = 0x8001" & vbLf & "0xA069 = 0x81", Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf RightClickModStatus, Port)
-            End Using
-        Finally
-            Device.Stop()
-        End Try
+        RunAgainstDevice(SampleDevice() & vbLf & "0xA061 = 0x8001" & vbLf & "0xA069 = 0x81", AddressOf RightClickModStatus)
     End Sub
 
     Private Shared Sub RightClickModStatus(ByVal Port As Integer)

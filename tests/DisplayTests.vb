@@ -19,15 +19,7 @@ Public Class DisplayTests
 
     <Fact>
     Public Sub DataViewAndQuickViewShowTheDeviceReadings()
-        Dim Port As Integer
-        Dim Device = StartDevice(SampleDevice() & vbLf & SinglePhaseReadings, Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf ShowReadings, Port)
-            End Using
-        Finally
-            Device.Stop()
-        End Try
+        RunAgainstDevice(SampleDevice() & vbLf & SinglePhaseReadings, AddressOf ShowReadings)
     End Sub
 
     Private Shared Sub ShowReadings(ByVal Port As Integer)
@@ -69,15 +61,7 @@ Public Class DisplayTests
 
     <Fact>
     Public Sub MultiPhaseTabAndSafetyMonitorShowEachUnit()
-        Dim Port As Integer
-        Dim Device = StartDevice(SampleDevice() & vbLf & MultiPhaseReadings, Port)
-        Try
-            Using Program As TheProgram = TheProgram.Start()
-                Program.Run(AddressOf ShowPhases, Port)
-            End Using
-        Finally
-            Device.Stop()
-        End Try
+        RunAgainstDevice(SampleDevice() & vbLf & MultiPhaseReadings, AddressOf ShowPhases)
     End Sub
 
     Private Shared Sub ShowPhases(ByVal Port As Integer)

@@ -211,6 +211,23 @@ Friend Module TestSteps
         Return DeviceStandIn.DeviceStandIn.Start(Port, DataFile)
     End Function
 
+    ''' <summary>
+    ''' Starts a device stand-in serving DataFileText and the program, runs Step in the program with
+    ''' the device's port, and returns the device, stopped, whose registers a test may still read.
+    ''' </summary>
+    Public Function RunAgainstDevice(ByVal DataFileText As String, ByVal [Step] As Action(Of Integer)) As DeviceStandIn.DeviceStandIn
+        Dim Port As Integer
+        Dim Device = StartDevice(DataFileText, Port)
+        Try
+            Using Program As TheProgram = TheProgram.Start()
+                Program.Run([Step], Port)
+            End Using
+        Finally
+            Device.Stop()
+        End Try
+        Return Device
+    End Function
+
     ''' <summary>The sample data file of the device stand-in, without its other servers.</summary>
     Public Function SampleDevice() As String
         Dim Sample As String = Path.Combine(TheProgram.ProgramFolder, "..", "..", "..", "..", "stubs", "DeviceStandIn", "sample-device.txt")
