@@ -41,6 +41,24 @@ Public Class AntiScrollComboBox
         Return Items.Contains(Text)
     End Function
 
+    ''' <summary>
+    ''' The text last reported through TextChanged. .NET raises TextChanged, then
+    ''' SelectedIndexChanged, when a DropDownList's selection changes its text; Mono raises only
+    ''' SelectedIndexChanged, so the text change is reported here, once, before it.
+    ''' </summary>
+    Private ReportedText As String = ""
+
+    Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+        If DropDownStyle = ComboBoxStyle.DropDownList AndAlso Text <> ReportedText Then OnTextChanged(EventArgs.Empty)
+        MyBase.OnSelectedIndexChanged(e)
+    End Sub
+
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        If DropDownStyle = ComboBoxStyle.DropDownList AndAlso Text = ReportedText Then Exit Sub
+        ReportedText = Text
+        MyBase.OnTextChanged(e)
+    End Sub
+
     Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
         If DroppedDown Then
             MyBase.OnMouseWheel(e)

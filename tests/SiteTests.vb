@@ -106,6 +106,12 @@ Public Class SiteTests
         ' Configuration › New, then settings away from the defaults, as the user changes them.
         MainWindow.mnuConfigNew.PerformClick()
         Dim Defaults As String = AllSettings()
+        ' Solar Hybrid picked from the list loads its defaults, whose SoC control opens the schedules.
+        Assert.False(MainWindow.gbActivationSysSched1.Enabled)
+        WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
+        MainWindow.cbApplicationType.SelectedIndex = MainWindow.cbApplicationType.Items.IndexOf("Solar Hybrid (On Grid)")
+        Assert.Equal("Enabled", MainWindow.cbSoCMonitor.Text)
+        Assert.True(MainWindow.gbActivationSysSched1.Enabled)
         WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
         MainWindow.cbApplicationType.Text = "Mobile"
         WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
