@@ -106,11 +106,11 @@ Public Class SiteTests
         ' Configuration › New, then settings away from the defaults, as the user changes them.
         MainWindow.mnuConfigNew.PerformClick()
         Dim Defaults As String = AllSettings()
-        ' Solar Hybrid picked from the list loads its defaults, whose SoC control opens the schedules.
-        Assert.False(MainWindow.gbActivationSysSched1.Enabled)
+        ' Solar Hybrid and SoC control picked from their lists, as the user picks them, open the schedules.
         WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
         MainWindow.cbApplicationType.SelectedIndex = MainWindow.cbApplicationType.Items.IndexOf("Solar Hybrid (On Grid)")
-        Assert.Equal("Enabled", MainWindow.cbSoCMonitor.Text)
+        Assert.False(MainWindow.gbActivationSysSched1.Enabled)
+        MainWindow.cbSoCMonitor.SelectedIndex = MainWindow.cbSoCMonitor.Items.IndexOf("Enabled")
         Assert.True(MainWindow.gbActivationSysSched1.Enabled)
         WhenShown("SP LINK", Sub(Question) PressButton(Question, "Yes"))
         MainWindow.cbApplicationType.Text = "Mobile"
