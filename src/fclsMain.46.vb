@@ -340,6 +340,9 @@ Partial Friend Class fclsMain
                 tbPresentEqualiseStatus.Text = ReturnEqualisePendingDisplayString(Words(0))
             Case enFrom.Read_ServiceTab_EfficiencyIndex
                 tbChargeEfficiencySS.Text = fnConvertChargeIndexValueToString(Words(0), 3)
+            Case enFrom.Read_ServiceTab_ResetSchedule
+                ' The enable word (Reset = &HB055), then the time in minutes from midnight.
+                tbPresentResetSchedule.Text = If(Words(0) = &HB055, fnConvertTimethatfloatwasachievedToString(Words(1)), "None")
             Case enFrom.Read_ServiceTab_KacoErrorCounts
                 Dim KacoLinks() As TextBox = {tbKacoLink1, tbKacoLink2, tbKacoLink3, tbKacoLink4, tbKacoLink5}
                 For Index As Integer = 0 To KacoLinks.Length - 1

@@ -31,6 +31,9 @@ Partial Friend Class fclsMain
                 CurrentCommsRxState = enCommsRxState.LookingForStart
         End Select
         ConnectionStatus = NewStatus
+        ' Connect is offered while disconnected, Disconnect while a link is being made or is up.
+        mnuConnect.Enabled = NewStatus = enConnectionStatus.Disconnected
+        mnuDisconnect.Enabled = Not mnuConnect.Enabled And NewStatus <> enConnectionStatus.Disconnecting
 
         mSite.SetState(NewStatus)
         mConfig.SetState(NewStatus)
@@ -125,8 +128,8 @@ Partial Friend Class fclsMain
 
     ''' <summary>
     ''' The values the Service tab shows: run hours to shunt currents, the service settings, the
-    ''' revision and mod status of the boards, the equalise state, the charge efficiency index and
-    ''' the AC-coupled inverter link error counts.
+    ''' revision and mod status of the boards, the equalise state, the charge efficiency index, the
+    ''' restart schedule and the AC-coupled inverter link error counts.
     ''' </summary>
     Private Sub subAddRequestsForDataDisplayedInServiceTab()
         TXBuffer.AddReadRequestToEnd(AddInverterRunHrsTotalAcc_LoWord, 72, enFrom.Read_ServiceTab_Readings1)
@@ -134,6 +137,7 @@ Partial Friend Class fclsMain
         TXBuffer.AddReadRequestToEnd(AddUnitRevNumber_ReadOnly, 13, enFrom.Read_DealerTab_RevAndModStatusInfo)
         TXBuffer.AddReadRequestToEnd(AddPresentEqualiseStatus, 0, enFrom.Read_ServiceTab_EqualiseStateForDisplay)
         TXBuffer.AddReadRequestToEnd(AddEfficiencyIndex, 0, enFrom.Read_ServiceTab_EfficiencyIndex)
+        TXBuffer.AddReadRequestToEnd(AddEnableScheduledReset, 1, enFrom.Read_ServiceTab_ResetSchedule)
         TXBuffer.AddReadRequestToEnd(AddKACO1PacketErrorCounter, 4, enFrom.Read_ServiceTab_KacoErrorCounts)
     End Sub
 

@@ -39,6 +39,12 @@ Public Class CommsTests
 
             .mnuDisconnect.PerformClick()
             Assert.Equal(enConnectionStatus.Disconnected, ConnectionStatus)
+            ' The items follow the link, so a second link is ended the same way.
+            Assert.True(.mnuConnect.Enabled)
+            Connect()
+            Assert.False(.mnuConnect.Enabled)
+            .mnuDisconnect.PerformClick()
+            Assert.Equal(enConnectionStatus.Disconnected, ConnectionStatus)
         End With
     End Sub
 

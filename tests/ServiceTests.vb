@@ -26,6 +26,8 @@ Public Class ServiceTests
                 Assert.Equal(1US, Unit.ReadWord(&HA253UI))
                 Assert.Equal(CUShort(13 * 60 + 45), Unit.ReadWord(AddScheduledResetTime))
                 Assert.Equal(&HB055US, Unit.ReadWord(AddEnableScheduledReset))
+                Program.Run(AddressOf CancelTheRestartSchedule)
+                Assert.Equal(0US, Unit.ReadWord(AddEnableScheduledReset))
             End Using
         Finally
             Device.Stop()
@@ -67,6 +69,15 @@ Public Class ServiceTests
             Press(.btnChangeEqualiseState_InServiceTab)
             .dtpResetSchedule.Value = New Date(2030, 1, 1, 13, 45, 0)
             Press(.btnResetSchedule)
+        End With
+    End Sub
+
+    ''' <summary>The Service tab shows the restart set, and the same button then cancels it.</summary>
+    Private Shared Sub CancelTheRestartSchedule()
+        With MainWindow
+            Assert.True(WaitFor(Function() .tbPresentResetSchedule.Text = "13:45", 20), .tbPresentResetSchedule.Text)
+            Press(.btnResetSchedule)
+            Assert.True(WaitFor(Function() .tbPresentResetSchedule.Text = "None", 20), .tbPresentResetSchedule.Text)
         End With
     End Sub
 
