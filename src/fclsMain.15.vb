@@ -299,7 +299,7 @@ Partial Class fclsMain
         subSetServiceSetting(True, enServiceSettingTarget.EntireArray, "Inverter Impedance", &HC20B, New UShort() {NewValue}, False)
     End Sub
 
-    Private Sub btnActiveAntiIslandingSensitivity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnActiveAntiIslandingSensitivity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActiveAntiIslandingSensitivityPercent.Click
         ' 49676	0xC20C	R/W	U16	% of nominal inverter current    
 
         If InvertermInverterMemoryMapVersionNumber >= 19 Then
@@ -360,7 +360,7 @@ Partial Class fclsMain
         End If
     End Sub
 
-    Private Sub btnChargeEfficiencyIndexSS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnChargeEfficiencyIndexSS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetChargeEfficiencyIndex.Click
         Dim NewValues(0) As UShort
 
         NewValues(0) = fnConvertDecimalToChargeIndexValue(nudChargeEfficiencySS.Value, 0)

@@ -579,7 +579,7 @@ Bump:
         End If
     End Sub
 
-    Private Sub btnResetACSolarKacoEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnResetACSolarKacoEnergy_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnResetACSolarKacoEnergy.MouseDown
         ' A right click does nothing here. There is no help page for this counter.
         If (e.Button <> System.Windows.Forms.MouseButtons.Right) Then
             TXBuffer.AddWriteRequestToEnd(&HA22E, New UInt16() {1}, enFrom.Write_DisplayDataTab_ResetingAQuantity)

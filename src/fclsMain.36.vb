@@ -98,11 +98,11 @@ Partial Class fclsMain
         fclsCommunicationsSystemPerformance.Show()
     End Sub
 
-    Private Sub btnEnablePowerControlMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEnablePowerControlMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnablePowerControlMode.Click
         mFactory.EnablePowerControlMode()
     End Sub
 
-    Private Sub btnDisablePowerControlMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDisablePowerControlMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisablePowerControlMode.Click
         mFactory.DisablePowerControlMode()
     End Sub
 

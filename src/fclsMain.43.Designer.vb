@@ -20,12 +20,15 @@ Partial Friend Class fclsMain
     Friend WithEvents btnCommsSystemPerformanceLaunch As System.Windows.Forms.Button
     Friend WithEvents btnConvertSiteToOldSpPro As System.Windows.Forms.Button
     Friend WithEvents btnDebugWrite As System.Windows.Forms.Button
+    Friend WithEvents btnDisablePowerControlMode As System.Windows.Forms.Button
     Friend WithEvents btnEmulatedInductancePercent As System.Windows.Forms.Button
+    Friend WithEvents btnEnablePowerControlMode As System.Windows.Forms.Button
     Friend WithEvents btnExportLimit As System.Windows.Forms.Button
     Friend WithEvents btnFindDirectConnectedSPPRO As System.Windows.Forms.Button
     Friend WithEvents btnResetACExportEnergy As System.Windows.Forms.Button
     Friend WithEvents btnResetACInputEnergy As System.Windows.Forms.Button
     Friend WithEvents btnResetACInputHrs As System.Windows.Forms.Button
+    Friend WithEvents btnResetACSolarKacoEnergy As System.Windows.Forms.Button
     Friend WithEvents btnResetBattInEnergy As System.Windows.Forms.Button
     Friend WithEvents btnResetBattOutEnergy As System.Windows.Forms.Button
     Friend WithEvents btnResetDCShunt1Energy As System.Windows.Forms.Button

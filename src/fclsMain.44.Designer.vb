@@ -3111,6 +3111,7 @@ Partial Friend Class fclsMain
         Me.btnResetACInputEnergy = New System.Windows.Forms.Button()
         Me.btnResetACInputHrs = New System.Windows.Forms.Button()
         Me.gbACHistory_ACSolar = New System.Windows.Forms.GroupBox()
+        Me.btnResetACSolarKacoEnergy = New System.Windows.Forms.Button()
         Me.lblACSolarKacokWhDateofReset = New System.Windows.Forms.Label()
         Me.lblYearStartingOn10 = New System.Windows.Forms.Label()
         Me.tbACSolarKacokWh30DayAcc = New System.Windows.Forms.TextBox()
@@ -3663,6 +3664,8 @@ Partial Friend Class fclsMain
         Me.tbWriteData = New System.Windows.Forms.TextBox()
         Me.lblDecimalPlacesInRDMode = New System.Windows.Forms.Label()
         Me.nudDecimalPlacesInRDMode = New System.Windows.Forms.NumericUpDown()
+        Me.btnEnablePowerControlMode = New System.Windows.Forms.Button()
+        Me.btnDisablePowerControlMode = New System.Windows.Forms.Button()
         Me.MenuStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.MainTabControl.SuspendLayout()
@@ -4111,19 +4114,19 @@ Partial Friend Class fclsMain
         Me.Label488.Visible = False
         'lblConectionStatusStatusBar
         Me.lblConectionStatusStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.lblConectionStatusStatusBar.Location = New System.Drawing.Point(200, 683)
+        Me.lblConectionStatusStatusBar.Location = New System.Drawing.Point(200, 681)
         Me.lblConectionStatusStatusBar.Name = "lblConectionStatusStatusBar"
-        Me.lblConectionStatusStatusBar.Size = New System.Drawing.Size(150, 13)
+        Me.lblConectionStatusStatusBar.Size = New System.Drawing.Size(150, 16)
         'lblConectionTimeStatusBar
         Me.lblConectionTimeStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.lblConectionTimeStatusBar.Location = New System.Drawing.Point(362, 683)
+        Me.lblConectionTimeStatusBar.Location = New System.Drawing.Point(362, 681)
         Me.lblConectionTimeStatusBar.Name = "lblConectionTimeStatusBar"
-        Me.lblConectionTimeStatusBar.Size = New System.Drawing.Size(110, 13)
+        Me.lblConectionTimeStatusBar.Size = New System.Drawing.Size(110, 16)
         'lblInverterDateAndTimeStatusBar
         Me.lblInverterDateAndTimeStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.lblInverterDateAndTimeStatusBar.Location = New System.Drawing.Point(484, 683)
+        Me.lblInverterDateAndTimeStatusBar.Location = New System.Drawing.Point(484, 681)
         Me.lblInverterDateAndTimeStatusBar.Name = "lblInverterDateAndTimeStatusBar"
-        Me.lblInverterDateAndTimeStatusBar.Size = New System.Drawing.Size(150, 13)
+        Me.lblInverterDateAndTimeStatusBar.Size = New System.Drawing.Size(150, 16)
         'picACScourceStatus
         Me.picACScourceStatus.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
         Me.picACScourceStatus.Location = New System.Drawing.Point(646, 681)
@@ -4136,14 +4139,14 @@ Partial Friend Class fclsMain
         Me.picOutputStatus.Size = New System.Drawing.Size(16, 16)
         'lblOutputModeStatusBar
         Me.lblOutputModeStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.lblOutputModeStatusBar.Location = New System.Drawing.Point(702, 683)
+        Me.lblOutputModeStatusBar.Location = New System.Drawing.Point(702, 681)
         Me.lblOutputModeStatusBar.Name = "lblOutputModeStatusBar"
-        Me.lblOutputModeStatusBar.Size = New System.Drawing.Size(130, 13)
+        Me.lblOutputModeStatusBar.Size = New System.Drawing.Size(130, 16)
         'lblServiceRequiredStatusBar
         Me.lblServiceRequiredStatusBar.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.lblServiceRequiredStatusBar.Location = New System.Drawing.Point(844, 683)
+        Me.lblServiceRequiredStatusBar.Location = New System.Drawing.Point(844, 681)
         Me.lblServiceRequiredStatusBar.Name = "lblServiceRequiredStatusBar"
-        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(150, 13)
+        Me.lblServiceRequiredStatusBar.Size = New System.Drawing.Size(150, 16)
         'PictureBox8
         Me.PictureBox8.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox8.Name = "PictureBox8"
@@ -4596,6 +4599,7 @@ Partial Friend Class fclsMain
         Me.chkDoNotLogin.Name = "chkDoNotLogin"
         Me.chkDoNotLogin.TabIndex = 23
         Me.chkDoNotLogin.Text = "Do Not Login"
+        Me.chkDoNotLogin.Visible = False
         'cbUsbDevices
         Me.cbUsbDevices.Items.AddRange(New Object() {"<No devices detected>"})
         Me.cbUsbDevices.Location = New System.Drawing.Point(3, 55)
@@ -5143,6 +5147,7 @@ Partial Friend Class fclsMain
         Me.gbSiteMultiFactory.Text = "Site Multi Factory"
         Me.gbSiteMultiFactory.ResumeLayout(False)
         Me.gbSiteMultiFactory.PerformLayout()
+        Me.gbSiteMultiFactory.Visible = False
         Me.pnlMultiPhaseLegendCommissioned.ResumeLayout(False)
         Me.pnlMultiPhaseLegendCommissioned.PerformLayout()
         Me.pnlMultiPhaseLegendAssigned.ResumeLayout(False)

@@ -5737,7 +5737,10 @@ Partial Friend Class fclsMain
         Me.gbChargeEfficiencyIndexSS.TabIndex = 14
         Me.gbChargeEfficiencyIndexSS.Text = "Charge Efficiency Index"
         'nudChargeEfficiencySS
+        Me.nudChargeEfficiencySS.DecimalPlaces = 3
+        Me.nudChargeEfficiencySS.Increment = 0.001D
         Me.nudChargeEfficiencySS.Location = New System.Drawing.Point(8, 20)
+        Me.nudChargeEfficiencySS.Maximum = 1D
         Me.nudChargeEfficiencySS.Name = "nudChargeEfficiencySS"
         Me.nudChargeEfficiencySS.Size = New System.Drawing.Size(75, 20)
         Me.nudChargeEfficiencySS.TabIndex = 0
@@ -9248,6 +9251,7 @@ Partial Friend Class fclsMain
         Me.btnResetACInputHrs.TabIndex = 3
         Me.btnResetACInputHrs.Text = "Reset AC Input Hours"
         'gbACHistory_ACSolar
+        Me.gbACHistory_ACSolar.Controls.Add(Me.btnResetACSolarKacoEnergy)
         Me.gbACHistory_ACSolar.Controls.Add(Me.lblACSolarKacokWhDateofReset)
         Me.gbACHistory_ACSolar.Controls.Add(Me.lblYearStartingOn10)
         Me.gbACHistory_ACSolar.Controls.Add(Me.tbACSolarKacokWh30DayAcc)
@@ -9264,87 +9268,93 @@ Partial Friend Class fclsMain
         Me.gbACHistory_ACSolar.Controls.Add(Me.tbACSolarKacokWhYearAccAvg)
         Me.gbACHistory_ACSolar.Location = New System.Drawing.Point(486, 364)
         Me.gbACHistory_ACSolar.Name = "gbACHistory_ACSolar"
-        Me.gbACHistory_ACSolar.Size = New System.Drawing.Size(265, 234)
+        Me.gbACHistory_ACSolar.Size = New System.Drawing.Size(265, 262)
         Me.gbACHistory_ACSolar.TabIndex = 4
         Me.gbACHistory_ACSolar.Text = "AC History AC Solar"
+        'btnResetACSolarKacoEnergy
+        Me.btnResetACSolarKacoEnergy.Location = New System.Drawing.Point(8, 20)
+        Me.btnResetACSolarKacoEnergy.Name = "btnResetACSolarKacoEnergy"
+        Me.btnResetACSolarKacoEnergy.Size = New System.Drawing.Size(164, 23)
+        Me.btnResetACSolarKacoEnergy.TabIndex = 0
+        Me.btnResetACSolarKacoEnergy.Text = "Reset AC Solar Energy"
         'lblACSolarKacokWhDateofReset
         Me.lblACSolarKacokWhDateofReset.AutoSize = True
-        Me.lblACSolarKacokWhDateofReset.Location = New System.Drawing.Point(8, 20)
+        Me.lblACSolarKacokWhDateofReset.Location = New System.Drawing.Point(8, 48)
         Me.lblACSolarKacokWhDateofReset.Name = "lblACSolarKacokWhDateofReset"
         Me.lblACSolarKacokWhDateofReset.Text = "AC Solar AC Coupled kWh Date of Reset"
         'lblYearStartingOn10
         Me.lblYearStartingOn10.AutoSize = True
-        Me.lblYearStartingOn10.Location = New System.Drawing.Point(8, 38)
+        Me.lblYearStartingOn10.Location = New System.Drawing.Point(8, 66)
         Me.lblYearStartingOn10.Name = "lblYearStartingOn10"
         Me.lblYearStartingOn10.Text = "Year Starting On 10"
         'tbACSolarKacokWh30DayAcc
-        Me.tbACSolarKacokWh30DayAcc.Location = New System.Drawing.Point(8, 56)
+        Me.tbACSolarKacokWh30DayAcc.Location = New System.Drawing.Point(8, 84)
         Me.tbACSolarKacokWh30DayAcc.Name = "tbACSolarKacokWh30DayAcc"
         Me.tbACSolarKacokWh30DayAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh30DayAcc.TabIndex = 2
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh30DayAcc, "AC Solar AC Coupled kWh 30 Day")
         'tbACSolarKacokWh30DayAccAvg
-        Me.tbACSolarKacokWh30DayAccAvg.Location = New System.Drawing.Point(104, 56)
+        Me.tbACSolarKacokWh30DayAccAvg.Location = New System.Drawing.Point(104, 84)
         Me.tbACSolarKacokWh30DayAccAvg.Name = "tbACSolarKacokWh30DayAccAvg"
         Me.tbACSolarKacokWh30DayAccAvg.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh30DayAccAvg.TabIndex = 3
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh30DayAccAvg, "AC Solar AC Coupled kWh 30 Day Average")
         'tbACSolarKacokWh365DayAcc
-        Me.tbACSolarKacokWh365DayAcc.Location = New System.Drawing.Point(8, 81)
+        Me.tbACSolarKacokWh365DayAcc.Location = New System.Drawing.Point(8, 109)
         Me.tbACSolarKacokWh365DayAcc.Name = "tbACSolarKacokWh365DayAcc"
         Me.tbACSolarKacokWh365DayAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh365DayAcc.TabIndex = 4
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh365DayAcc, "AC Solar AC Coupled kWh 365 Day")
         'tbACSolarKacokWh365DayAccAvg
-        Me.tbACSolarKacokWh365DayAccAvg.Location = New System.Drawing.Point(104, 81)
+        Me.tbACSolarKacokWh365DayAccAvg.Location = New System.Drawing.Point(104, 109)
         Me.tbACSolarKacokWh365DayAccAvg.Name = "tbACSolarKacokWh365DayAccAvg"
         Me.tbACSolarKacokWh365DayAccAvg.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh365DayAccAvg.TabIndex = 5
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh365DayAccAvg, "AC Solar AC Coupled kWh 365 Day Average")
         'tbACSolarKacokWh7DayAcc
-        Me.tbACSolarKacokWh7DayAcc.Location = New System.Drawing.Point(8, 106)
+        Me.tbACSolarKacokWh7DayAcc.Location = New System.Drawing.Point(8, 134)
         Me.tbACSolarKacokWh7DayAcc.Name = "tbACSolarKacokWh7DayAcc"
         Me.tbACSolarKacokWh7DayAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh7DayAcc.TabIndex = 6
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh7DayAcc, "AC Solar AC Coupled kWh 7 Day")
         'tbACSolarKacokWh7DayAccAvg
-        Me.tbACSolarKacokWh7DayAccAvg.Location = New System.Drawing.Point(104, 106)
+        Me.tbACSolarKacokWh7DayAccAvg.Location = New System.Drawing.Point(104, 134)
         Me.tbACSolarKacokWh7DayAccAvg.Name = "tbACSolarKacokWh7DayAccAvg"
         Me.tbACSolarKacokWh7DayAccAvg.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWh7DayAccAvg.TabIndex = 7
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWh7DayAccAvg, "AC Solar AC Coupled kWh 7 Day Average")
         'tbACSolarKacokWhPrevious
-        Me.tbACSolarKacokWhPrevious.Location = New System.Drawing.Point(8, 131)
+        Me.tbACSolarKacokWhPrevious.Location = New System.Drawing.Point(8, 159)
         Me.tbACSolarKacokWhPrevious.Name = "tbACSolarKacokWhPrevious"
         Me.tbACSolarKacokWhPrevious.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhPrevious.TabIndex = 8
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWhPrevious, "AC Solar AC Coupled kWh Previous")
         'tbACSolarKacokWhResetableAcc
-        Me.tbACSolarKacokWhResetableAcc.Location = New System.Drawing.Point(8, 156)
+        Me.tbACSolarKacokWhResetableAcc.Location = New System.Drawing.Point(8, 184)
         Me.tbACSolarKacokWhResetableAcc.Name = "tbACSolarKacokWhResetableAcc"
         Me.tbACSolarKacokWhResetableAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhResetableAcc.TabIndex = 9
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWhResetableAcc, "AC Solar AC Coupled kWh Resettable")
         'tbACSolarKacokWhResetableAccAvg
-        Me.tbACSolarKacokWhResetableAccAvg.Location = New System.Drawing.Point(104, 156)
+        Me.tbACSolarKacokWhResetableAccAvg.Location = New System.Drawing.Point(104, 184)
         Me.tbACSolarKacokWhResetableAccAvg.Name = "tbACSolarKacokWhResetableAccAvg"
         Me.tbACSolarKacokWhResetableAccAvg.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhResetableAccAvg.TabIndex = 10
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWhResetableAccAvg, "AC Solar AC Coupled kWh Resettable Average")
         'tbACSolarKacokWhTotalAcc
-        Me.tbACSolarKacokWhTotalAcc.Location = New System.Drawing.Point(8, 181)
+        Me.tbACSolarKacokWhTotalAcc.Location = New System.Drawing.Point(8, 209)
         Me.tbACSolarKacokWhTotalAcc.Name = "tbACSolarKacokWhTotalAcc"
         Me.tbACSolarKacokWhTotalAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhTotalAcc.TabIndex = 11
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWhTotalAcc, "AC Solar AC Coupled kWh Total")
         'tbACSolarKacokWhYearAcc
-        Me.tbACSolarKacokWhYearAcc.Location = New System.Drawing.Point(8, 206)
+        Me.tbACSolarKacokWhYearAcc.Location = New System.Drawing.Point(8, 234)
         Me.tbACSolarKacokWhYearAcc.Name = "tbACSolarKacokWhYearAcc"
         Me.tbACSolarKacokWhYearAcc.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhYearAcc.TabIndex = 12
         Me.ToolTip1.SetToolTip(Me.tbACSolarKacokWhYearAcc, "AC Solar AC Coupled kWh Year")
         'tbACSolarKacokWhYearAccAvg
-        Me.tbACSolarKacokWhYearAccAvg.Location = New System.Drawing.Point(104, 206)
+        Me.tbACSolarKacokWhYearAccAvg.Location = New System.Drawing.Point(104, 234)
         Me.tbACSolarKacokWhYearAccAvg.Name = "tbACSolarKacokWhYearAccAvg"
         Me.tbACSolarKacokWhYearAccAvg.Size = New System.Drawing.Size(90, 20)
         Me.tbACSolarKacokWhYearAccAvg.TabIndex = 13
@@ -11033,51 +11043,61 @@ Partial Friend Class fclsMain
         Me.lblACInverterRmsVolts_Tech.Location = New System.Drawing.Point(8, 73)
         Me.lblACInverterRmsVolts_Tech.Name = "lblACInverterRmsVolts_Tech"
         Me.lblACInverterRmsVolts_Tech.Text = "AC Inverter RMS Volts Tech"
+        Me.lblACInverterRmsVolts_Tech.Visible = False
         'lblLoadVoltsHighFrequencyRipple
         Me.lblLoadVoltsHighFrequencyRipple.AutoSize = True
         Me.lblLoadVoltsHighFrequencyRipple.Location = New System.Drawing.Point(8, 98)
         Me.lblLoadVoltsHighFrequencyRipple.Name = "lblLoadVoltsHighFrequencyRipple"
         Me.lblLoadVoltsHighFrequencyRipple.Text = "Load Volts High Frequency Ripple"
+        Me.lblLoadVoltsHighFrequencyRipple.Visible = False
         'tbACInverterRmsVolts_Tech
         Me.tbACInverterRmsVolts_Tech.Location = New System.Drawing.Point(230, 70)
         Me.tbACInverterRmsVolts_Tech.Name = "tbACInverterRmsVolts_Tech"
         Me.tbACInverterRmsVolts_Tech.Size = New System.Drawing.Size(90, 20)
         Me.tbACInverterRmsVolts_Tech.TabIndex = 4
+        Me.tbACInverterRmsVolts_Tech.Visible = False
         'tbLoadVoltsHighFrequencyRipple
         Me.tbLoadVoltsHighFrequencyRipple.Location = New System.Drawing.Point(230, 95)
         Me.tbLoadVoltsHighFrequencyRipple.Name = "tbLoadVoltsHighFrequencyRipple"
         Me.tbLoadVoltsHighFrequencyRipple.Size = New System.Drawing.Size(90, 20)
         Me.tbLoadVoltsHighFrequencyRipple.TabIndex = 5
+        Me.tbLoadVoltsHighFrequencyRipple.Visible = False
         'lblCpuLoad
         Me.lblCpuLoad.AutoSize = True
         Me.lblCpuLoad.Location = New System.Drawing.Point(8, 123)
         Me.lblCpuLoad.Name = "lblCpuLoad"
         Me.lblCpuLoad.Text = "Cpu Load"
+        Me.lblCpuLoad.Visible = False
         'tbCpuLoad
         Me.tbCpuLoad.Location = New System.Drawing.Point(230, 120)
         Me.tbCpuLoad.Name = "tbCpuLoad"
         Me.tbCpuLoad.Size = New System.Drawing.Size(90, 20)
         Me.tbCpuLoad.TabIndex = 7
+        Me.tbCpuLoad.Visible = False
         'tbAcSourcePower
         Me.tbAcSourcePower.Location = New System.Drawing.Point(230, 145)
         Me.tbAcSourcePower.Name = "tbAcSourcePower"
         Me.tbAcSourcePower.Size = New System.Drawing.Size(90, 20)
         Me.tbAcSourcePower.TabIndex = 8
+        Me.tbAcSourcePower.Visible = False
         'tbAcSourceReactivePower
         Me.tbAcSourceReactivePower.Location = New System.Drawing.Point(230, 170)
         Me.tbAcSourceReactivePower.Name = "tbAcSourceReactivePower"
         Me.tbAcSourceReactivePower.Size = New System.Drawing.Size(90, 20)
         Me.tbAcSourceReactivePower.TabIndex = 9
+        Me.tbAcSourceReactivePower.Visible = False
         'lblAcSourcePower
         Me.lblAcSourcePower.AutoSize = True
         Me.lblAcSourcePower.Location = New System.Drawing.Point(8, 148)
         Me.lblAcSourcePower.Name = "lblAcSourcePower"
         Me.lblAcSourcePower.Text = "AC Source Power"
+        Me.lblAcSourcePower.Visible = False
         'lblAcSourceReactivePower
         Me.lblAcSourceReactivePower.AutoSize = True
         Me.lblAcSourceReactivePower.Location = New System.Drawing.Point(8, 173)
         Me.lblAcSourceReactivePower.Name = "lblAcSourceReactivePower"
         Me.lblAcSourceReactivePower.Text = "AC Source Reactive Power"
+        Me.lblAcSourceReactivePower.Visible = False
         'tbDCBatteryPower
         Me.tbDCBatteryPower.Location = New System.Drawing.Point(8, 195)
         Me.tbDCBatteryPower.Name = "tbDCBatteryPower"
@@ -11649,11 +11669,13 @@ Partial Friend Class fclsMain
         Me.lblCapacitorLifeConsumedFilter.Location = New System.Drawing.Point(8, 141)
         Me.lblCapacitorLifeConsumedFilter.Name = "lblCapacitorLifeConsumedFilter"
         Me.lblCapacitorLifeConsumedFilter.Text = "Capacitor Life Consumed Filter"
+        Me.lblCapacitorLifeConsumedFilter.Visible = False
         'tbCapacitorLifeConsumedFilter
         Me.tbCapacitorLifeConsumedFilter.Location = New System.Drawing.Point(216, 138)
         Me.tbCapacitorLifeConsumedFilter.Name = "tbCapacitorLifeConsumedFilter"
         Me.tbCapacitorLifeConsumedFilter.Size = New System.Drawing.Size(90, 20)
         Me.tbCapacitorLifeConsumedFilter.TabIndex = 10
+        Me.tbCapacitorLifeConsumedFilter.Visible = False
         'tbFanSpeed
         Me.tbFanSpeed.Location = New System.Drawing.Point(216, 163)
         Me.tbFanSpeed.Name = "tbFanSpeed"
@@ -12886,6 +12908,9 @@ Partial Friend Class fclsMain
         Me.tabRAndDOnlyMode.Controls.Add(Me.tbWriteData)
         Me.tabRAndDOnlyMode.Controls.Add(Me.lblDecimalPlacesInRDMode)
         Me.tabRAndDOnlyMode.Controls.Add(Me.nudDecimalPlacesInRDMode)
+        Me.tabRAndDOnlyMode.Controls.Add(Me.rbDisplayDebugInDecimalSigned)
+        Me.tabRAndDOnlyMode.Controls.Add(Me.btnEnablePowerControlMode)
+        Me.tabRAndDOnlyMode.Controls.Add(Me.btnDisablePowerControlMode)
         Me.tabRAndDOnlyMode.Location = New System.Drawing.Point(4, 22)
         Me.tabRAndDOnlyMode.Name = "tabRAndDOnlyMode"
         Me.tabRAndDOnlyMode.Size = New System.Drawing.Size(992, 628)
@@ -12928,10 +12953,9 @@ Partial Friend Class fclsMain
         Me.gbOpLength.Controls.Add(Me.rbDebugDwordOdd)
         Me.gbOpLength.Controls.Add(Me.rbDebugDWordEven)
         Me.gbOpLength.Controls.Add(Me.rbDebugWord)
-        Me.gbOpLength.Controls.Add(Me.rbDisplayDebugInDecimalSigned)
         Me.gbOpLength.Location = New System.Drawing.Point(634, 3)
         Me.gbOpLength.Name = "gbOpLength"
-        Me.gbOpLength.Size = New System.Drawing.Size(245, 111)
+        Me.gbOpLength.Size = New System.Drawing.Size(245, 89)
         Me.gbOpLength.TabIndex = 4
         Me.gbOpLength.Text = "Op Length"
         'rbDebugDwordOdd
@@ -12948,16 +12972,12 @@ Partial Friend Class fclsMain
         Me.rbDebugDWordEven.Text = "Debug D Word Even"
         'rbDebugWord
         Me.rbDebugWord.AutoSize = True
+        Me.rbDebugWord.Checked = True
         Me.rbDebugWord.Location = New System.Drawing.Point(8, 64)
         Me.rbDebugWord.Name = "rbDebugWord"
         Me.rbDebugWord.TabIndex = 2
+        Me.rbDebugWord.TabStop = True
         Me.rbDebugWord.Text = "Debug Word"
-        'rbDisplayDebugInDecimalSigned
-        Me.rbDisplayDebugInDecimalSigned.AutoSize = True
-        Me.rbDisplayDebugInDecimalSigned.Location = New System.Drawing.Point(8, 86)
-        Me.rbDisplayDebugInDecimalSigned.Name = "rbDisplayDebugInDecimalSigned"
-        Me.rbDisplayDebugInDecimalSigned.TabIndex = 3
-        Me.rbDisplayDebugInDecimalSigned.Text = "Display Debug In Decimal Signed"
         'btnDebugWrite
         Me.btnDebugWrite.Location = New System.Drawing.Point(3, 81)
         Me.btnDebugWrite.Name = "btnDebugWrite"
@@ -13038,6 +13058,24 @@ Partial Friend Class fclsMain
         Me.nudDecimalPlacesInRDMode.Name = "nudDecimalPlacesInRDMode"
         Me.nudDecimalPlacesInRDMode.Size = New System.Drawing.Size(75, 20)
         Me.nudDecimalPlacesInRDMode.TabIndex = 17
+        'rbDisplayDebugInDecimalSigned
+        Me.rbDisplayDebugInDecimalSigned.AutoSize = True
+        Me.rbDisplayDebugInDecimalSigned.Location = New System.Drawing.Point(400, 3)
+        Me.rbDisplayDebugInDecimalSigned.Name = "rbDisplayDebugInDecimalSigned"
+        Me.rbDisplayDebugInDecimalSigned.TabIndex = 19
+        Me.rbDisplayDebugInDecimalSigned.Text = "Display Debug In Decimal Signed"
+        'btnEnablePowerControlMode
+        Me.btnEnablePowerControlMode.Location = New System.Drawing.Point(3, 203)
+        Me.btnEnablePowerControlMode.Name = "btnEnablePowerControlMode"
+        Me.btnEnablePowerControlMode.Size = New System.Drawing.Size(205, 23)
+        Me.btnEnablePowerControlMode.TabIndex = 20
+        Me.btnEnablePowerControlMode.Text = "Enable Power Control Mode"
+        'btnDisablePowerControlMode
+        Me.btnDisablePowerControlMode.Location = New System.Drawing.Point(3, 232)
+        Me.btnDisablePowerControlMode.Name = "btnDisablePowerControlMode"
+        Me.btnDisablePowerControlMode.Size = New System.Drawing.Size(205, 23)
+        Me.btnDisablePowerControlMode.TabIndex = 21
+        Me.btnDisablePowerControlMode.Text = "Disable Power Control Mode"
         Me.gbOpLength.ResumeLayout(False)
         Me.gbOpLength.PerformLayout()
         Me.tabRAndDOnlyMode.ResumeLayout(False)

@@ -26,6 +26,14 @@ Public Class CommsTests
         Connect()
         With MainWindow
             Assert.Equal("123456", .tbSerialNumber.Text)
+            ' The status bar shows the time connected and the inverter's clock: in front of its
+            ' strip and tall enough for their text (Mono draws none in a label shorter than that).
+            Assert.True(WaitFor(Function() .lblConectionTimeStatusBar.Text Like "00:00:##" And .lblInverterDateAndTimeStatusBar.Text <> "", 10), .lblConectionTimeStatusBar.Text)
+            For Each Indicator As Label In {.lblConectionTimeStatusBar, .lblInverterDateAndTimeStatusBar}
+                Assert.True(.Controls.GetChildIndex(Indicator) < .Controls.GetChildIndex(.StatusStrip1), Indicator.Name & " is behind the status strip")
+                Assert.True(.StatusStrip1.Bounds.Contains(Indicator.Bounds), Indicator.Name & " is off the status strip")
+                Assert.True(Indicator.Height >= Indicator.PreferredHeight, Indicator.Name & " is too short for its text")
+            Next
             .MainTabControl.SelectedTab = .tabDisplayData
             .DataViewTabControl.SelectedTab = .tabNow
             Assert.True(WaitFor(Function() .tbBatteryVolts.Text = "51.2 V", 10), .tbBatteryVolts.Text)

@@ -16,6 +16,7 @@ Public Class ServiceTests
                 Program.Run(AddressOf SetPasscodeAndClock)
                 Dim Unit = Device.UnitAt(0)
                 Assert.Equal(4321US, Unit.ReadWord(&HC200UI))
+                Assert.Equal(35US, Unit.ReadWord(AddActiveAntiIslandingSensitivityPercent))
                 Assert.InRange((Unit.ClockOffset - (New Date(2031, 2, 3, 4, 5, 6) - Now)).TotalSeconds, -30, 30)
                 Program.Run(AddressOf SetTheOthers)
                 Assert.Equal(1US, Unit.ReadWord(&HA23BUI))
@@ -26,6 +27,9 @@ Public Class ServiceTests
                 Assert.Equal(1US, Unit.ReadWord(&HA253UI))
                 Assert.Equal(CUShort(13 * 60 + 45), Unit.ReadWord(AddScheduledResetTime))
                 Assert.Equal(&HB055US, Unit.ReadWord(AddEnableScheduledReset))
+                Assert.Equal(950US, Unit.ReadWord(AddEfficiencyIndex))
+                Program.Run(AddressOf ResetTheACSolarCounter)
+                Assert.Equal(1US, Unit.ReadWord(AddTotalKacokWhResetFlag))
             End Using
         Finally
             Device.Stop()
@@ -38,14 +42,22 @@ Public Class ServiceTests
         With MainWindow
             Assert.Null(.tabRAndDOnlyMode.Parent)
             Assert.False(.DataViewTabControl.TabPages.ContainsKey("tabRAndDOnlyData"))
+            FactoryExtrasAre(False)
             .MainTabControl.SelectTab(.tabServiceSettings)
         End With
     End Sub
 
-    ''' <summary>The passcode the stand-in holds (0xC200) is typed when asked, then a new one is set.</summary>
+    ''' <summary>
+    ''' The passcode the stand-in holds (0xC200) is typed when first asked, for the anti-islanding
+    ''' sensitivity (an installer-only setting, open while the unit has run under 4 hours), then a
+    ''' new one is set.
+    ''' </summary>
     Private Shared Sub SetPasscodeAndClock()
         With MainWindow
             TypePasscodeWhenAsked("1234")
+            .nudActiveAntiIslandingSensitivityPercent.Value = 35
+            Assert.True(WaitFor(Function() .btnActiveAntiIslandingSensitivityPercent.CanSelect, 20), "the installer-only settings stay locked")
+            .btnActiveAntiIslandingSensitivityPercent.PerformClick()
             .tbNewPasscode.Text = "4321"
             .tbNewPasscodeReTyped.Text = "4321"
             Press(.btnSetPasscode)
@@ -67,6 +79,37 @@ Public Class ServiceTests
             Press(.btnChangeEqualiseState_InServiceTab)
             .dtpResetSchedule.Value = New Date(2030, 1, 1, 13, 45, 0)
             Press(.btnResetSchedule)
+            .nudChargeEfficiencySS.Value = 0.95D
+            Assert.True(.btnSetChargeEfficiencyIndex.CanSelect)
+            .btnSetChargeEfficiencyIndex.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>The AC History page's reset of the AC solar energy counter, in the AC solar group.</summary>
+    Private Shared Sub ResetTheACSolarCounter()
+        With MainWindow
+            .MainTabControl.SelectTab(.tabDisplayData)
+            .DataViewTabControl.SelectTab(.tabACHistory)
+            Assert.True(.btnResetACSolarKacoEnergy.Visible)
+            Press(.btnResetACSolarKacoEnergy)
+            Assert.True(WaitFor(Function() Not TXBuffer.IsInBuffer(enFrom.Write_DisplayDataTab_ResetingAQuantity), 20))
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Whether the extra readings and options of the factory features show, each on its page
+    ''' brought forward: they are there in R&amp;D mode only.
+    ''' </summary>
+    Private Shared Sub FactoryExtrasAre(ByVal Shown As Boolean)
+        With MainWindow
+            For Each Extra As Control In {.chkDoNotLogin, .gbSiteMultiFactory, .lblAcSourcePower, .tbAcSourcePower,
+                                          .lblAcSourceReactivePower, .tbAcSourceReactivePower, .lblCapacitorLifeConsumedFilter,
+                                          .tbCapacitorLifeConsumedFilter, .lblLoadVoltsHighFrequencyRipple, .tbLoadVoltsHighFrequencyRipple,
+                                          .lblACInverterRmsVolts_Tech, .tbACInverterRmsVolts_Tech, .lblCpuLoad, .tbCpuLoad}
+                ShowPagesOf(Extra)
+                Assert.True(Extra.Parent.Visible, Extra.Parent.Name & " is hidden")
+                Assert.True(Extra.Visible = Shown, Extra.Name & If(Shown, " is hidden", " shows"))
+            Next
         End With
     End Sub
 
@@ -217,6 +260,7 @@ Public Class ServiceTests
                     End Try
                 Loop
                 Program.Run(AddressOf ConnectOnRAndDPage, Port)
+                Program.Run(AddressOf PowerControlModeIsNotCompiledIn)
                 Program.Run(AddressOf ReadAndWriteMemory)
                 Assert.Equal(&HF00DUS, Device.UnitAt(0).ReadWord(&HA003UI))
                 Assert.Equal(&H1234US, Device.UnitAt(0).ReadWord(&HA100UI))
@@ -267,28 +311,58 @@ Public Class ServiceTests
             Assert.Contains("SelectSun", .cbKacoPort_L2.Items.Cast(Of String))
             OpenNetworkSite(Port)
             Connect()
+            FactoryExtrasAre(True)
             .MainTabControl.SelectTab(.tabRAndDOnlyMode)
         End With
     End Sub
 
     ''' <summary>
-    ''' The memory view shows a block of 16 words in hex from the start address (rounded down to a
-    ''' row), and writes a word where it is told.
+    ''' The R&amp;D page's power control mode buttons answer, as this build has it, that the
+    ''' function is not compiled in.
+    ''' </summary>
+    Private Shared Sub PowerControlModeIsNotCompiledIn()
+        With MainWindow
+            For Each Button As Button In {.btnEnablePowerControlMode, .btnDisablePowerControlMode}
+                Assert.True(Button.Visible And Button.Enabled, Button.Name)
+                Button.PerformClick()
+                Assert.Equal({"This function is not compiled in!"}, RAndDReports)
+                RAndDReports.Clear()
+            Next
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The memory view shows a block of 16 words from the start address (rounded down to a row),
+    ''' a word at a time as it starts, in decimal, decimal signed and hex; and writes a word where
+    ''' it is told.
     ''' </summary>
     Private Shared Sub ReadAndWriteMemory()
         With MainWindow
-            .rbDiaplayDebugInHex.Checked = True
+            Assert.True(.rbDebugWord.Checked)
+            .rbDiaplayDebugInDecimal.Checked = True
             .nudNumberOfBlocks.Value = 1
             .nudAddressPerBlock.Value = 16
             .tbStartAddress.Text = "0xA05E"
             .cbUseDebugMemory.Checked = True
-            Assert.True(WaitFor(Function() .rtbDebugDataWindow.Text.Contains("A050" & vbTab), 20), .rtbDebugDataWindow.Text)
-            Assert.Contains("3000" & vbTab & "0" & vbTab & "0" & vbTab & "65F4" & vbTab & "6658" & vbTab & "0" & vbTab & "E240" & vbTab & "1" & vbTab, .rtbDebugDataWindow.Text)
+            ShowsRow("12288", "0", "0", "26100", "26200", "0", "57920", "1")
+            Assert.Contains("A050" & vbTab, .rtbDebugDataWindow.Text)
+            .rbDisplayDebugInDecimalSigned.Checked = True
+            Assert.False(.rbDiaplayDebugInDecimal.Checked Or .rbDiaplayDebugInHex.Checked)
+            ShowsRow("12288", "0", "0", "26100", "26200", "0", "-7616", "1")
+            .rbDiaplayDebugInHex.Checked = True
+            Assert.False(.rbDisplayDebugInDecimalSigned.Checked)
+            ShowsRow("3000", "0", "0", "65F4", "6658", "0", "E240", "1")
             .tbWriteAddress.Text = "0xA100"
             .tbWriteData.Text = "0x1234"
             .btnDebugWrite.PerformClick()
             Assert.True(WaitFor(Function() Not TXBuffer.IsInBuffer(enFrom.Write_EnableRandDReadDebug), 20))
         End With
+    End Sub
+
+    ''' <summary>Waits for the memory view to show the words given, each followed by a tab.</summary>
+    Private Shared Sub ShowsRow(ByVal ParamArray Words() As String)
+        Dim Row As String = String.Concat(Words.Select(Function(Word) Word & vbTab))
+        Assert.True(WaitFor(Function() MainWindow.rtbDebugDataWindow.Text.Contains(Row), 20), MainWindow.rtbDebugDataWindow.Text)
     End Sub
 
     ''' <summary>

@@ -256,6 +256,18 @@ Friend Module TestSteps
         Assert.True(WaitFor(Function() SP_LINK.mGLOBALS.ConnectionStatus = SP_LINK.mGLOBALS.enConnectionStatus.Connected, 60), "not connected: " & SP_LINK.mGLOBALS.ConnectionStatus.ToString)
     End Sub
 
+    ''' <summary>
+    ''' Brings forward every tab page that holds the control, so that its Visible tells whether
+    ''' the user sees it there (a control counts as hidden while a container of it is).
+    ''' </summary>
+    Public Sub ShowPagesOf(ByVal Target As Control)
+        Dim Container As Control = Target.Parent
+        Do Until Container Is Nothing
+            If TypeOf Container Is TabPage Then DirectCast(Container.Parent, TabControl).SelectedTab = DirectCast(Container, TabPage)
+            Container = Container.Parent
+        Loop
+    End Sub
+
     ''' <summary>A free TCP port of 127.0.0.1.</summary>
     Public Function FreePort() As Integer
         Dim Listener As New TcpListener(IPAddress.Loopback, 0)
