@@ -430,7 +430,7 @@ Partial Friend Class fclsMain
                     Next a
                     If FoundMatch = False Then
                         '--- New device found.
-                        If (IncludeUnserialisedDevices = False) And (UsbPortDetails(b, 0) <> -2) And (UsbPortDetails(b, 0) <> -3) Then
+                        If (IncludeUnserialisedDevices = False) And (UsbPortDetails(b, 0) < 0) And (UsbPortDetails(b, 0) <> -2) And (UsbPortDetails(b, 0) <> -3) Then
                             ' Device is unserialised, don't add it to the list, move on to next one.
                             Continue For
                         End If
@@ -482,7 +482,7 @@ Partial Friend Class fclsMain
                 If (cbConnectionType.Text = "Modem" And tbModemNumber.Text = "") Or (cbConnectionType.Text = "Network" And tbIPAddress.Text = "") Or (cbConnectionType.Text = "Network" And tbIPPort.Text = "") Or (cbConnectionType.Text = "USB") Then
                     For b = 0 To TotalNumberOfFoundSpProDevices - 1
                         If UsbPortDetails(b, 0) IsNot Nothing Then
-                            If (IncludeUnserialisedDevices = False) And (UsbPortDetails(b, 0) <> -2) And (UsbPortDetails(b, 0) <> -3) Then
+                            If (IncludeUnserialisedDevices = False) And (UsbPortDetails(b, 0) < 0) And (UsbPortDetails(b, 0) <> -2) And (UsbPortDetails(b, 0) <> -3) Then
                                 ' Device is unserialised, don't add it to the list, move on to next one.
                                 Continue For
                             End If

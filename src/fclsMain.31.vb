@@ -511,7 +511,8 @@ Partial Friend Class fclsMain
 
                 ' A negative index means no FTDI device matched. The codes -2 to -6 decide below
                 ' how the device is reached as a serial port. UseSerial is set even when no COM
-                ' port number is found.
+                ' port number is found. A listed FTDI device (index 0 to N) is reached through the
+                ' D2XX driver, however the list was filled.
                 Index = GetUsbDeviceIndex(cbUsbDevices)
                 If Index < 0 Then
                     ' No FTDI chip is found but maybe a Microchip HID device is.
@@ -556,6 +557,9 @@ Partial Friend Class fclsMain
 
                     End If
 
+                Else
+                    UseFTDI_USB = True
+                    UseSerial = False
                 End If
 
             End If

@@ -419,11 +419,10 @@ Partial Friend Class fclsMain
                             If RunItOnce = False And NeedToCompareWebUpdates = False Then
                                 RunItOnce = True
                                 If ShowEasyStartGuideOnStartup = True And NormalSpLinkStart = True And LoadLastSiteOnStartup = False And mRegistry.GetRegistryValueDWord("DisableEasyStartGuide", 0, "") = 0 Then
-                                    Dim FormEasyStart As New EasyStart
-                                    Try
-                                        FormEasyStart.ShowDialog()
-                                    Catch ex As Exception
-                                    End Try
+                                    ' Shown from the message loop, not inside this tick: Mono runs no
+                                    ' tick of a timer whose tick is still running, and this timer
+                                    ' drives the USB scan and every request of a connection.
+                                    BeginInvoke(New MethodInvoker(AddressOf OpenEastStartSGuide))
                                 End If
                             End If
                     End Select

@@ -390,7 +390,7 @@ Module mGLOBALS
     Friend Const USB_PROLIFIC_DEVICE As String = "Prolific USB to Serial on COM"
 
     '[Port, Serial, Friendly Name, Product_ID, Baud Rate, Description, ID]
-    Friend UsbPortDetails(,) As String
+    Friend UsbPortDetails(,) As String = New String(-1, NumberOfUsbPortDetailsElements - 1) {}
 
     Friend Enum enUSB_ID As Integer
         FTDI_USB = 0

@@ -52,6 +52,75 @@ Public Class FirmwareTests
     End Sub
 
     ''' <summary>
+    ''' Easy Start › Firmware Update… lists the D2XX stand-in's device; its Connect opens the
+    ''' firmware window on the connected unit, and closing the window disconnects.
+    ''' </summary>
+    <Fact>
+    Public Sub UpdatesFromTheEasyStartPanel()
+        Dim Port As Integer
+        Dim Device = StartDevice(SampleDevice(), Port)
+        Environment.SetEnvironmentVariable("SPLINK_D2XX_PORT", Port.ToString)
+        Try
+            Using Program As TheProgram = TheProgram.Start()
+                Program.Run(AddressOf OpenTheGuidesFirmwareUpdatePanel)
+                RunUntilItPasses(Program, AddressOf TheWindowShowsTheUnit)
+                Program.Run(AddressOf CloseTheWindow)
+                RunUntilItPasses(Program, AddressOf TheUnitIsDisconnected)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("SPLINK_D2XX_PORT", Nothing)
+            Device.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' File › Site › New shows the guide as a dialog, so the click is left to the message loop,
+    ''' and the guide is answered once shown.
+    ''' </summary>
+    Private Shared Sub OpenTheGuidesFirmwareUpdatePanel()
+        WhenShown("Easy Start Guide", AddressOf ConnectFromTheFirmwareUpdatePanel)
+        MainWindow.BeginInvoke(New MethodInvoker(AddressOf MainWindow.mnuSiteNew.PerformClick))
+    End Sub
+
+    ''' <summary>
+    ''' Firmware Update…, then Connect once the device is listed; Connect shows the firmware window
+    ''' as a dialog, so its click is left to the message loop too.
+    ''' </summary>
+    Private Shared Sub ConnectFromTheFirmwareUpdatePanel(ByVal Window As Form)
+        Dim Guide As EasyStart = DirectCast(Window, EasyStart)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Guide.lblFirmwareUpdate, {EventArgs.Empty})
+        Assert.True(WaitFor(Function() Guide.cbUSBDevicesFU.Text = "Model:SPLC1202 Serial:1234", 20), "listed: " & Guide.cbUSBDevicesFU.Text)
+        Guide.BeginInvoke(New MethodInvoker(AddressOf Guide.btnConnectAndUpdate.PerformClick))
+    End Sub
+
+    ''' <summary>
+    ''' Cancel; the guide's Connect then disconnects, once the window's message loop has ended.
+    ''' </summary>
+    Private Shared Sub CloseTheWindow()
+        Application.OpenForms.OfType(Of fclsFirmwareUpdate).Single.btnClose.PerformClick()
+    End Sub
+
+    Private Shared Sub TheUnitIsDisconnected()
+        Assert.Equal(enConnectionStatus.Disconnected, ConnectionStatus)
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step until it passes, for one minute at most: a step that comes while the program
+    ''' waits with its message loop going runs inside that wait.
+    ''' </summary>
+    Private Shared Sub RunUntilItPasses(ByVal Program As TheProgram, ByVal [Step] As Action)
+        Dim Until As Date = Now.AddSeconds(60)
+        Do
+            Try
+                Program.Run([Step])
+                Exit Do
+            Catch ex As Xunit.Sdk.XunitException When Now < Until
+                Threading.Thread.Sleep(500)
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>
     ''' Connection › Firmware Update opens the window as a dialog, so the click is left to the
     ''' message loop and the next steps run inside the dialog's own.
     ''' </summary>

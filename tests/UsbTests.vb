@@ -5,6 +5,7 @@ Public Class UsbTests
     ''' <summary>
     ''' The D2XX stand-in's device, programmed for another unit, carries the device stand-in's
     ''' bytes: the program lists it, connects over USB, shows live data and reprograms its identity.
+    ''' A new site in a program started afresh connects to it over USB too.
     ''' </summary>
     <Fact>
     Public Sub ConnectsOverUsbAndReprogramsTheDeviceIdentity()
@@ -16,6 +17,9 @@ Public Class UsbTests
             Using Program As TheProgram = TheProgram.Start()
                 Program.Run(AddressOf ConnectOverUsb)
                 Program.Run(AddressOf ReprogramTheDevice)
+            End Using
+            Using Program As TheProgram = TheProgram.Start()
+                Program.Run(AddressOf ConnectANewSiteOverUsb, NewFolder())
             End Using
         Finally
             Environment.SetEnvironmentVariable("SPLINK_D2XX_PORT", Nothing)
@@ -54,6 +58,30 @@ Public Class UsbTests
         Progress.btnCancel.PerformClick()
         MainWindow.BuildNativeUSBList(MainWindow.cbUsbDevices)
         Assert.Equal({"Model:SPMC482 Serial:123456"}, MainWindow.cbUsbDevices.Items.Cast(Of String))
+    End Sub
+
+    ''' <summary>
+    ''' File › New Site › Advanced Configuration, then Connection Type USB on the connection page
+    ''' and on to the SP PRO details page; the device is listed with the next scan, after the type
+    ''' was chosen. Connect asks for the site to be saved first.
+    ''' </summary>
+    Private Shared Sub ConnectANewSiteOverUsb(ByVal Folder As String)
+        WhenShown("Easy Start Guide", Sub(Guide) Guide.Close())
+        MainWindow.mnuSiteNew.PerformClick()
+        MainWindow.SiteTabControl.SelectedTab = MainWindow.tabConnection
+        MainWindow.cbConnectionType.Text = "USB"
+        MainWindow.SiteTabControl.SelectedTab = MainWindow.tabInverterInSIteTab
+        Assert.True(WaitFor(Function() MainWindow.cbUsbDevices.Text = "Model:SPLC1202 Serial:1234", 20), "listed: " & MainWindow.cbUsbDevices.Text)
+        WhenShown("SP LINK", Sub(Question) PressButton(Question, "OK"))
+        WhenShown("Save Site As", Sub(Dialog)
+                                      DirectCast(Dialog, diaSaveSiteAs).tbFolderLocation.Text = Folder
+                                      DirectCast(Dialog, diaSaveSiteAs).tbSiteName.Text = "Usb"
+                                      DirectCast(Dialog, diaSaveSiteAs).btnOk.PerformClick()
+                                  End Sub)
+        Connect()
+        Assert.True(UseFTDI_USB)
+        Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Usb", "Usb.SPLS")))
+        Assert.Equal("123456", MainWindow.tbSerialNumber.Text)
     End Sub
 
 End Class
