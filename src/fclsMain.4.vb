@@ -422,7 +422,13 @@ Partial Friend Class fclsMain
                                     ' Shown from the message loop, not inside this tick: Mono runs no
                                     ' tick of a timer whose tick is still running, and this timer
                                     ' drives the USB scan and every request of a connection.
-                                    BeginInvoke(New MethodInvoker(AddressOf OpenEastStartSGuide))
+                                    BeginInvoke(New MethodInvoker(Sub()
+                                    Dim FormEasyStart As New EasyStart
+                                    Try
+                                        FormEasyStart.ShowDialog()
+                                    Catch ex As Exception
+                                    End Try
+                                                                  End Sub))
                                 End If
                             End If
                     End Select
