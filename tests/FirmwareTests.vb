@@ -29,15 +29,7 @@ Public Class FirmwareTests
                 Program.Run(AddressOf ConnectAndOpenTheWindow, Port)
                 ' The window's Load waits for the unit's details with the message loop going: a
                 ' step that comes meanwhile runs inside it, so the test asks until they are shown.
-                Dim Until As Date = Now.AddSeconds(60)
-                Do
-                    Try
-                        Program.Run(AddressOf TheWindowShowsTheUnit)
-                        Exit Do
-                    Catch ex As Xunit.Sdk.XunitException When Now < Until
-                        Threading.Thread.Sleep(500)
-                    End Try
-                Loop
+                RunUntilItPasses(Program, AddressOf TheWindowShowsTheUnit)
                 Program.Run(AddressOf ProgramAndScheduleTheRestart, Image, 600)
                 Dim Unit = Device.UnitAt(0)
                 Assert.Equal(Words, Enumerable.Range(0, Words.Length).Select(Function(i) Unit.ReadWord(&H200000UI + CUInt(i))))
