@@ -352,6 +352,8 @@ Public Class ESGMRUManager
             Loop
         Catch
             'Suppress Risky Exceptions
+        Finally
+            OpenKeyInstance.Close()
         End Try
 
     End Sub
@@ -468,6 +470,8 @@ Public Class ESGMRUManager
             RegKeyText = fnRemoveFileMenuText(OpenKeyInstance.GetValue(CStr(RegkeyValueNum), Nothing))
         Catch
             Return ("")
+        Finally
+            OpenKeyInstance.Close()
         End Try
 
         Return (RegKeyText)
