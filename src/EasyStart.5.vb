@@ -56,7 +56,7 @@ Partial Public Class EasyStart
             ' The module count is shown only above one; a single module gets no line.
             If nudBatteryCount.Value > 1 Then AddText(rtbSummary, "Number of battery modules: " & nudBatteryCount.Value.ToString)
 
-            If lblMinBatteryWarningApplication.Text <> "" Then AddTextWarning(rtbSummary, lblMinBatteryWarningBatt.Text)
+            If lblMinBatteryWarningBatt.Text <> "" Then AddTextWarning(rtbSummary, lblMinBatteryWarningBatt.Text)
 
         Else
 
@@ -323,7 +323,7 @@ Partial Public Class EasyStart
 
                     AddText(rtbSummary, "Override lockout if SoC drops to " & nudGenLockoutOverrideStartSoC.Value.ToString & "% SoC. Run until SoC reaches " & nudGenLockoutOverrideStopSoC.Value.ToString & "%.")
 
-                    AddText(rtbSummary, "Override lockout if battery voltage drops to " & nudGen_LowBatteryToStartGenNoLoad.Value.ToString & " V at no load, or " & nudGen_LowBatteryToStartGenFullLoad.Value.ToString & "V at full load.")
+                    AddText(rtbSummary, "Override lockout if battery voltage drops to " & nudGen_LowBatteryToStartGenFullLoad.Value.ToString & " V at no load, or " & nudGen_LowBatteryToStartGenNoLoad.Value.ToString & "V at full load.")
                 End If
             End If
         End If
