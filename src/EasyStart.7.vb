@@ -98,7 +98,11 @@ Partial Public Class EasyStart
             Application.DoEvents() 'Repaint to show user something is happening
             ' On failure the form stays open, so the user can pick another site.
             If Not mSite.LoadUserDefinedSite(lStr) Then
-                sender.Text = "Could not load site"
+                If lName.Contains("Friendly") Then
+                    sender.Parent.Controls.Item(lName).Text = "Could not load site"
+                Else
+                    sender.Text = "Could not load site"
+                End If
                 Exit Sub
             End If
 
