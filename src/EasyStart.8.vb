@@ -116,13 +116,13 @@ Partial Public Class EasyStart
         End If
 
         ' Order matters. Single is forced first when three-phase is unavailable, then SelectSun
-        ' overrides it with three-phase only. Setting Checked raises CheckedChanged, which
+        ' overrides it with three-phase where available. Setting Checked raises CheckedChanged, which
         ' re-enters this handler; each pass recomputes everything from the controls.
         If Not rbACPhaseThree.Enabled Then rbACPhaseSingle.Checked = True
 
         If rbACSelectSun.Checked Then
             rbACPhaseSingle.Enabled = False
-            rbACPhaseThree.Checked = True
+            If rbACPhaseThree.Enabled Then rbACPhaseThree.Checked = True
         Else
             rbACPhaseSingle.Enabled = True
         End If
