@@ -24,7 +24,10 @@ Public Class Client
             ' A closed connection and any send error both end silently, and the caller gets no
             ' result.
             If _TCPClient.Connected Then
-                Dim result As Integer = _TCPClient.Client.Send(Message, Offset, Length, SocketFlags.None)
+                Dim result As Integer = 0
+                While result < Length
+                    result += _TCPClient.Client.Send(Message, Offset + result, Length - result, SocketFlags.None)
+                End While
             Else
                 If (RAndDModeEnabled And TraceErrors) Then MsgBox("SendMessage: Socket is closed")
             End If
@@ -69,10 +72,12 @@ Public Class Client
     Public Function OpenSocket() As Integer
 
         Dim TraceErrors As Boolean = False
+        Dim opened As TcpClient = Nothing
 
         Try
 
-            _TCPClient = New TcpClient(_RemoteHost, _RemotePort)
+            opened = New TcpClient(_RemoteHost, _RemotePort)
+            _TCPClient = opened
 
             _TCPClient.ReceiveBufferSize = 4096
             _TCPClient.SendBufferSize = 4096
@@ -80,8 +85,7 @@ Public Class Client
 
             _TCPClient.Client.DontFragment = True
             _TCPClient.Client.UseOnlyOverlappedIO = True
-            _TCPClient.LingerState.Enabled = True
-            _TCPClient.LingerState.LingerTime = 2
+            _TCPClient.LingerState = New LingerOption(True, 2)
 
             _TCPClient.Client.Blocking = False
 
@@ -89,12 +93,20 @@ Public Class Client
             If (RAndDModeEnabled And TraceErrors) Then
                 MsgBox("Appears to be in use.")
             End If
+            If opened IsNot Nothing Then
+                opened.Close()
+                _TCPClient = Nothing
+            End If
             OpenSocket = se.ErrorCode
             Exit Function
         Catch ex As Exception
             If (RAndDModeEnabled And TraceErrors) Then
                 MsgBox("Couldn't open Socket")
                 MsgBox(ex.ToString)
+            End If
+            If opened IsNot Nothing Then
+                opened.Close()
+                _TCPClient = Nothing
             End If
             OpenSocket = 6
             Exit Function
