@@ -12,20 +12,21 @@ Public Class clsMessageBoxOnNewThread
 
     Public Sub show(ByVal TextToDisp As String, Optional ByVal MessageBoxIcon As MessageBoxIcon = MessageBoxIcon.Exclamation)
 
-        ' The started thread reads this field, not a copy. A later call on the same instance can
-        ' change the text shown.
+        ' The started thread shows its own copy of the text, so a later call on the same instance
+        ' does not change the text shown.
         textToBeDisplayedInMessageBox = TextToDisp
+        Dim textForThisBox As String = TextToDisp
 
         Dim MyNewMessageBoxTimer As Thread
         ' Asterisk shows an information box. Every other icon shows Exclamation.
         Select Case MessageBoxIcon
 
             Case MessageBoxIcon.Asterisk
-                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxInformation)
+                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)))
             Case MessageBoxIcon.Exclamation
-                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxWarning)
+                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
             Case Else
-                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxExclamation)
+                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
         End Select
         ' This is a foreground thread, so the process stays alive until the box is closed.
         MyNewMessageBoxTimer.Start()
