@@ -504,7 +504,7 @@ Partial Public Class fclsFirmwareUpdate
                 End If
             Next
             ' After a spray transfer, each inverter from ID 1 up is checked on its own with
-            ' MultiPhaseSprayAndPray turned off. An early exit from this loop leaves it False.
+            ' MultiPhaseSprayAndPray turned off. It is turned back on before leaving this loop.
             If chkSprayAndPray.Checked = True Then
                 lblFirmwareStatus.Text = "Starting individual verification..."
                 WaitAWhile(2000, False)
@@ -518,6 +518,7 @@ Partial Public Class fclsFirmwareUpdate
                         UpdateIndexButtonsAndDisplay()
                         If CheckForFullyProgrammedFlash(0, True) = False Then
                             'Update of stored software version already handled at end of section in the check routine
+                            MultiPhaseSprayAndPray = True
                             Exit Sub
                         Else
                             UpdateStoredSoftwareVersion(0)
@@ -529,6 +530,7 @@ Partial Public Class fclsFirmwareUpdate
                         UpdateIndexButtonsAndDisplay()
                         If CheckForFullyProgrammedFlash(1, True) = False Then
                             'Update of stored software version already handled at end of section in the check routine
+                            MultiPhaseSprayAndPray = True
                             Exit Sub
                         Else
                             UpdateStoredSoftwareVersion(1)
@@ -769,7 +771,7 @@ Partial Public Class fclsFirmwareUpdate
     ''' </summary>
     Private Sub btnProgramZmodem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProgramZmodem.Click
         '
-        If File.Exists("ZModem.dll") = False Then
+        If File.Exists(Path.Combine(Application.StartupPath, "ZModem.dll")) = False Then
             MessageBox.Show("ZModem.dll is missing." & vbCrLf & "Please reinstall SP LINK.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
