@@ -94,10 +94,10 @@ Partial Public Class fclsFirmwareUpdate
             ' afterwards.
             EnableZmodemIfAllowed()
 
-            If NewMinimumSPPROFWVersionNumberRequired >= 815 And CurrentStringInverterSupport >= 815 Then
+            If NewMinimumSPPROFWVersionNumberRequired >= 815 And CurrentVersionNumber >= 815 Then
                 ' This is a bitwise test: it warns only when the new and current support masks
-                ' share no bit.
-                If (BinaryAsUShorts(7) And CurrentStringInverterSupport) = 0 Then
+                ' differ and share no bit.
+                If (BinaryAsUShorts(7) And CurrentStringInverterSupport) = 0 And BinaryAsUShorts(7) <> CurrentStringInverterSupport Then
                     If Not SupressPopups Then
                         MsgBox("WARNING: The new firmware supports Managed AC coupling to different grid inverters than the previous firmware. " & vbCrLf & _
                                "Ensure that the correct firmware is selected before continuing.", MsgBoxStyle.Information)
@@ -618,7 +618,7 @@ Partial Public Class fclsFirmwareUpdate
         chkSprayAndPray.Visible = RAndDModeEnabled
         If RAndDModeEnabled Then
             If MultiPhaseListOfSerials IsNot Nothing Then
-                If MultiPhaseListOfSerials.Length > 2 Then
+                If MultiPhaseListOfSerials.Length >= 2 Then
                     'minimum of two inverters in array
                     If InverterCommsCardSoftwareVersion >= 350 Then
                         chkSprayAndPray.Enabled = True
@@ -758,6 +758,7 @@ Partial Public Class fclsFirmwareUpdate
                 End If
 
             Catch ex As Exception
+                StopReadingNetwork = False
                 ' Errors are shown only in R&D mode; otherwise they are ignored and the timer
                 ' keeps running.
                 If RAndDModeEnabled Then
