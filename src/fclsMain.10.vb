@@ -142,18 +142,20 @@ Partial Friend Class fclsMain
             ConfigFileLocAndName = fnRemoveLastNameFromPath(CurrentSiteFileNameAndLoc) & "\" & fnLastNameOfPath(newConfigFileAndLoc)
             If File.Exists(ConfigFileLocAndName) Then
                 If MessageBox.Show("A file with the name " & ConfigFileLocAndName & " already exists in the site folder." & vbNewLine & vbNewLine & "Would you like to replace the existing file?", "SP LINK", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = DialogResult.OK Then
-                    File.Delete(fnRemoveLastNameFromPath(CurrentSiteFileNameAndLoc) & "\" & fnLastNameOfPath(CurrentConfigFileNameAndLoc))
                     ' The load must come before the save so that the saved file holds the selected
                     ' settings, not the current ones.
-                    LoadUserDefinedConfigSettings(newConfigFileAndLoc, True)
-                    If subSaveConfigSettingsToFile(ConfigFileLocAndName) Then
-                        tbConfigFileWhichIsAssociatedToCurrentSite.Text = ConfigFileLocAndName
+                    If LoadUserDefinedConfigSettings(newConfigFileAndLoc, True) Then
+                        File.Delete(ConfigFileLocAndName)
+                        If subSaveConfigSettingsToFile(ConfigFileLocAndName) Then
+                            tbConfigFileWhichIsAssociatedToCurrentSite.Text = ConfigFileLocAndName
+                        End If
                     End If
                 End If
             Else
-                LoadUserDefinedConfigSettings(newConfigFileAndLoc, True)
-                If subSaveConfigSettingsToFile(ConfigFileLocAndName) Then
-                    tbConfigFileWhichIsAssociatedToCurrentSite.Text = ConfigFileLocAndName
+                If LoadUserDefinedConfigSettings(newConfigFileAndLoc, True) Then
+                    If subSaveConfigSettingsToFile(ConfigFileLocAndName) Then
+                        tbConfigFileWhichIsAssociatedToCurrentSite.Text = ConfigFileLocAndName
+                    End If
                 End If
             End If
 
