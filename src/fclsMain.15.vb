@@ -70,12 +70,13 @@ Partial Class fclsMain
             DisplayHelpDoc(".indd:gbSetPasscode")
         Else
             ' An empty box is rejected here because Val("") would give 0, which is outside 1 to
-            ' 65535.
-            If tbNewPasscode.Text = "" Then
+            ' 65535, and so is a pasted value above 65535, which CType could not convert.
+            If tbNewPasscode.Text = "" Or Val(tbNewPasscode.Text) > 65535 Then
                 MessageBox.Show("The entered passcode is invalid." & ControlChars.CrLf & "Entry must be from 1 to 65535.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf tbNewPasscode.Text <> tbNewPasscodeReTyped.Text Then
                 ' The two boxes must match exactly as text before the value is converted with Val
-                ' and CType to UShort. CType throws if the value exceeds 65535.
+                ' and CType to UShort.
+
                 MessageBox.Show("The entered passcodes do not match." & ControlChars.CrLf & "Please re-enter passcodes.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
 
@@ -160,9 +161,9 @@ Partial Class fclsMain
                 Case "Disabled"
                     NewValues(0) = 0
                 Case Else
-                    ' If the text matches neither case, NewValues(0) keeps its default of 0. That
-                    ' 0 is still written below as Disabled to the entire array.
+                    ' If the text matches neither case, nothing is written to the array.
                     MsgBox("There is a bug in " & sender.ToString)
+                    Exit Sub
             End Select
 
             ' EntireArray is used because this setting is global and must reach every phase.
@@ -201,9 +202,9 @@ Partial Class fclsMain
             Case "Unmonitored"
                 NewValues(0) = 500
             Case Else
-                ' On an unknown selection, NewValues(0) keeps the initial 0, and 0 is still sent
-                ' as the trips-per-hour value.
+                ' On an unknown selection, no trips-per-hour value is sent.
                 MsgBox("There is a bug in " & sender.ToString)
+                Exit Sub
         End Select
 
         subSetServiceSetting(False, enServiceSettingTarget.EntireArray, "Synch Overload Shutdown Count Trips", &HC20A, NewValues, False)
