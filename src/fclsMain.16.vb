@@ -37,6 +37,8 @@ Partial Friend Class fclsMain
         Dim ActionFailed As String
         ' Reported when a phase list required by the structure has no serial.
         Dim One_or_More_PhaseStructureSerialNumbersNotPresent As String = "One or more of the serial numbers identifying the Phase Structure is not present."
+        ' Set when a write fails, so the form stays open with its Ok button showing why.
+        Dim SettingFailed As Boolean = False
 
         ' Saved so the original destination can be restored at the end. The passcode step and the
         ' phase loops both redirect writes to other units.
@@ -202,7 +204,18 @@ Bump:
                     Next PhaseCtr
                     ' Success is only reported if every in-use phase was written. The loop stops
                     ' at the first phase that fails.
-                    If ((SettingSucceeded = True)) Then ProgressReportForm.ReportConfigOrServiceSettingSuccess(ActionSucceeded, "", 1000)
+                    If ((SettingSucceeded = True)) Then
+                        ProgressReportForm.ReportConfigOrServiceSettingSuccess(ActionSucceeded, "", 1000)
+                    Else
+                        If (OneOrMoreServiceSettingWasOutOfRange = True) Then
+                            OneOrMoreServiceSettingWasOutOfRange = False
+                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
+                        Else 'The connection was lost most likely
+                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
+                        End If
+                        RestartRequired = False
+                        SettingFailed = True
+                    End If
                 Else
                     ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, One_or_More_PhaseStructureSerialNumbersNotPresent)
                     TXBuffer.Open = True
@@ -227,6 +240,8 @@ Bump:
                     Else 'The connection was lost most likely
                         ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
                     End If
+                    RestartRequired = False
+                    SettingFailed = True
             End Select
         End If
 
@@ -258,11 +273,30 @@ Bump:
             End If
         End If
 
-        ProgressReportForm.Close()
+        If Not SettingFailed Then ProgressReportForm.Close()
     End Sub
 
     Friend Sub RestartInverterAndDisconnect()
+
         fclsFirmwareUpdate.ResetInverterNow(True)
+    End Sub
+
+    ''' <summary>
+    ''' Deactivates the passcode, puts the status and destination back and reopens the buffer once
+    ''' the MPPT ID's result has been read back, whether it was assigned or not.
+    ''' </summary>
+    Private Sub RestoreAfterMpptIdWrite(ByVal PasscodeRequired As Boolean)
+        If (PasscodeRequired = True) Then
+            If (ActualSP_PROMultiPhaseStructure > 0 And CurrentMultiPhaseSplinkGatewayID > 0) Then
+                ChangeDestinationSPProByID(0, False)
+            End If
+            TXBuffer.AddWriteRequestToEnd(&HA002, New UInt16() {0}, enFrom.PasscodeDeactivation)
+        End If
+        ChangeConnectionStatus(enConnectionStatus.Connected)
+        If (ActualSP_PROMultiPhaseStructure > 0 And (CurrentMultiPhaseSplinkGatewayID <> PreviousMultiPhaseSPlinkGatewayID)) Then
+            ChangeDestinationSPProByID(PreviousMultiPhaseSPlinkGatewayID, False)
+        End If
+        TXBuffer.Open = True
     End Sub
 
     Public Sub subZeroShuntServiceSetting(ByVal PasscodeRequired As Boolean, ByVal ActionMessage As String, ByVal SuccessMessage As String, ByVal AdddressToWriteValueTo As UInt32, ByVal AddressToReadValueFrom As UInt32)
@@ -429,6 +463,7 @@ Bump:
                 If (MultiPhaseRemoteInverterGetOneValue(&HDF00, ReturnValue) = True) Then
                     ' In R&D mode, the raw result code is added to the failure text.
                     If RAndDModeEnabled Then ActionFailed = ActionFailed & " {mpptid=" & ReturnValue.ToString & "}"
+                    If (ReturnValue <> 65535) Then RestoreAfterMpptIdWrite(PasscodeRequired)
                     ' 65535 means the new ID was assigned. Values 1 to 10 mean the ID was already
                     ' assigned. 65533 and 65531 both mean more than one device was attached. 65532
                     ' means out of range. Any other value is reported as a plain failure.
@@ -475,20 +510,10 @@ Bump:
 
         ' Passcode deactivation and destination restore happen after the result read-back, as in
         ' subSetServiceSetting.
-        If (PasscodeRequired = True) Then
-            If (ActualSP_PROMultiPhaseStructure > 0 And CurrentMultiPhaseSplinkGatewayID > 0) Then
-                ChangeDestinationSPProByID(0, False)
-            End If
-            TXBuffer.AddWriteRequestToEnd(&HA002, New UInt16() {0}, enFrom.PasscodeDeactivation)
-        End If
-        ChangeConnectionStatus(enConnectionStatus.Connected)
-
-        If (ActualSP_PROMultiPhaseStructure > 0 And (CurrentMultiPhaseSplinkGatewayID <> PreviousMultiPhaseSPlinkGatewayID)) Then
-            ChangeDestinationSPProByID(PreviousMultiPhaseSPlinkGatewayID, False)
-        End If
-        TXBuffer.Open = True
+        RestoreAfterMpptIdWrite(PasscodeRequired)
 
         ProgressReportForm.Close()
+
 
     End Sub
 
