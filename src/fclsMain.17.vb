@@ -346,7 +346,16 @@ Partial Friend Class fclsMain
         'If the user has entered a passcode command it now
         myPasscodeMessage = New clsMessage
         ' Val reads leading digits, so "1234abc" sends 1234 and non-numeric text sends 0. A value
-        ' above 65535 makes CUShort throw.
+        ' outside 0 to 65535 is reported as an incorrect passcode.
+        If Round(Val(splashScreen.tbPassword.Text)) < 0 Or Round(Val(splashScreen.tbPassword.Text)) > UShort.MaxValue Then
+            PasscodeWasCorrect = False
+            splashScreen.ReportConfigOrServiceSettingFailure("Incorrect passcode", "Please try again")
+
+            If ConnectionStatus = enConnectionStatus.Connected_BusyDownloading Then
+                Call ChangeConnectionStatus(enConnectionStatus.Connected)
+            End If
+            Return False
+        End If
         myPasscodeMessage.SetWithCreatedWriteRequest(40961, {CUShort(Val(splashScreen.tbPassword.Text))}, enFrom.Write_ConfigTab_WritePasscode)
         TXBuffer.AddRequestToEnd(myPasscodeMessage)
 

@@ -56,9 +56,14 @@ Public Class ServiceTests
     ''' </summary>
     Private Shared Sub SetPasscodeAndClock()
         With MainWindow
-            TypePasscodeWhenAsked("1234")
             .nudActiveAntiIslandingSensitivityPercent.Value = 35
             Assert.True(WaitFor(Function() .btnActiveAntiIslandingSensitivityPercent.CanSelect, 20), "the installer-only settings stay locked")
+            ' A number larger than any passcode is refused as a wrong one, and asked for again.
+            TypePasscodeWhenAsked("70000")
+            .btnActiveAntiIslandingSensitivityPercent.PerformClick()
+            Application.OpenForms.OfType(Of splashShowProgress)().Single(Function(Box) Box.lblHeadingText.Text = "Incorrect passcode").btnCancel.PerformClick()
+            Assert.Equal(enConnectionStatus.Connected, ConnectionStatus)
+            TypePasscodeWhenAsked("1234")
             .btnActiveAntiIslandingSensitivityPercent.PerformClick()
             .tbNewPasscode.Text = "4321"
             .tbNewPasscodeReTyped.Text = "4321"
