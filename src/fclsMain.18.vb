@@ -204,8 +204,8 @@ Partial Class fclsMain
             ' only if its own name is listed.
             If Control.GetType.ToString = "System.Windows.Forms.Label" Then
                 AllConfigSettingsLabels.Add(Control)
-            ElseIf Control.GetType.ToString = "System.Windows.Forms.NumericUpDown" Or Control.GetType.ToString = "System.Windows.Forms.Checkbox" Or _
-                    Control.GetType.ToString = "SPLINK.AntiScrollComboBox" Or Control.GetType.ToString = "System.Windows.Forms.DateTimePicker" Then
+            ElseIf Control.GetType.ToString = "System.Windows.Forms.NumericUpDown" Or Control.GetType.ToString = "System.Windows.Forms.CheckBox" Or _
+                    Control.GetType.ToString = "SP_LINK.AntiScrollComboBox" Or Control.GetType.ToString = "System.Windows.Forms.DateTimePicker" Then
                 AllConfigSettings.Add(Control)
             End If
             ' Containers are searched even when they were themselves added, so nested inputs are
@@ -310,9 +310,9 @@ Partial Class fclsMain
     End Sub
 
     Sub subCalculateMaxChargeCurrentAsFractionOfBatteryCapacity(ByVal BatterySize As NumericUpDown, ByRef AbsoluteMaximumChargeCapability As TextBox, ByVal nudMaximumChargeCapability As NumericUpDown)
-        'This takes the data in BatterySizeInNumeric and outputs it to the textbox tbMaximumChargeCapability as a number representing what the battery capacity gets multiplied by to achieve the MAX charge capabyiloity 
+        'This takes the data in BatterySizeInNumeric and outputs it to the textbox AbsoluteMaximumChargeCapability as a number representing what the battery capacity gets multiplied by to achieve the MAX charge capabyiloity 
 
-        tbMaximumChargeCapability.Text = Format(RealRound(BatterySize.Value * (nudMaximumChargeCapability.Value / 100), 1), "###0.0") & " A"
+        AbsoluteMaximumChargeCapability.Text = Format(RealRound(BatterySize.Value * (nudMaximumChargeCapability.Value / 100), 1), "###0.0") & " A"
 
     End Sub
     Sub subCalcAbsoluteAcceptableACMinOrMaxVoltage(ByVal NomAcVoltage As NumericUpDown, ByVal ACMaxVoltagePercent As NumericUpDown, ByRef ACMaxVoltageAbsolute As TextBox)
