@@ -347,6 +347,7 @@ Partial Friend Class fclsMain
             Dim MyVal As Integer = -1
             If m_RegKey IsNot Nothing Then
                 MyVal = m_RegKey.GetValue("DisplayHelpOnStartUp", -1)
+                m_RegKey.Close()
             End If
             ' A missing key, or a key without DisplayHelpOnStartUp (read as -1), is taken as a
             ' first run, and settings are copied from an earlier version if one is found.
@@ -356,10 +357,13 @@ Partial Friend Class fclsMain
                 For i As Integer = 0 To SP_LINK_Previous_Versions.Length - 1
                     m_RegKey = My.Computer.Registry.CurrentUser.OpenSubKey(RegistryPathDalsalio & SP_LINK_Previous_Versions(i), True)
                     If m_RegKey IsNot Nothing Then
+                        m_RegKey.Close()
                         m_RegKey = Nothing
                         m_RegKey = My.Computer.Registry.CurrentUser.OpenSubKey(RegistryPathDalsalio, True)
                         CopyKey(m_RegKey, SP_LINK_Previous_Versions(i), "")
+                        If m_RegKey IsNot Nothing Then m_RegKey.Close()
                         m_RegKey = My.Computer.Registry.CurrentUser.OpenSubKey(RegistryPathUser, True)
+                        If m_RegKey IsNot Nothing Then m_RegKey.Close()
                         m_RegKey = Nothing
                         Exit For
                     End If
