@@ -236,7 +236,7 @@ Partial Friend Class fclsMain
 
         If ConnectionStatus = enConnectionStatus.Connected Then
             subDisConnect(True, True)
-        ElseIf ConnectionStatus = enConnectionStatus.Connected Then
+        ElseIf ConnectionStatus <> enConnectionStatus.Disconnected Then
             subDisConnect(False, True)
         End If
     End Sub
