@@ -61,7 +61,7 @@ Partial Friend Class fclsMain
 
                     ' Check for an error.
                     If (FT_Status <> FT_OK) Then
-                        Exit Sub
+                        Exit Try
                     Else
 
                         ' Purge transmit and receive buffers.
@@ -70,7 +70,7 @@ Partial Friend Class fclsMain
 
                         ' Check for an error.
                         If (FT_Status <> FT_OK) Then
-                            Exit Sub
+                            Exit Try
                         Else
 
                             ' Set the baud rate.
@@ -78,7 +78,7 @@ Partial Friend Class fclsMain
 
                             ' Check for an error.
                             If (FT_Status <> FT_OK) Then
-                                Exit Sub
+                                Exit Try
                             Else
                                 ' Set the data characteristics.
                                 FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_DATA_BITS_8, _
@@ -86,7 +86,7 @@ Partial Friend Class fclsMain
 
                                 ' Check for an error.
                                 If (FT_Status <> FT_OK) Then
-                                    Exit Sub
+                                    Exit Try
                                 Else
 
                                     ' Set the flow control parameters.
@@ -94,25 +94,25 @@ Partial Friend Class fclsMain
                                                                   FT_Current_XOn_Char, FT_Current_XOff_Char)
 
                                     If (FT_Status <> FT_OK) Then
-                                        Exit Sub
+                                        Exit Try
                                     Else
 
                                         ' Set the DTR.
                                         FT_Status = FT_SetDtr(FT_Handle)
 
                                         If (FT_Status <> FT_OK) Then
-                                            Exit Sub
+                                            Exit Try
                                         Else
 
                                             ' Read and write timeouts are 1000 ms each.
                                             FT_Status = FT_SetTimeouts(FT_Handle, 1000, 1000)
                                             If (FT_Status <> FT_OK) Then
-                                                Exit Sub
+                                                Exit Try
                                             Else
 
                                                 FT_Status = FT_Purge(FT_Handle, FT_PURGE_TX)
                                                 If (FT_Status <> FT_OK) Then
-                                                    Exit Sub
+                                                    Exit Try
                                                 End If
 
                                             End If
@@ -188,7 +188,7 @@ Partial Friend Class fclsMain
 
                         ' Check for an error.
                         If (FT_Status <> FT_OK) Then
-                            Exit Sub
+                            Exit Try
                         Else
 
                             ' Purge transmit and receive buffers.
@@ -197,7 +197,7 @@ Partial Friend Class fclsMain
 
                             ' Check for an error.
                             If (FT_Status <> FT_OK) Then
-                                Exit Sub
+                                Exit Try
                             Else
 
                                 ' Set the baud rate.
@@ -205,7 +205,7 @@ Partial Friend Class fclsMain
 
                                 ' Check for an error.
                                 If (FT_Status <> FT_OK) Then
-                                    Exit Sub
+                                    Exit Try
                                 Else
                                     ' Set the data characteristics.
                                     FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_DATA_BITS_8, _
@@ -213,7 +213,7 @@ Partial Friend Class fclsMain
 
                                     ' Check for an error.
                                     If (FT_Status <> FT_OK) Then
-                                        Exit Sub
+                                        Exit Try
                                     Else
 
                                         ' Set the flow control parameters.
@@ -221,19 +221,19 @@ Partial Friend Class fclsMain
                                                                       FT_Current_XOn_Char, FT_Current_XOff_Char)
 
                                         If (FT_Status <> FT_OK) Then
-                                            Exit Sub
+                                            Exit Try
                                         Else
 
                                             ' Set the DTR.
                                             FT_Status = FT_SetDtr(FT_Handle)
 
                                             If (FT_Status <> FT_OK) Then
-                                                Exit Sub
+                                                Exit Try
                                             Else
 
                                                 FT_Status = FT_SetTimeouts(FT_Handle, 1000, 1000)
                                                 If (FT_Status <> FT_OK) Then
-                                                    Exit Sub
+                                                    Exit Try
                                                 End If
 
                                             End If
@@ -581,7 +581,7 @@ Partial Friend Class fclsMain
             ' the list is hidden and cleared.
             If cbConnectionType.Text = "Select.live" Then
                 If lbSelectLiveSerials.Items.Count > 0 Then
-                    If lbSelectLiveSerials.SelectedItem.ToString <> "" Then
+                    If lbSelectLiveSerials.SelectedItem IsNot Nothing AndAlso lbSelectLiveSerials.SelectedItem.ToString <> "" Then
 
                         tbSerialNumber.Text = lbSelectLiveSerials.SelectedItem.ToString
                         lbDetectedDevices.Visible = False
@@ -612,7 +612,7 @@ Partial Friend Class fclsMain
                         PortName = "COM" & Val(Mid(PortName, 4))
                     End If
 
-                    If My.Computer.Ports.SerialPortNames.Item(index1) = cbComPort.Text Then
+                    If PortName = cbComPort.Text Then
                         bItExists = True
                     End If
 
@@ -695,9 +695,10 @@ Partial Friend Class fclsMain
                               ConnectionPurpose)
 
         Catch ex As Exception
-            ' Outside R&D mode, exceptions are dropped silently and the connection state is left
-            ' as it was.
+            ' Outside R&D mode, exceptions are dropped silently; the connection state is set back
+            ' to Disconnected.
             If RAndDModeEnabled Then MsgBox(ex.ToString)
+            mSite.SetState(enConnectionStatus.Disconnected)
 
         End Try
 
