@@ -239,30 +239,30 @@ Partial Friend Class fclsMain
                     End If
 
                     FT_Status = FT_ResetDevice(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
 
                     FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
                     '// Configure the device.
 
                     FT_Status = FT_SetBaudRate(FT_Handle, Baudrate)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
                     ' // Data format = 8 bits, 1 stop, no parity bit
                     FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
                     ' // No handshaking
                     FT_Status = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, FT_Current_XOn_Char, FT_Current_XOff_Char)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
                     ' // Set RTS.
                     FT_Status = FT_SetRts(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
                     ' // Set DTR.
                     FT_Status = FT_SetDtr(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
 
                     ' Set the read/write time-outs.
                     FT_Status = FT_SetTimeouts(FT_Handle, 5000, 2000)
-                    If Not (FT_Status = FT_OK) Then Return False
+                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
 
                     ' Calculate the number of bits per byte
                     NumberOfBitsPerByte = FTDI_RetryWait
@@ -970,7 +970,7 @@ Partial Friend Class fclsMain
                                 ' Not enough serial data in buffer after a full cycle in the loop, resend the command
                                 PurgeNetworkSerialPortBuffer(ExtraPurgeForNetwork)
 
-                                fnSendRequest(PacketForHashResponse)
+                                fnSendRequest(PacketForAcknowledge)
                                 For j = 0 To TotalNumberOfRetries_ForPresence
                                     Application.DoEvents()
                                     Threading.Thread.Sleep(FTDI_RetryWait)
