@@ -64,13 +64,13 @@ Partial Friend Class fclsMain
             SerialPort.DtrEnable = False
             System.Threading.Thread.Sleep(100)
             SerialPort.DtrEnable = True
-            SerialPort.Write("AT")
+            SerialPort.Write("AT" & vbCr)
             System.Threading.Thread.Sleep(100)
             ' Pauses of over a second around "+++" are needed for the modem to treat it as an
             ' escape, not data.
             SerialPort.Write("+++")
             System.Threading.Thread.Sleep(1200)
-            SerialPort.Write("ATH")
+            SerialPort.Write("ATH" & vbCr)
             System.Threading.Thread.Sleep(100)
             ' V1 and Q0 turn on text result codes, which the "OK" check below depends on.
             SerialPort.Write("AT&FE0Q0V1X4M1&K0S0=0" & vbCr)
@@ -284,7 +284,7 @@ Partial Friend Class fclsMain
                     ' about 10 s.
                     If GetCurrentConnectionType() = enConnectionType.Modem Then
                         System.Threading.Thread.Sleep(5000)
-                        SerialPort.WriteLine("+++")
+                        SerialPort.Write("+++")
                         System.Threading.Thread.Sleep(5000)
                         SerialPort.WriteLine("ATH" & Chr(13))
                         SerialPort.DtrEnable = False
@@ -375,9 +375,11 @@ Partial Friend Class fclsMain
                     ' Clears unsent bytes so the request does not follow stale data.
                     SerialPort.DiscardOutBuffer()
                     SerialPort.Write(RequestToSend.GetRequest, 0, RequestToSend.GetRequest.Length)
+                Else
+                    Return False
                 End If
             ElseIf mGLOBALS.UseFTDI_USB Then
-                If FT_Handle <= 0 Then Exit Try
+                If FT_Handle <= 0 Then Return False
                 FT_Status = FT_Purge(FT_Handle, 2)
                 If FT_Status <> 0 Then Return False
                 FT_Out_Buffer = RequestToSend.GetRequest
@@ -673,11 +675,12 @@ Partial Friend Class fclsMain
                             '  Comms Lost, cleanup
                             Dim example As String = ""
                         Else
+                            Dim StatusBeforeDisconnect As enConnectionStatus = ConnectionStatus
                             Call subDisConnect(False, False)
                             If RAndDModeEnabled = True And GetOutOfHere = True Then
                                 MsgBox("Comms Lost, message has been sent too many times")
                             End If
-                            Select Case ConnectionStatus
+                            Select Case StatusBeforeDisconnect
                                 Case enConnectionStatus.Connected
                                     MessageBox.Show("The Connection has been lost" & vbCrLf & "Please try connecting again", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 Case enConnectionStatus.Connected_BusyDownloading
@@ -709,12 +712,13 @@ Partial Friend Class fclsMain
             End If
 
         Catch ex As Exception
-
+            Dim StatusBeforeDisconnect As enConnectionStatus = ConnectionStatus
             Call subDisConnect(False, False)
             If RAndDModeEnabled = True And GetOutOfHere = True Then
                 MsgBox("Comms Lost due to exception: " + ex.ToString)
             End If
-            Select Case ConnectionStatus
+            Select Case StatusBeforeDisconnect
+
                 Case enConnectionStatus.Connected
                     MessageBox.Show("There was an error accessing the communications port." & vbCrLf & "The Connection has been lost" & vbCrLf & "Please check all connections and try connecting again.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Case Else

@@ -145,7 +145,7 @@ Public Class CommsTests
     ''' The link is pointed, as the multi-phase code points it, at a unit the stand-in does not
     ''' have, so from then on nothing is answered. A probe that is not Required gives up on its own
     ''' and leaves the link up; the polling, which is, is resent up to the attempt limit and the
-    ''' link is then dropped.
+    ''' link is then dropped, and the user is told so.
     ''' </summary>
     Private Shared Sub LoseTheReplies(ByVal Port As Integer)
         OpenNetworkSite(Port)
@@ -161,8 +161,15 @@ Public Class CommsTests
         Assert.Contains(PerformanceLog, Function(Line) Line.EndsWith("01  Re-Req: Read_MultiPhaseOneResult"))
         Assert.DoesNotContain(PerformanceLog, Function(Line) Line.EndsWith("04  Re-Req: Read_MultiPhaseOneResult"))
 
+        Dim LossIsTold As Boolean = False
+        WhenShown("SP LINK", Sub(Box)
+                                 LossIsTold = True
+                                 PressButton(Box, "OK")
+                             End Sub)
         Assert.True(WaitFor(Function() ConnectionStatus = enConnectionStatus.Disconnected, 90), "still " & ConnectionStatus.ToString)
         Assert.Contains(PerformanceLog, Function(Line) Line.Contains((MaxCommAttempts - 1).ToString & "  Re-Req: "))
+        Assert.True(WaitFor(Function() LossIsTold, 5), "the lost connection was not told")
+
     End Sub
 
 #End Region
