@@ -269,12 +269,16 @@ Partial Class fclsMain
             Dim tempstring As String
             Try
                 tempstring = DebugAddressString
-                ' With 16 words per block, the last character is replaced by 0 to align the start
-                ' to a 16-word row, for example 0x1E0005 becomes 0x1E0000. The text box is updated
-                ' to match.
+                ' With 16 words per block, the start is aligned to a 16-word row. For hex text the
+                ' last character is replaced by 0, for example 0x1E0005 becomes 0x1E0000. Decimal
+                ' text is rounded down to a multiple of 16. The text box is updated to match.
                 If nudAddressPerBlock.Value = 16 Then
-                    tempstring = tempstring.Remove(tempstring.Length - 1)
-                    tempstring += "0"
+                    If (tempstring.Contains("0X") Or tempstring.Contains("0x")) = True Then
+                        tempstring = tempstring.Remove(tempstring.Length - 1)
+                        tempstring += "0"
+                    ElseIf CheckIfCanConvertAddresstoInteger(tempstring) Then
+                        tempstring = CStr(ConvertAddresstoInteger(tempstring) And (Not 15))
+                    End If
                     tbStartAddress.Text = tempstring.ToString
                 End If
                 If CheckIfCanConvertAddresstoInteger(tempstring) Then
@@ -592,8 +596,8 @@ Partial Class fclsMain
                 End If
             End If
 
-            ' With an unknown version nothing is shown, even on a manual check, because fetch
-            ' failures are absorbed in GetLatestBuildFromWeb and never reach the Catch below.
+            ' With an unknown version nothing is shown on an automatic check. A manual check
+            ' raises an error so that the Catch below reports the failure.
             If LatestWebBuild <> UnknownVersion Then
                 If LatestWebBuild > My.Application.Info.Version Then
                     'set the timeout waiting for response
@@ -640,6 +644,8 @@ Partial Class fclsMain
                         SetRegistryValue("DisableAutomaticUpdateCheck", 0)
                     End If
                 End If
+            ElseIf IsManualCheck Then
+                Throw New Exception("Unable to contact update server.")
             End If
             fWebCheck.Dispose()
         Catch ex As Exception
