@@ -49,8 +49,13 @@ Partial Friend Class fclsMain
                         D2XX_Unit_NET.FT_Status = D2XX_Unit_NET.FT_Read_Bytes(D2XX_Unit_NET.FT_Handle, _
                         TempData(k), 1, Length)
                         If D2XX_Unit_NET.FT_Status <> D2XX_Unit_NET.FT_OK Then
-                            ' A failed read leaves without appending anything to SocketReadData.
-                            Exit Sub
+                            ' A failed read keeps only the bytes already taken from the driver.
+                            If k = 0 Then
+                                TempData = Nothing
+                            Else
+                                ReDim Preserve TempData(k - 1)
+                            End If
+                            Exit For
                         End If
                     Next
                 Catch
@@ -441,6 +446,7 @@ Partial Friend Class fclsMain
                                 End Try
                                 Application.DoEvents()
                                 If SplashConnecting.CancelButtonWasPushed = True Then
+                                    ping.Dispose()
                                     subDisConnect(False, True)
                                     Return 1
                                 End If
@@ -544,8 +550,11 @@ Partial Friend Class fclsMain
         Try
             hst = Dns.GetHostEntry(DomainName)
             ips = hst.AddressList
-            ' Returns the first address in the list. If that address is not IPv4, IsValidIP
-            ' rejects it and the connect reports "Host does not exist."
+            ' Returns the first IPv4 address in the list. If none is IPv4, the first address is
+            ' returned, IsValidIP rejects it and the connect reports "Host does not exist."
+            For Each ip As IPAddress In ips
+                If ip.AddressFamily = AddressFamily.InterNetwork Then Return (ip.ToString)
+            Next
             Return (ips(0).ToString)
         Catch ex As SocketException
             If RAndDModeEnabled Then
