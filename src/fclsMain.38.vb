@@ -409,7 +409,6 @@ Partial Friend Class fclsMain
         ' Catch shows its error.
         Dim LogoStream As IO.Stream = asm.GetManifestResourceStream(sAssemblyName & ".CompanyLogo.png")
         Dim CompanyLogo As Bitmap = New Bitmap(LogoStream)
-        LogoStream.Close()
         ' The smaller of the two factors wins, keeping the aspect ratio. One factor fits the logo
         ' to four header lines in height; the other fits it to the width left after the text plus
         ' 80.
@@ -450,6 +449,9 @@ Partial Friend Class fclsMain
 
         GraphicsElement.Dispose()
         GraphicsElement = Nothing
+        CompanyLogo.Dispose()
+        LogoStream.Close()
+        Font.Dispose()
         Return ImageToPrint
     End Function
 
@@ -610,15 +612,18 @@ Partial Friend Class fclsMain
     Function CopyKey(ByVal parentKey As RegistryKey, ByVal keyNameToCopy As String, ByVal NewKeyName As String) As Boolean
         Try
             'Create new key
-            Dim newKey As RegistryKey = parentKey.CreateSubKey(NewKeyName)
+            Using newKey As RegistryKey = parentKey.CreateSubKey(NewKeyName)
 
-            'Open the sourceKey we are copying from 
-            Dim sourceKey As RegistryKey = parentKey.OpenSubKey(keyNameToCopy)
+                'Open the sourceKey we are copying from 
+                Using sourceKey As RegistryKey = parentKey.OpenSubKey(keyNameToCopy)
 
-            ' The new key is created before the source is opened, so it exists even when
-            ' keyNameToCopy cannot be opened.
-            RecurseCopyKey(sourceKey, newKey)
+                    ' The new key is created before the source is opened, so it exists even when
+                    ' keyNameToCopy cannot be opened.
+                    RecurseCopyKey(sourceKey, newKey)
+                End Using
+            End Using
         Catch ex As Exception
+            Return False
         End Try
         Return True
     End Function
@@ -630,10 +635,10 @@ Partial Friend Class fclsMain
         Try
             'copy all the values 
             For Each valueName As String In sourceKey.GetValueNames()
-                ' GetValue returns expandable strings already expanded, and SetValue picks the
-                ' kind from the object type. Such values therefore arrive as plain strings.
-                Dim objValue As Object = sourceKey.GetValue(valueName)
-                destinationKey.SetValue(valueName, objValue)
+                ' Values are read unexpanded and written with the source kind, so expandable
+                ' strings keep their kind and content.
+                Dim objValue As Object = sourceKey.GetValue(valueName, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames)
+                destinationKey.SetValue(valueName, objValue, sourceKey.GetValueKind(valueName))
             Next valueName
 
             'For Each subKey create a new subKey in destinationKey 
@@ -641,15 +646,18 @@ Partial Friend Class fclsMain
                 ' An exception in a child's copy is caught inside that call. The remaining
                 ' siblings are still copied, but the failing key's later values and subkeys are
                 ' skipped.
-                Dim sourceSubKey As RegistryKey = sourceKey.OpenSubKey(sourceSubKeyName)
-                Dim destSubKey As RegistryKey = destinationKey.CreateSubKey(sourceSubKeyName)
-                'Recurse
-                RecurseCopyKey(sourceSubKey, destSubKey)
+                Using sourceSubKey As RegistryKey = sourceKey.OpenSubKey(sourceSubKeyName)
+                    Using destSubKey As RegistryKey = destinationKey.CreateSubKey(sourceSubKeyName)
+                        'Recurse
+                        RecurseCopyKey(sourceSubKey, destSubKey)
+                    End Using
+                End Using
             Next sourceSubKeyName
         Catch ex As Exception
 
         End Try
     End Sub
+
 
     Private Sub btnConvertSiteToOldSpPro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertSiteToOldSpPro.Click
         'Mark the Card as an AE-30 Which Basically Old SpPro for the Time Being
