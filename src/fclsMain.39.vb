@@ -398,7 +398,9 @@ Partial Friend Class fclsMain
 
         'Change the company logo image
         ImageXMemStream = System.Reflection.Assembly.GetEntryAssembly.GetManifestResourceStream("SP_LINK.CompanyLogo.png")
-        bmpImageX = New Bitmap(ImageXMemStream)
+        Using srcBmp As New Bitmap(ImageXMemStream)
+            bmpImageX = New Bitmap(srcBmp)
+        End Using
         ImageXMemStream.Close()
         fclsAbout.picbAboutCompanyLogo.BackgroundImage = bmpImageX
 
@@ -541,8 +543,8 @@ Partial Friend Class fclsMain
                     ' Only addresses whose connection completed within the wait are listed. A
                     ' double-click on an entry copies it into tbIPAddress.
                     IPScanResults.Items.Add(PortToCheck.ToString)
-                    tcpClient.Close()
                 End If
+                tcpClient.Close()
 
             Catch ex As Exception
 
