@@ -216,8 +216,12 @@ Partial Friend Class fclsMain
                         End If
                     End If
                 Next
+                queryCollection.Dispose()
+                WMI_Searcher.Dispose()
             End If
         Next
+        Coll.Dispose()
+        MgmtClass.Dispose()
         ' Set from this whole scan, so it goes back to False once no ZigBee entity is found.
         FoundZigBeeOnUsb = ManageFTDIZigbee
         Return (objReturn)
@@ -383,7 +387,7 @@ Partial Friend Class fclsMain
                             If PanelHelpReminder.Visible Then
                                 Dim D As TimeSpan
                                 D = Now - TimeProgramStarted
-                                If D.Seconds >= 12 Then ' Number of seconds to wait before making the ? reminder invisible
+                                If D.TotalSeconds >= 12 Then ' Number of seconds to wait before making the ? reminder invisible
                                     PanelHelpReminder.Hide()
                                 End If
                             End If
