@@ -317,7 +317,7 @@ Partial Friend Class fclsMain
     Private Sub ListBoxes_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBoxMultiPhaseDetected.DragEnter, ListBoxMasterL2.DragEnter, ListBoxMasterL4.DragEnter, ListBoxMasterL3.DragEnter, ListBoxMasterL1.DragEnter, ListBoxSlaveL2.DragEnter, ListBoxSlaveL4.DragEnter, ListBoxSlaveL3.DragEnter, ListBoxSlaveL1.DragEnter
         ' The list the drag started from gets no drop effect, so an item cannot be dropped back
         ' onto its own list.
-        If ListSender IsNot Nothing AndAlso ListSender.ToString = sender.ToString Then
+        If ListSender IsNot Nothing AndAlso ListSender Is sender Then
             e.Effect = DragDropEffects.None
         Else
             e.Effect = DragDropEffects.Move
@@ -359,16 +359,19 @@ Partial Friend Class fclsMain
                     ReplacedBlank = False
                     ' The first blank placeholder is filled with the dropped serial, keeping it in
                     ' the blank's position.
-                    For i = 0 To .Items.Count - 1
+                    Dim i As Integer = 0
+                    While i < .Items.Count
                         If .Items(i) = "" Then
                             .Items.RemoveAt(i)
                             If ReceivedSerial <> "" Then
                                 .Items.Insert(i, ReceivedSerial)
                                 ReplacedBlank = True
-                                Exit For
+                                Exit While
                             End If
+                        Else
+                            i += 1
                         End If
-                    Next
+                    End While
                     If Not ReplacedBlank And Not ReceivedSerial = "" Then
                         ' With no blank to fill, a list takes at most 3 entries. Any further drop
                         ' is refused.

@@ -196,8 +196,9 @@ Public Class ServiceTests
     ''' </summary>
     Private Shared Sub AssignL2AndL3()
         With MainWindow
-            Drop("200001", .ListBoxMasterL2)
-            Drop("200002", .ListBoxMasterL3)
+            Drop("200001", .ListBoxMultiPhaseDetected, .ListBoxMasterL2)
+            Drop("200002", .ListBoxMultiPhaseDetected, .ListBoxMasterL3)
+
             TypePasscodeWhenAsked("1234")
             AnswerWhenAsked("Update Configuration?", "No")
             Assert.True(.btnMultiPhaseSave.Enabled, .lblMultiPhaseError.Text)
@@ -233,15 +234,17 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>
-    ''' A serial dragged onto a list, as the list's drag handlers take it (Mono under Xvfb runs no
-    ''' drag without a pointer).
+    ''' A serial dragged from one list onto another, as the lists' handlers take it (Mono under
+    ''' Xvfb runs no drag without a pointer): the source noted as its MouseDown notes it, then the
+    ''' drop, which happens only if the target takes it.
     ''' </summary>
-    Private Shared Sub Drop(ByVal Serial As String, ByVal Target As ListBox)
+    Private Shared Sub Drop(ByVal Serial As String, ByVal Source As ListBox, ByVal Target As ListBox)
         Assert.True(Target.AllowDrop, Target.Name & " takes no drops")
+        GetType(fclsMain).GetField("ListSender", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(MainWindow, Source)
         Dim Drag As New DragEventArgs(New DataObject(DataFormats.StringFormat, Serial), 0, 0, 0, DragDropEffects.Move, DragDropEffects.None)
-        For Each Handler As String In {"OnDragEnter", "OnDragDrop"}
-            GetType(Control).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Drag})
-        Next
+        GetType(Control).GetMethod("OnDragEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Drag})
+        Assert.True(Drag.Effect = DragDropEffects.Move, Target.Name & " refuses the drop")
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Drag})
     End Sub
 
     ''' <summary>Presses the answer once the program's progress window asks the question.</summary>
