@@ -19,7 +19,8 @@ Partial Friend Class fclsMain
                                                                                                                              ListBoxSlaveL1.DrawItem
         e.DrawBackground()
         Dim TransparentBrush As Brush = Brushes.Transparent
-        Dim BlackBrush As SolidBrush = New SolidBrush(e.ForeColor)
+        Using ForeColorBrush As SolidBrush = New SolidBrush(e.ForeColor)
+        Dim BlackBrush As SolidBrush = ForeColorBrush
 
         If (MultiPhaseListOfInverterIsCommisioned IsNot Nothing) And (MultiPhaseListOfInverterIsAssigned IsNot Nothing) Then
             ' Check that the list of Commissioned / Assigned is populated.
@@ -74,6 +75,7 @@ Partial Friend Class fclsMain
                 End Try
             End If
         End If
+        End Using
         e.DrawFocusRectangle()
 
     End Sub
