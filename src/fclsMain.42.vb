@@ -218,6 +218,9 @@ End Class
 
             End While
 
+            ' Flush and Close the Registry
+            rkey.Close()
+
             ' Readd a separator to be used as a header for the recent files menu.
             mParentMenuItem.DropDownItems.Add("-")
 
@@ -312,7 +315,7 @@ End Class
 
 
                     ' Udate all the items in the registry.
-                    For RegKeyCounter = 0 To RegKeyIndex - 1
+                    For RegKeyCounter = 0 To Math.Min(RegKeyIndex, MaximumFileHistory + 1) - 1
                         rkey.SetValue(RegKeyCounter.ToString(), MRUArray(RegKeyCounter))
                     Next
                 End If
@@ -523,6 +526,8 @@ End Class
                 Return fnRemoveFileMenuText(CType(rkey.GetValue(MenuIndex, Nothing), String))
             Catch
                 Return ""
+            Finally
+                rkey.Close()
             End Try
         End Function
 
