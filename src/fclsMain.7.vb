@@ -305,12 +305,11 @@ Partial Class fclsMain
 
         Call ScaleControlWithItsContainer(btnChangeExpansionCardType, 0.245, 0.051, 0.855, 0.849)
 
-        'Hide the button that changes the expansion card type for 120V models
-        Call HideChangeExpansionCardButtonFor120VModels()
-
-
         'Now I make the textboxes visible
         Call DataViewWiringDiagramControlsVisible(True)
+
+        'Hide the button that changes the expansion card type for 120V models
+        Call HideChangeExpansionCardButtonFor120VModels()
 
         ' Must stay paired with SuspendLayout at the top of this sub. Nothing between them may
         ' return early, or the tab's layout stays suspended and the diagram controls stay hidden.
