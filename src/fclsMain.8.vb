@@ -318,9 +318,9 @@ Partial Friend Class fclsMain
         ' Point is a structure, so changing X on this copy does not move the reference box. Y is
         ' taken unchanged from the reference box.
         LocationVariable = GroupBoxToReferenceFrom.Location
-        ' The offset adds the moved box's own width, not the reference box's. The two boxes sit
-        ' side by side with a 6 pixel gap only when their widths are equal.
-        LocationVariable.X = LocationVariable.X + GroupBoxToMove.Size.Width + 6
+        ' The offset adds the reference box's width, so the two boxes sit side by side with a
+        ' 6 pixel gap whatever their widths.
+        LocationVariable.X = LocationVariable.X + GroupBoxToReferenceFrom.Size.Width + 6
         GroupBoxToMove.Location = LocationVariable
     End Sub
 
