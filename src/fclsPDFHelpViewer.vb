@@ -17,6 +17,7 @@ Public Class fclsPDFHelpViewer
             DirectCast(AxAcroPDFViewer, System.ComponentModel.ISupportInitialize).BeginInit()
             DirectCast(AxAcroPDFViewer, AxAcroPDFLib.AxAcroPDF).Parent = Me
             DirectCast(AxAcroPDFViewer, AxAcroPDFLib.AxAcroPDF).Dock = DockStyle.Fill
+            DirectCast(AxAcroPDFViewer, System.ComponentModel.ISupportInitialize).EndInit()
         End If
 
         ' The default is the right half of the working area. For 1920x1040 that is Location (960,
