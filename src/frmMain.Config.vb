@@ -334,6 +334,7 @@ Partial Friend Class fclsMain
         If MultiPhase_SerialScanResultsPending Then
             MessageBox.Show("Please wait until the Multi-Phase data collection has finished", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.Enabled = True
+            MustUpdateFirmware = False
             Exit Sub
         End If
 
@@ -369,6 +370,8 @@ Partial Friend Class fclsMain
                              "If uncertain, select Cancel and review the SP PRO's Configuration, then change setting(s) and Configure SP PRO.", _
                           "SP LINK", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.Cancel Then
                         Me.Enabled = True
+                        ' Cleared because the pre-send check may have set it.
+                        MustUpdateFirmware = False
                         Exit Sub
                     End If
                 End If
@@ -378,6 +381,7 @@ Partial Friend Class fclsMain
             ' take must reach fnReturnToken.
             If fnTakeToken("SP PRO Programming cancelled") = False Then
                 Me.Enabled = True
+                MustUpdateFirmware = False
                 Exit Sub
             End If
 
@@ -407,12 +411,13 @@ Partial Friend Class fclsMain
                     mnuFirmwareUpdate.PerformClick()
                 End If
             End If
-            ' Reset on every path that reaches here, so the flag never carries over to the next
-            ' configure.
-            MustUpdateFirmware = False
         End If
+        ' Reset on every path that reaches here, so the flag never carries over to the next
+        ' configure.
+        MustUpdateFirmware = False
 
     End Sub
+
 #Region " Get New Configuration "
     ''' <summary>
     ''' A right click opens help. Any other button reloads.
