@@ -12,7 +12,7 @@ Module mCSVFileInteraction
         Dim ColCount As Integer = 0
         Dim RowCount As Integer = 0
         Dim FileString As String = 0
-        Dim FileWrite As System.IO.StreamWriter
+        Dim FileWrite As System.IO.StreamWriter = Nothing
 
         Try
             ' If the file is read-only or locked, Delete throws and False is returned before
@@ -44,6 +44,7 @@ Module mCSVFileInteraction
             FileWrite.Write(strToWrite)
             FileWrite.Close()
         Catch ex As Exception
+            If FileWrite IsNot Nothing Then FileWrite.Close()
             Return False
         End Try
         Return True
@@ -108,15 +109,16 @@ Module mCSVFileInteraction
                     Grow_Vert = V
                 End If
                 str = ""
+                NeedToReDim = True
             ElseIf (strContentOfCSVFile(intTempString) = Chr(13) And CSVMarkerActive = False) Or (strContentOfCSVFile(intTempString) = Chr(10) And CSVMarkerActive = False) Then
                 'newline has been round, not between quotes -> reset the vertical and Horizontal array counter to start building a new column/Row
 
-                If NeedToReDim = True Then 'used to prevent the situation where a newline sequence is "<newline><carriage return>" - which would be read as two newlines and create a vertical empty array space
+                If NeedToReDim = True OrElse strContentOfCSVFile(intTempString) = strContentOfCSVFile(intTempString - 1) Then 'used to prevent the situation where a newline sequence is "<newline><carriage return>" - which would be read as two newlines and create a vertical empty array space
                     ArrayToReturn = fnReDim2DArray(ArrayToReturn, Grow_Vert, Grow_Horiz)
                     ArrayToReturn(V, Grow_Horiz) = fnFromCSVFriendly(str)
                     Grow_Horiz = Grow_Horiz + 1
-                    ' The flag flips on every unquoted CR or LF and nothing else resets it, so
-                    ' only every second such character ends a line.
+                    ' The flag is cleared after a line ends, so a directly following different
+                    ' CR or LF is taken as part of the same line break.
                     NeedToReDim = False
                 Else
                     Grow_Horiz = Grow_Horiz
@@ -126,6 +128,7 @@ Module mCSVFileInteraction
                 str = ""
             Else
                 str = str & strContentOfCSVFile(intTempString)
+                NeedToReDim = True
             End If
 
             intTempString = intTempString + 1
@@ -238,7 +241,7 @@ Module mCSVFileInteraction
         Return str
     End Function
     ''' <summary>
-    ''' All leading and trailing quotes are trimmed, not just one pair. Then the first quote of each
+    ''' One leading and one trailing quote are removed. Then the first quote of each
     ''' two is kept, counted across the whole field: "ab""c" gives ab"c.
     ''' </summary>
     Private Function fnFromCSVFriendly(ByVal CSVfield As String) As String
@@ -249,8 +252,8 @@ Module mCSVFileInteraction
         Dim FlipSwitch As Boolean = True
 
         If CSVfield <> "" Then
-            CSVfield = CSVfield.TrimEnd(Chr(34))
-            CSVfield = CSVfield.TrimStart(Chr(34))
+            If CSVfield.EndsWith("""") Then CSVfield = CSVfield.Remove(CSVfield.Length - 1)
+            If CSVfield.StartsWith("""") Then CSVfield = CSVfield.Substring(1)
 
             If String.IsNullOrEmpty(CSVfield) = False Then
                 Do Until int16 >= CSVfield.Length

@@ -88,7 +88,14 @@ Public Class SiteTests
         Assert.True(mSite.LoadUserDefinedSite(CopyFile))
         Assert.Equal("Farm", MainWindow.tbSiteName.Text)
         Assert.Equal("", MainWindow.tbSelectLivePassword.Text)
+
+        ' So does one whose lines end in a line feed alone, as other editors save it.
+        File.WriteAllText(CopyFile, String.Join(vbLf, File.ReadAllLines(CopyFile)))
+        NewSite()
+        Assert.True(mSite.LoadUserDefinedSite(CopyFile))
+        Assert.Equal("Jo Smith", MainWindow.tbSiteContact.Text)
     End Sub
+
 
     <Fact>
     Public Sub ConfigurationsAreSavedAndOpenedWithEverySettingAndOlderOnesConverted()
