@@ -449,7 +449,7 @@ Partial Module mConfig
             I = 4
             J = 0           'final array run pointer
             Do While TempConfigArrayRead(I, 0) <> APPLICATION_TYPE_SETTINGS           'fill common config array
-                If J > UBound(TempPortDesignationArray, 1) Then
+                If J > UBound(TempPortDesignationArray, 2) Then
                     ReDim Preserve TempPortDesignationArray(0 To 3, 0 To J)
                 End If
                 ' A value below 0 or above 65535 fails CType to UShort, and the file is reported
@@ -464,7 +464,7 @@ Partial Module mConfig
             I += 1
             J = 0           'final array run pointer
             Do While TempConfigArrayRead(I, 0) <> BATTERY_TYPE_SETTINGS           'fill app type array
-                If J > UBound(TempCirSetpointArray, 1) Then
+                If J > UBound(TempCirSetpointArray, 2) Then
                     ReDim Preserve TempCirSetpointArray(0 To 3, 0 To J)
                 End If
                 TempCirSetpointArray(0, J) = CType(Val(TempConfigArrayRead(I, 1)), UShort)
@@ -477,7 +477,7 @@ Partial Module mConfig
             I += 1
             J = 0           'final array run pointer
             Do While TempConfigArrayRead(I, 0) <> SYSTEM_SCHEDULER_SETTINGS           'fill batt type array
-                If J > UBound(TempControlAssignmentArray, 1) Then
+                If J > UBound(TempControlAssignmentArray, 2) Then
                     ReDim Preserve TempControlAssignmentArray(0 To 3, 0 To J)
                 End If
                 TempControlAssignmentArray(0, J) = CType(Val(TempConfigArrayRead(I, 1)), UShort)
@@ -490,7 +490,7 @@ Partial Module mConfig
             I += 1
             J = 0           'final array run pointer
             Do While I < TempConfigArrayRead.GetLength(0)           'fill system scheduler array
-                If J > UBound(TempCircuitAssignmentArray, 1) Then
+                If J > UBound(TempCircuitAssignmentArray, 2) Then
                     ReDim Preserve TempCircuitAssignmentArray(0 To 3, 0 To J)
                 End If
                 TempCircuitAssignmentArray(0, J) = CType(Val(TempConfigArrayRead(I, 1)), UShort)
