@@ -207,8 +207,8 @@ Partial Module mConfig
             ConfigValsByApp(0, idx) = CUShort(Val(DefaultSettingsTemplate.ApplicationSettingDefaults(idx, AppColumnNumber)))
         Next
 
-        ' Prompts stay enabled while application defaults load, unlike battery defaults.
-        InteractWithUserRegardingConfigSettingChanges = True
+        ' Prompts are suppressed while application defaults load, as with battery defaults.
+        InteractWithUserRegardingConfigSettingChanges = False
         subLoadArrayToSettings_AppType(ConfigValsByApp, HighlightChanges, fclsMain.cbInverterModel.Text, enConfigSource.Defaults)
         InteractWithUserRegardingConfigSettingChanges = True
 
