@@ -319,8 +319,8 @@ Partial Module mConfig
             ' being the base entries and index 4 being this added one.
             If lclsMain.cbMultiplePhase.Items.Count < 5 Then lclsMain.cbMultiplePhase.Items.Add("Split Phase-Secondary")
         Else
-            lclsMain.DoChangeHighLighting(lclsMain.cbEqualiseInput, False)
-            lclsMain.DoChangeHighLighting(lclsMain.cbInitialInputEdge, False)
+            lclsMain.DoChangeHighLighting(lclsMain.cbChargerLockoutInput, False)
+            lclsMain.DoChangeHighLighting(lclsMain.cbChargerLockoutInputEdge, False)
             ' Falls back to the first entry before item 4 is removed, so the combo is never left
             ' selecting an item that no longer exists. The selection reset must come before the
             ' RemoveAt on the next line.
