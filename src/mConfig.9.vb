@@ -224,6 +224,8 @@ Partial Module mConfig
             If (InverterConfigurationSettingsVersionNumber < 28) Then
                 .cbZeroPercentAcCoupledOutput.Enabled = False
                 .cbZeroPercentAcCoupledOutput.Text = "None"
+            Else
+                .cbZeroPercentAcCoupledOutput.Enabled = True
             End If
             If (InverterConfigurationSettingsVersionNumber < 27) Then
                 .cbAcSourceInToleranceOutput.Enabled = False
