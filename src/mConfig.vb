@@ -454,7 +454,7 @@ Partial Module mConfig
         i = 4
         j = 0
         While Not DefaultSettingsTemplate.DefaultConfigurationFile(i, 0) = APPLICATION_TYPE_SETTINGS
-            If j > UBound(TempDefaultsCommon) Then ReDim Preserve TempDefaultsCommon(3, j)
+            If j > UBound(TempDefaultsCommon, 2) Then ReDim Preserve TempDefaultsCommon(3, j)
 
             ' All four copies start equal to the default so no field is seen as differing from the
             ' file or the inverter after a reset.
@@ -470,7 +470,7 @@ Partial Module mConfig
         i = i + 1   ' Skip to the next set of parameters.
         j = 0
         While Not DefaultSettingsTemplate.DefaultConfigurationFile(i, 0) = BATTERY_TYPE_SETTINGS
-            If j > UBound(TempDefaultsApplicationType) Then ReDim Preserve TempDefaultsApplicationType(3, j)
+            If j > UBound(TempDefaultsApplicationType, 2) Then ReDim Preserve TempDefaultsApplicationType(3, j)
             TempDefaultsApplicationType(Config_Default, j) = Val(DefaultSettingsTemplate.DefaultConfigurationFile(i, 1))
             TempDefaultsApplicationType(Config_View, j) = TempDefaultsApplicationType(Config_Default, j)
             TempDefaultsApplicationType(Config_SPLCFile, j) = TempDefaultsApplicationType(Config_Default, j)
@@ -482,7 +482,7 @@ Partial Module mConfig
         i = i + 1   ' Skip to the next set of parameters.
         j = 0
         While Not DefaultSettingsTemplate.DefaultConfigurationFile(i, 0) = SYSTEM_SCHEDULER_SETTINGS
-            If j > UBound(TempDefaultsBatteryType) Then ReDim Preserve TempDefaultsBatteryType(3, j)
+            If j > UBound(TempDefaultsBatteryType, 2) Then ReDim Preserve TempDefaultsBatteryType(3, j)
             TempDefaultsBatteryType(Config_Default, j) = Val(DefaultSettingsTemplate.DefaultConfigurationFile(i, 1))
             TempDefaultsBatteryType(Config_View, j) = TempDefaultsBatteryType(Config_Default, j)
             TempDefaultsBatteryType(Config_SPLCFile, j) = TempDefaultsBatteryType(Config_Default, j)
@@ -495,7 +495,7 @@ Partial Module mConfig
         j = 0
         ' The scheduler section has no closing header, so it runs to the last row of the template.
         While i < DefaultSettingsTemplate.DefaultConfigurationFile.GetLength(0)
-            If j > UBound(TempDefaultsSystemScheduler) Then ReDim Preserve TempDefaultsSystemScheduler(3, j)
+            If j > UBound(TempDefaultsSystemScheduler, 2) Then ReDim Preserve TempDefaultsSystemScheduler(3, j)
             TempDefaultsSystemScheduler(Config_Default, j) = Val(DefaultSettingsTemplate.DefaultConfigurationFile(i, 1))
             TempDefaultsSystemScheduler(Config_View, j) = TempDefaultsSystemScheduler(Config_Default, j)
             TempDefaultsSystemScheduler(Config_SPLCFile, j) = TempDefaultsSystemScheduler(Config_Default, j)
