@@ -120,6 +120,7 @@ Partial Module mDataDisplay
                 End If
             Else
                 .tbAllowPowerOverride.Text = .tbAllowPowerOverride.Name
+                .tbIndependentGridDisconnect.Text = .tbIndependentGridDisconnect.Name
             End If
         End With
 
