@@ -762,19 +762,19 @@ Partial Module mDataDisplay
 
                 .tbCountryCode.Text = " "
                 ' The country code, power control mode and login password boxes, and their labels,
-                ' are made visible only in this branch. The state 4 branch clears their text but
-                ' never sets Visible, so any hidden state they have is undone only when state 6 is
+                ' are hidden only in this branch. The state 4 branch clears their text but
+                ' never sets Visible, so any shown state they have is undone only when state 6 is
                 ' set.
-                .tbCountryCode.Visible = True
-                .lblCountryCode.Visible = True
+                .tbCountryCode.Visible = False
+                .lblCountryCode.Visible = False
 
                 .tbPowerControlModeEnabled.Text = " "
-                .tbPowerControlModeEnabled.Visible = True
-                .lblPowerControlModeEnabled.Visible = True
+                .tbPowerControlModeEnabled.Visible = False
+                .lblPowerControlModeEnabled.Visible = False
 
                 .tbDisableSPLINKLoginPassword.Text = " "
-                .tbDisableSPLINKLoginPassword.Visible = True
-                .lblDisableSPLINKLoginPassword.Visible = True
+                .tbDisableSPLINKLoginPassword.Visible = False
+                .lblDisableSPLINKLoginPassword.Visible = False
 
 
                 ' Tech DRM

@@ -47,7 +47,13 @@ Public Class CommsTests
 
             .mnuDisconnect.PerformClick()
             Assert.Equal(enConnectionStatus.Disconnected, ConnectionStatus)
+            ' The readings that only a link fills are hidden with it.
+            For Each Reading As Control In {.tbCountryCode, .lblCountryCode, .tbPowerControlModeEnabled, .tbDisableSPLINKLoginPassword}
+                ShowPagesOf(Reading)
+                Assert.False(Reading.Visible, Reading.Name & " shows")
+            Next
             ' The items follow the link, so a second link is ended the same way.
+
             Assert.True(.mnuConnect.Enabled)
             Connect()
             Assert.False(.mnuConnect.Enabled)
