@@ -209,6 +209,7 @@ Partial Module mDataDisplay
                     NewKacoText1 = "Network Power"
                     NewKacoGroup1 = NewKacoText1
                     EnergyKacoText1 = NewKacoText1
+                    ActualKacoModel1 = 0
                 Else
                     'Display Kaco model and OEM on screen #1
                     ActualKacoModel1 = 0 'if UShort variable is not initialized then the hex string is incorrect
@@ -325,9 +326,8 @@ Partial Module mDataDisplay
 
                     If InverterConfigurationSettingsVersionNumber >= 26 Then
 
-                        ' True when any of the five model words is nonzero. Model 1 is not reset
-                        ' in this call when a network power meter exists, so its earlier value
-                        ' still counts here.
+                        ' True when any of the five model words is nonzero. Model 1 is zero
+                        ' when a network power meter exists.
                         AtLeastOneKacoInverterHasModelData = ActualKacoModel1 + ActualKacoModel2 + ActualKacoModel3 + ActualKacoModel4 + ActualKacoModel5 > 0
 
                         If AtLeastOneKacoInverterHasModelData Then
@@ -441,7 +441,7 @@ Partial Module mDataDisplay
                 If DisplayControlNameForDebug = False Then
                     ' Country code and both factory settings need memory map version 16 or later.
                     ' Older maps hide both the label and the box.
-                    If InvertermInverterMemoryMapVersionNumber >= 16 Then
+                    If InvertermInverterMemoryMapVersionNumber >= 16 AndAlso Not ValueArray Is Nothing Then
                         fclsMain.lblCountryCode.Visible = True
                         .Visible = True
                         .Text = fnConvertCountryCodeValueToString(ValueArray(6))
@@ -457,7 +457,7 @@ Partial Module mDataDisplay
 
             With .tbPowerControlModeEnabled
                 If DisplayControlNameForDebug = False Then
-                    If InvertermInverterMemoryMapVersionNumber >= 16 Then
+                    If InvertermInverterMemoryMapVersionNumber >= 16 AndAlso Not ValueArray Is Nothing Then
                         .Text = fnConvertFactorySettingBooleanValueToString(ValueArray(7))
                         ' The box and its label are shown only while the setting reads "Enabled";
                         ' any other text hides both.
@@ -475,7 +475,7 @@ Partial Module mDataDisplay
 
             With .tbDisableSPLINKLoginPassword
                 If DisplayControlNameForDebug = False Then
-                    If InvertermInverterMemoryMapVersionNumber >= 16 Then
+                    If InvertermInverterMemoryMapVersionNumber >= 16 AndAlso Not ValueArray Is Nothing Then
                         Dim SPLINK_Password_Byte As UInt16
                         ' A bitwise Or of words 7 and 8 is zero only when both are zero; for
                         ' example, 0 Or 1 gives 1 and 0 Or 0 gives 0. This makes the shown text
@@ -499,7 +499,7 @@ Partial Module mDataDisplay
             With .tbCpuLoad
                 If DisplayControlNameForDebug = True Then
                     .Text = .Name
-                Else
+                ElseIf Not ValueArray Is Nothing Then
                     ' CPU load comes from word 0 and has no version check, unlike the fields
                     ' above. "%" is added after the converted text.
                     .Text = fnConvertUnitlessDeciNumberValueToString(ValueArray(0), 1) & "%"
