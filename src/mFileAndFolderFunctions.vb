@@ -234,6 +234,7 @@ Module mFileAndFolderFunctions
         ' WindowStyle 1 opens the target in a normal window.
         shortcut.WindowStyle = 1
         shortcut.Save()
+        Return True
 
     End Function
 
@@ -249,6 +250,7 @@ Module mFileAndFolderFunctions
                 Exit Sub
             Else
                 If IO.File.Exists(ResourceFolderPath & "SPPRO Performance Data Viewer.xls") = False Then
+                    ExcelCheck.Close()
                     Exit Sub
                 End If
             End If
@@ -321,11 +323,11 @@ Module mFileAndFolderFunctions
             LengthOfFileName = Len(Filename2)
 
             If PrioritiseEndInsteadOfStart = True Then
-                ReturnFilename = Left(FileName, (MaxLength - LengthOfFileName - 3)) & "..." & Filename2
+                ReturnFilename = Left(FileName, Math.Max(0, MaxLength - LengthOfFileName - 3)) & "..." & Filename2
             Else
                 ' This keeps everything up to the first backslash, then fills the rest from the
                 ' end, leaving 3 characters for "...".
-                ReturnFilename = Left(FileName, FirstBackslash) & "..." & Right(FileName, (MaxLength - 3 - FirstBackslash))
+                ReturnFilename = Left(FileName, FirstBackslash) & "..." & Right(FileName, Math.Max(0, MaxLength - 3 - FirstBackslash))
             End If
 
             Return ReturnFilename
