@@ -1338,7 +1338,7 @@ Module mGLOBALS
             Case SP_PRO_ModelNumbers(6) : Return 80.0
             Case SP_PRO_ModelNumbers(7) : Return 80.0
             Case SP_PRO_ModelNumbers(8) : Return 50.0
-            Case "" : Return 180.0
+            Case "" : Return 50.0
             Case Else
                 MsgBox("Error obtaining minimum Lithium battery size of model. The specified model does not exist")
         End Select
@@ -1354,7 +1354,7 @@ Module mGLOBALS
             Case SP_PRO_ModelNumbers(6) : Return 10000.0
             Case SP_PRO_ModelNumbers(7) : Return 10000.0
             Case SP_PRO_ModelNumbers(8) : Return 7000.0
-            Case "" : Return 180.0
+            Case "" : Return 10000.0
             Case Else
                 MsgBox("Error obtaining maximum battery size of model. The specified model does not exist")
         End Select
