@@ -216,7 +216,10 @@ Module mMultiPhase
         ' or until MultiPhaseSplinkTimeout (5000 ms) passes. DoEvents keeps the form responsive
         ' meanwhile.
         Do Until mMultiPhase.CurrentMultiPhaseSplinkisAlive <> TriBool.StateUndefined
-            If ConnectionStatus = enConnectionStatus.Disconnected Then Return False
+            If ConnectionStatus = enConnectionStatus.Disconnected Then
+                TXBuffer.Required = WasWriting
+                Return False
+            End If
             Elapsed = Now - start
             If Elapsed.TotalMilliseconds > MultiPhaseSplinkTimeout Then Exit Do 'exit do loop
             Application.DoEvents()
@@ -559,10 +562,10 @@ Module mMultiPhase
                     MultiPhaseSlaveIssues = False
                     ShowProgress.ReportGenericProgress(LabelBoxForResultsStatus, "Please wait a moment...", 20)
                     ShowProgress.Show(fclsMain)
+                    mMultiPhase.PreviousMultiPhaseSPlinkGatewayID = mMultiPhase.CurrentMultiPhaseSplinkGatewayID 'Store the current ID
                     ChangeDestinationSPProByID(0, True)
                     ' if 2 L1's of same model number are being used. Until ACC is updated NO SCANNING IS LIKELEY TO WORK!!!! 
                     WaitAWhile(100, False)
-                    mMultiPhase.PreviousMultiPhaseSPlinkGatewayID = mMultiPhase.CurrentMultiPhaseSplinkGatewayID 'Store the current ID
                     mGLOBALS.TXBuffer.FlushTxBuffer(mMultiPhase.MultiPhaseSplinkTimeout)
 
 
@@ -1211,6 +1214,7 @@ Module mMultiPhase
 
             'Password:
             If fclsMain.fnAskForAndVerifyPasscode(ShowProgress) = False Then Return False
+
             message = New clsMessage
 
 
