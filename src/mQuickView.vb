@@ -534,9 +534,8 @@ Module mQuickView
 
             ' Words 61 to 63 hold the press codes for the generator, output-mode and alarm-silence
             ' buttons when the front port is emulated. A code of 1 is a short press and 2 is a
-            ' long press; any other value is ignored. The sleeps add up on the calling thread. For
-            ' example, three long presses in one frame block it for 3 x 1100 = 3300 mS, and three
-            ' short presses block it for 1500 mS, plus the time of the beeps.
+            ' long press; any other value is ignored. The up picture and the beep follow on a
+            ' timer, so the calling thread is not held while a press is shown.
             Case enComportUsed.FrontCom 'Latest update 30/08/2011
 
                 'handling the buttons being pressed My way around to turning the generator ON/OFF
@@ -546,64 +545,36 @@ Module mQuickView
                 'Method revised 2/06/2012
                 If DataReceived(61) = 1 Then
                     ' The write of 0 to this button's register is queued before the animation
-                    ' starts. The Sleep below then blocks this thread, and the request is already
-                    ' in TXBuffer by that point. Until the inverter's value goes back to 0, every
+                    ' starts, so the request is already in TXBuffer while the down picture is
+                    ' shown. Until the inverter's value goes back to 0, every
                     ' frame that still carries 1 or 2 here replays the press, the animation and
                     ' the beep.
                     TXBuffer.AddWriteRequestToEnd(41236, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenDown_Btn
-                    ' DoEvents lets the down picture paint before Sleep freezes the thread.
-                    ' Without it, the up picture would be set again before any repaint and no
-                    ' press would be seen. DoEvents also runs any other queued events at this
-                    ' point, and those can include handlers that touch this module's shared state.
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenUp_Btn
                     ' A short press shows the down picture for 500 mS with a 100 beep. A long
                     ' press shows it for 1100 mS with a 500 beep.
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_Generator, bmpGenDown_Btn, bmpGenUp_Btn, 500, 100)
                 ElseIf DataReceived(61) = 2 Then
 
                     TXBuffer.AddWriteRequestToEnd(41236, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_Generator, bmpGenDown_Btn, bmpGenUp_Btn, 1100, 500)
 
                 End If
 
                 If DataReceived(62) = 1 Then
                     TXBuffer.AddWriteRequestToEnd(41237, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeUp_Btn
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_OutputMode, bmpOutModeDown_Btn, bmpOutModeUp_Btn, 500, 100)
                 ElseIf DataReceived(62) = 2 Then
 
                     TXBuffer.AddWriteRequestToEnd(41237, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_OutputMode, bmpOutModeDown_Btn, bmpOutModeUp_Btn, 1100, 500)
                 End If
 
                 If DataReceived(63) = 1 Then
                     TXBuffer.AddWriteRequestToEnd(41238, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmUp_Btn
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_AlarmSilence, bmpAlarmDown_Btn, bmpAlarmUp_Btn, 500, 100)
                 ElseIf DataReceived(63) = 2 Then
                     TXBuffer.AddWriteRequestToEnd(41238, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_AlarmSilence, bmpAlarmDown_Btn, bmpAlarmUp_Btn, 1100, 500)
                 End If
 
             ' The rear port uses words 64 to 66 and registers 41239 to 41241, in the same button
@@ -619,54 +590,30 @@ Module mQuickView
                 'Method revised 2/06/2012
                 If DataReceived(64) = 1 Then
                     TXBuffer.AddWriteRequestToEnd(41239, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenUp_Btn
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_Generator, bmpGenDown_Btn, bmpGenUp_Btn, 500, 100)
                 ElseIf DataReceived(64) = 2 Then
 
                     TXBuffer.AddWriteRequestToEnd(41239, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_Generator.Image = bmpGenUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_Generator, bmpGenDown_Btn, bmpGenUp_Btn, 1100, 500)
 
                 End If
 
 
                 If DataReceived(65) = 1 Then
                     TXBuffer.AddWriteRequestToEnd(41240, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeUp_Btn
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_OutputMode, bmpOutModeDown_Btn, bmpOutModeUp_Btn, 500, 100)
                 ElseIf DataReceived(65) = 2 Then
 
                     TXBuffer.AddWriteRequestToEnd(41240, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_OutputMode.Image = bmpOutModeUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_OutputMode, bmpOutModeDown_Btn, bmpOutModeUp_Btn, 1100, 500)
                 End If
 
                 If DataReceived(66) = 1 Then
                     TXBuffer.AddWriteRequestToEnd(41241, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(500)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmUp_Btn
-                    fclsMain.Beep(2000, 100)
+                    subShowButtonPress(fclsMain.picbBUTTON_AlarmSilence, bmpAlarmDown_Btn, bmpAlarmUp_Btn, 500, 100)
                 ElseIf DataReceived(66) = 2 Then
                     TXBuffer.AddWriteRequestToEnd(41241, New UInt16() {0}, enFrom.Write_QuickView_ClearingButtonPushes)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmDown_Btn
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(1100)
-                    fclsMain.picbBUTTON_AlarmSilence.Image = bmpAlarmUp_Btn
-                    fclsMain.Beep(2000, 500)
+                    subShowButtonPress(fclsMain.picbBUTTON_AlarmSilence, bmpAlarmDown_Btn, bmpAlarmUp_Btn, 1100, 500)
                 End If
 
             ' For any other port value no press is handled and no register is cleared. The message
@@ -2630,6 +2577,27 @@ Module mQuickView
             MessageBox.Show("There was a problem while loading LED data from the inverter into storage in the PC. The combination was not accounted for!", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
+    End Sub
+
+    'Shows the down picture now; a timer puts the up picture back and beeps after HoldTime mS
+    Private Sub subShowButtonPress(ByVal Button As PictureBox, ByVal DownImage As Image, ByVal UpImage As Image, ByVal HoldTime As Integer, ByVal BeepTime As Integer)
+        Dim ReleaseTimer As New System.Windows.Forms.Timer()
+        Button.Image = DownImage
+        ReleaseTimer.Tag = New Object() {Button, UpImage, BeepTime}
+        ReleaseTimer.Interval = HoldTime
+        AddHandler ReleaseTimer.Tick, AddressOf subReleaseButtonPress
+        ReleaseTimer.Start()
+    End Sub
+
+    'Puts the up picture back and beeps once the hold time of subShowButtonPress has passed
+    Private Sub subReleaseButtonPress(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ReleaseTimer As System.Windows.Forms.Timer = DirectCast(sender, System.Windows.Forms.Timer)
+        Dim PressInfo() As Object = DirectCast(ReleaseTimer.Tag, Object())
+        ReleaseTimer.Stop()
+        RemoveHandler ReleaseTimer.Tick, AddressOf subReleaseButtonPress
+        ReleaseTimer.Dispose()
+        DirectCast(PressInfo(0), PictureBox).Image = DirectCast(PressInfo(1), Image)
+        fclsMain.Beep(2000, CInt(PressInfo(2)))
     End Sub
 
 #End Region
