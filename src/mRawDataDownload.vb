@@ -180,6 +180,8 @@ Module mRawDataDownload
                     If (PhasesToInclude And enDownloadPhase.L1) = 0 Then Exit For
                     If ActualSP_PROMultiPhaseStructure > 0 Then
                         CurrentPhaseString = "L1"
+                    Else
+                        CurrentPhaseString = ""
                     End If
 
                     'deal with master
@@ -305,6 +307,8 @@ Module mRawDataDownload
                         End If
                     End If
                 End If
+
+                If DownloadSuccess = False Then Exit For
 
                 ' Clears the previous unit's records and pending main-data reads. Without it, the
                 ' CSV writer, which reads these shared arrays, would write the previous unit's
