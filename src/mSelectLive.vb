@@ -78,9 +78,9 @@ Module mSelectLive
             WriteBytes(Data)
             buffer = ReadMessage(SelectLiveSslStream)
 
-            ' Only a reply containing REJECTED fails the login, so any other reply, an empty one
-            ' included, returns Ok.
-            If buffer.Contains("REJECTED") Then
+            ' A reply containing REJECTED, or an empty reply, fails the login, so any other reply
+            ' returns Ok.
+            If buffer.Contains("REJECTED") OrElse buffer.Length = 0 Then
                 Return enConnectionError.CredentialsFailed
             Else
                 Return enConnectionError.Ok
@@ -185,6 +185,7 @@ Module mSelectLive
         Dim Done As Boolean = False
         bytesread = -1
 
+        Dim Utf8Decoder As Decoder = System.Text.Encoding.UTF8.GetDecoder()
         WaitAWhile(100, False)
 
         Do
@@ -195,13 +196,13 @@ Module mSelectLive
                 Done = True
                 Exit Do
             End Try
+            If bytesread = 0 Then Exit Do
 
-            Dim Utf8Decoder As Decoder = System.Text.Encoding.UTF8.GetDecoder()
             Dim BytesAsChars(Utf8Decoder.GetCharCount(Bytes, 0, bytesread) - 1) As Char
             Utf8Decoder.GetChars(Bytes, 0, bytesread, BytesAsChars, 0)
             TotalBytes.Append(BytesAsChars)
 
-            If TotalBytes.Length > 0 Then
+            If TotalBytes.Length > 1 Then
                 ' A message is complete once the text so far ends in CR LF.
                 If TotalBytes(TotalBytes.Length - 2) = vbCr And TotalBytes(TotalBytes.Length - 1) = vbLf Then Done = True
             End If
@@ -231,6 +232,7 @@ Module mSelectLive
         Dim EndTagEndPos As Integer
 
         WriteString("LIST DEVICES" & vbCrLf)
+        Dim Utf8Decoder As Decoder = System.Text.Encoding.UTF8.GetDecoder()
 
         Do
 
@@ -242,15 +244,16 @@ Module mSelectLive
                 Done = True
                 Exit Do
             End Try
+            If bytesread = 0 Then Exit Do
 
-            Dim Utf8Decoder As Decoder = System.Text.Encoding.UTF8.GetDecoder()
             Dim BytesAsChars(Utf8Decoder.GetCharCount(bytes, 0, bytesread) - 1) As Char
+
             Utf8Decoder.GetChars(bytes, 0, bytesread, BytesAsChars, 0)
             totalbytes.Append(BytesAsChars)
 
             TotalMessage = totalbytes.ToString
             DevicesStartPos = InStr(TotalMessage, DevicesTag)
-            EndTagEndPos = InStr(TotalMessage, vbCrLf)
+            EndTagEndPos = InStr(Math.Max(DevicesStartPos, 1), TotalMessage, vbCrLf)
 
             If DevicesStartPos > 0 And EndTagEndPos > 0 Then
                 ' 8 is the length of "DEVICES:". For "DEVICES:3" CR LF, DevicesStartPos is 1 and
@@ -265,14 +268,14 @@ Module mSelectLive
                 End If
 
                 ' totalbytes keeps every fragment, so the header is found and stripped again on
-                ' each pass. With the header at the start, removing EndTagEndPos + 1 = 11
+                ' each pass. With the header at the start, removing EndTagEndPos - DevicesStartPos + 2 = 11
                 ' characters drops "DEVICES:3" CR LF.
                 If DevicesStartPos > 1 Then TotalMessage = TotalMessage.Remove(0, DevicesStartPos - 1)
-                TotalMessage = TotalMessage.Remove(0, EndTagEndPos + 1)
+                TotalMessage = TotalMessage.Remove(0, EndTagEndPos - DevicesStartPos + 2)
 
             End If
 
-            If BytesAsChars(BytesAsChars.Length - 2) = vbCr And BytesAsChars(BytesAsChars.Length - 1) = vbLf Then
+            If BytesAsChars.Length > 1 AndAlso BytesAsChars(BytesAsChars.Length - 2) = vbCr AndAlso BytesAsChars(BytesAsChars.Length - 1) = vbLf Then
                 Done = True
             End If
 
