@@ -204,7 +204,7 @@ Module mServiceTab
                     .nudChargeEfficiencySS.Enabled = showL1OnlySettings()
                     .btnSetChargeEfficiencyIndex.Enabled = showL1OnlySettings()
                 Else
-                    .ToolTip1.SetToolTip(.gbSynchOverloadShutdownCountTrips, "This feature requires the SP PRO have a later firmware")
+                    .ToolTip1.SetToolTip(.gbChargeEfficiencyIndexSS, "This feature requires the SP PRO have a later firmware")
                 End If
 
                 'gbMpptID
