@@ -852,7 +852,7 @@ Module mSite
 
         Dim SiteFolder As String = ""
         Dim DialogAnswer As DialogResult
-        Dim SaveSiteAsDialogueBox As diaSaveSiteAs
+        Dim SaveSiteAsDialogueBox As diaSaveSiteAs = Nothing
         Dim SiteNameAndLoc As String
 
         Try
@@ -927,6 +927,8 @@ Module mSite
                 MsgBox("failed - fnSaveSiteOrSaveSiteAs")
             End If
             Return False
+        Finally
+            If SaveSiteAsDialogueBox IsNot Nothing Then SaveSiteAsDialogueBox.Dispose()
         End Try
 
     End Function
@@ -1105,6 +1107,7 @@ Module mSite
             If RAndDModeEnabled Or DebugForEmbeddedPC Then
                 MsgBox("failed - subLoadSiteToFile")
             End If
+            Throw
         End Try
 
 
@@ -1252,6 +1255,7 @@ Module mSite
                 MsgBox(ex.ToString)
             End If
         End Try
+
 
     End Sub
 
