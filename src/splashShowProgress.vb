@@ -854,6 +854,7 @@ Public NotInheritable Class splashShowProgress
                     Dim ExcelKey As RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("excel.application")    ' this many not be the best place to do this but here for now
                     If ExcelKey Is Nothing Or Not File.Exists(ResourceFolderPath & "SPPRO Performance Data Viewer.xls") Then
                         btnLaunchPerformanceViewer.Visible = False
+                        If ExcelKey IsNot Nothing Then ExcelKey.Close()
                     Else
                         btnLaunchPerformanceViewer.Visible = True
                         ExcelKey.Close()
@@ -1119,8 +1120,9 @@ Public NotInheritable Class splashShowProgress
     End Function
 
     ''' <summary>
-    ''' Waits with no timeout until a flag is set, then copies the tick box state to
-    ''' CheckBoxIsTicked. The flags are not cleared first.
+    ''' Waits with no timeout until a flag is set or the window closes, then copies the tick box
+    ''' state to CheckBoxIsTicked. The flags are not cleared first.
+
     ''' </summary>
     Friend Sub ReportWebCheckWithOnlyCancel(ByVal LargeLabelText As String, ByVal SmallLabelText As String, ByVal CheckBoxText As String)
         Dim ProgressBarCounter As Integer
@@ -1147,7 +1149,7 @@ Public NotInheritable Class splashShowProgress
         btnCancel.Text = "Ok"
         ResumeLayout()
 
-        While (CancelButtonWasPushed = False) And (OkButtonWasPushed = False)
+        While (CancelButtonWasPushed = False) And (OkButtonWasPushed = False) And Me.Visible
             Thread.Sleep(50)
             Application.DoEvents()
         End While
@@ -1161,7 +1163,7 @@ Public NotInheritable Class splashShowProgress
     End Sub
     ''' <summary>
     ''' Hides the form while it is moved and resized, then shows it again and waits with no timeout
-    ''' for Yes or No. The flags are not cleared here, so a leftover flag makes it return at once.
+    ''' for Yes, No, or the window closing. The flags are not cleared here, so a leftover flag makes it return at once.
     ''' </summary>
     Friend Sub ReportWebCheck(ByVal LargeLabelText As String, ByVal SmallLabelText As String, ByVal CheckBoxText As String, Optional ByVal heightExtension As Int16 = 0)
         SuspendLayout()
@@ -1191,7 +1193,7 @@ Public NotInheritable Class splashShowProgress
         lblHeadingText.Text = LargeLabelText
         lblSmallText.Text = SmallLabelText
         ResumeLayout()
-        While (CancelButtonWasPushed = False) And (OkButtonWasPushed = False)
+        While (CancelButtonWasPushed = False) And (OkButtonWasPushed = False) And Me.Visible
             Thread.Sleep(50)
             Application.DoEvents()
         End While
