@@ -217,10 +217,10 @@ Partial Class EasyStart
         Me.dtpGenLockoutStopHour = New System.Windows.Forms.DateTimePicker()
         Me.Label46 = New System.Windows.Forms.Label()
         Me.dtpGenLockoutStartHour = New System.Windows.Forms.DateTimePicker()
-        Me.nudGen_LowBatteryToStartGenFullLoad = New System.Windows.Forms.NumericUpDown()
+        Me.nudGen_LowBatteryToStartGenNoLoad = New System.Windows.Forms.NumericUpDown()
         Me.nudGenLockoutOverrideStopSoC = New System.Windows.Forms.NumericUpDown()
         Me.Label43 = New System.Windows.Forms.Label()
-        Me.nudGen_LowBatteryToStartGenNoLoad = New System.Windows.Forms.NumericUpDown()
+        Me.nudGen_LowBatteryToStartGenFullLoad = New System.Windows.Forms.NumericUpDown()
         Me.Label47 = New System.Windows.Forms.Label()
         Me.Label48 = New System.Windows.Forms.Label()
         Me.chkGenLockout = New System.Windows.Forms.CheckBox()
@@ -277,9 +277,9 @@ Partial Class EasyStart
         CType(Me.nudGenStopSoC, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gbGenLockout.SuspendLayout()
         CType(Me.nudGenLockoutOverrideStartSoC, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nudGen_LowBatteryToStartGenFullLoad, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nudGenLockoutOverrideStopSoC, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudGen_LowBatteryToStartGenNoLoad, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudGenLockoutOverrideStopSoC, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudGen_LowBatteryToStartGenFullLoad, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel8.SuspendLayout()
         Me.Panel7.SuspendLayout()
         Me.SuspendLayout()
@@ -2428,10 +2428,10 @@ Partial Class EasyStart
         Me.gbGenLockout.Controls.Add(Me.dtpGenLockoutStopHour)
         Me.gbGenLockout.Controls.Add(Me.Label46)
         Me.gbGenLockout.Controls.Add(Me.dtpGenLockoutStartHour)
-        Me.gbGenLockout.Controls.Add(Me.nudGen_LowBatteryToStartGenFullLoad)
+        Me.gbGenLockout.Controls.Add(Me.nudGen_LowBatteryToStartGenNoLoad)
         Me.gbGenLockout.Controls.Add(Me.nudGenLockoutOverrideStopSoC)
         Me.gbGenLockout.Controls.Add(Me.Label43)
-        Me.gbGenLockout.Controls.Add(Me.nudGen_LowBatteryToStartGenNoLoad)
+        Me.gbGenLockout.Controls.Add(Me.nudGen_LowBatteryToStartGenFullLoad)
         Me.gbGenLockout.Controls.Add(Me.Label47)
         Me.gbGenLockout.Controls.Add(Me.Label48)
         Me.gbGenLockout.Location = New System.Drawing.Point(10, 287)
@@ -2535,16 +2535,16 @@ Partial Class EasyStart
         Me.dtpGenLockoutStartHour.TabIndex = 8
         Me.dtpGenLockoutStartHour.Value = New Date(2018, 8, 31, 22, 0, 0, 0)
         '
-        'nudGen_LowBatteryToStartGenFullLoad
+        'nudGen_LowBatteryToStartGenNoLoad
         '
-        Me.nudGen_LowBatteryToStartGenFullLoad.DecimalPlaces = 1
-        Me.nudGen_LowBatteryToStartGenFullLoad.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
-        Me.nudGen_LowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(129, 93)
-        Me.nudGen_LowBatteryToStartGenFullLoad.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nudGen_LowBatteryToStartGenFullLoad.Name = "nudGen_LowBatteryToStartGenFullLoad"
-        Me.nudGen_LowBatteryToStartGenFullLoad.Size = New System.Drawing.Size(54, 20)
-        Me.nudGen_LowBatteryToStartGenFullLoad.TabIndex = 9
-        Me.nudGen_LowBatteryToStartGenFullLoad.Value = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
+        Me.nudGen_LowBatteryToStartGenNoLoad.DecimalPlaces = 1
+        Me.nudGen_LowBatteryToStartGenNoLoad.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudGen_LowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(129, 93)
+        Me.nudGen_LowBatteryToStartGenNoLoad.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudGen_LowBatteryToStartGenNoLoad.Name = "nudGen_LowBatteryToStartGenNoLoad"
+        Me.nudGen_LowBatteryToStartGenNoLoad.Size = New System.Drawing.Size(54, 20)
+        Me.nudGen_LowBatteryToStartGenNoLoad.TabIndex = 9
+        Me.nudGen_LowBatteryToStartGenNoLoad.Value = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
         '
         'nudGenLockoutOverrideStopSoC
         '
@@ -2564,16 +2564,16 @@ Partial Class EasyStart
         Me.Label43.TabIndex = 6
         Me.Label43.Text = "and"
         '
-        'nudGen_LowBatteryToStartGenNoLoad
+        'nudGen_LowBatteryToStartGenFullLoad
         '
-        Me.nudGen_LowBatteryToStartGenNoLoad.DecimalPlaces = 1
-        Me.nudGen_LowBatteryToStartGenNoLoad.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
-        Me.nudGen_LowBatteryToStartGenNoLoad.Location = New System.Drawing.Point(129, 119)
-        Me.nudGen_LowBatteryToStartGenNoLoad.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nudGen_LowBatteryToStartGenNoLoad.Name = "nudGen_LowBatteryToStartGenNoLoad"
-        Me.nudGen_LowBatteryToStartGenNoLoad.Size = New System.Drawing.Size(54, 20)
-        Me.nudGen_LowBatteryToStartGenNoLoad.TabIndex = 9
-        Me.nudGen_LowBatteryToStartGenNoLoad.Value = New Decimal(New Integer() {48, 0, 0, 0})
+        Me.nudGen_LowBatteryToStartGenFullLoad.DecimalPlaces = 1
+        Me.nudGen_LowBatteryToStartGenFullLoad.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
+        Me.nudGen_LowBatteryToStartGenFullLoad.Location = New System.Drawing.Point(129, 119)
+        Me.nudGen_LowBatteryToStartGenFullLoad.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudGen_LowBatteryToStartGenFullLoad.Name = "nudGen_LowBatteryToStartGenFullLoad"
+        Me.nudGen_LowBatteryToStartGenFullLoad.Size = New System.Drawing.Size(54, 20)
+        Me.nudGen_LowBatteryToStartGenFullLoad.TabIndex = 9
+        Me.nudGen_LowBatteryToStartGenFullLoad.Value = New Decimal(New Integer() {48, 0, 0, 0})
         '
         'Label47
         '
@@ -2832,9 +2832,9 @@ Partial Class EasyStart
         Me.gbGenLockout.ResumeLayout(False)
         Me.gbGenLockout.PerformLayout()
         CType(Me.nudGenLockoutOverrideStartSoC, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nudGen_LowBatteryToStartGenFullLoad, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nudGenLockoutOverrideStopSoC, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudGen_LowBatteryToStartGenNoLoad, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudGenLockoutOverrideStopSoC, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudGen_LowBatteryToStartGenFullLoad, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel8.ResumeLayout(False)
         Me.Panel8.PerformLayout()
         Me.Panel7.ResumeLayout(False)

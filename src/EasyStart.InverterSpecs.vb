@@ -81,10 +81,10 @@ Partial Public Class EasyStart
         '=================================================================================================
         'Set the generator low battery alarm Volts for generator based on Nominal Battery Volts of inverter
         '=================================================================================================
-        SafelySetNudMinimum(nudGen_LowBatteryToStartGenFullLoad, NominalInverterVoltage * 0.825)
         SafelySetNudMinimum(nudGen_LowBatteryToStartGenNoLoad, NominalInverterVoltage * 0.825)
-        SafelySetNudMaximum(nudGen_LowBatteryToStartGenFullLoad, Volts)
+        SafelySetNudMinimum(nudGen_LowBatteryToStartGenFullLoad, NominalInverterVoltage * 0.825)
         SafelySetNudMaximum(nudGen_LowBatteryToStartGenNoLoad, Volts)
+        SafelySetNudMaximum(nudGen_LowBatteryToStartGenFullLoad, Volts)
         '=================================================================================================
         Dim DefaultSetting_BatteryTypeList_Selection As Integer = 2
         If rbFlooded.Checked Then
@@ -119,13 +119,14 @@ Partial Public Class EasyStart
 
         '=========================================================================================================
         'Set the default gen low battery alarm volts for generator operation automatic-mode
-        '  Generator low battery voltage - Full load start
+        '  Generator low battery voltage - No Load start
         Dim Vlow_Gen_off As Decimal = New Decimal(DefaultSettingsTemplate.BatterySettingDefaults(38, DefaultSetting_BatteryTypeList_Selection) * GetInvertersBatteryCellCount(cbInverterModels.Text) / 1000)
         Dim Vlow_Gen_on As Decimal = New Decimal(DefaultSettingsTemplate.BatterySettingDefaults(39, DefaultSetting_BatteryTypeList_Selection) * GetInvertersBatteryCellCount(cbInverterModels.Text) / 1000)
-        SafelySetNudValue(nudGen_LowBatteryToStartGenFullLoad, Vlow_Gen_off)
+        SafelySetNudValue(nudGen_LowBatteryToStartGenNoLoad, Vlow_Gen_off)
 
-        '  Generator low battery voltage - No Load start
-        SafelySetNudValue(nudGen_LowBatteryToStartGenNoLoad, Vlow_Gen_on)
+        '  Generator low battery voltage - Full load start
+        SafelySetNudValue(nudGen_LowBatteryToStartGenFullLoad, Vlow_Gen_on)
+
 
         AdjustChargeCurrent()
 

@@ -606,8 +606,8 @@ Partial Public Class EasyStart
             nudGenLockoutOverrideStopSoC.Value = Int(nudGenLockoutOverrideStopSoC.Value)
             ' Int floors, so these keep one decimal without rounding up. For example, 47.37
             ' becomes 47.3.
-            nudGen_LowBatteryToStartGenNoLoad.Value = Int(nudGen_LowBatteryToStartGenNoLoad.Value * 10) / 10
             nudGen_LowBatteryToStartGenFullLoad.Value = Int(nudGen_LowBatteryToStartGenFullLoad.Value * 10) / 10
+            nudGen_LowBatteryToStartGenNoLoad.Value = Int(nudGen_LowBatteryToStartGenNoLoad.Value * 10) / 10
 
 
 

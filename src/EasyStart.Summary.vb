@@ -323,7 +323,7 @@ Partial Public Class EasyStart
 
                     AddText(rtbSummary, "Override lockout if SoC drops to " & nudGenLockoutOverrideStartSoC.Value.ToString & "% SoC. Run until SoC reaches " & nudGenLockoutOverrideStopSoC.Value.ToString & "%.")
 
-                    AddText(rtbSummary, "Override lockout if battery voltage drops to " & nudGen_LowBatteryToStartGenFullLoad.Value.ToString & " V at no load, or " & nudGen_LowBatteryToStartGenNoLoad.Value.ToString & "V at full load.")
+                    AddText(rtbSummary, "Override lockout if battery voltage drops to " & nudGen_LowBatteryToStartGenNoLoad.Value.ToString & " V at no load, or " & nudGen_LowBatteryToStartGenFullLoad.Value.ToString & "V at full load.")
                 End If
             End If
         End If

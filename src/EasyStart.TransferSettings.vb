@@ -610,8 +610,8 @@ Partial Public Class EasyStart
             frmMainForm.cbGenLockOut.Text = "Enabled"
             frmMainForm.dtpGenLockOutStartTime.Value = Me.dtpGenLockoutStartHour.Value
             frmMainForm.dtpGenLockOutStopTime.Value = Me.dtpGenLockoutStopHour.Value
-            frmMainForm.nudLowBatteryToStartGenNoLoad.Value = Me.nudGen_LowBatteryToStartGenFullLoad.Value     'Zero Load LOx Level
-            frmMainForm.nudLowBatteryToStartGenFullLoad.Value = Me.nudGen_LowBatteryToStartGenNoLoad.Value      'Zero Load LOx Level
+            frmMainForm.nudLowBatteryToStartGenNoLoad.Value = Me.nudGen_LowBatteryToStartGenNoLoad.Value     'Zero Load LOx Level
+            frmMainForm.nudLowBatteryToStartGenFullLoad.Value = Me.nudGen_LowBatteryToStartGenFullLoad.Value      'Full Load LOx Level
             frmMainForm.cbLowSoCToStartGen.Text = "Enabled"
             'all should be okay if we schedule these parameters differently so enable day ahead will not require the LOx level be changed @5pm to the LD level.
             'this will e needed as the LO is required to switch at 5pm for a day ahead supply requirement.

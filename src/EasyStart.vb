@@ -16,8 +16,8 @@ Partial Public Class EasyStart
     Friend WithEvents Label45 As Label
     Friend WithEvents Label50 As Label
     Friend WithEvents Label48 As Label
-    Friend WithEvents nudGen_LowBatteryToStartGenNoLoad As NumericUpDown
     Friend WithEvents nudGen_LowBatteryToStartGenFullLoad As NumericUpDown
+    Friend WithEvents nudGen_LowBatteryToStartGenNoLoad As NumericUpDown
     Friend WithEvents Label11 As Label
     Friend WithEvents rbGenNone As RadioButton
     Friend WithEvents rbGenManual As RadioButton
