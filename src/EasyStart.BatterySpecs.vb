@@ -28,7 +28,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 63
                 ChargeKW = 3.5
-                ChargePct = GenZ_MaxDevices
+                ChargePct = 100
                 BattkW = 3.5
                 SupportkW = 2.5
                 OverrideKW = 1
@@ -52,7 +52,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 252
                 ChargeKW = 6
-                ChargePct = MaxFilenameDisplayLength
+                ChargePct = 50
                 BattkW = 6
                 SupportkW = 5
                 OverrideKW = 3
@@ -60,7 +60,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 126
                 ChargeKW = 6
-                ChargePct = GenZ_MaxDevices
+                ChargePct = 100
                 BattkW = 6
                 SupportkW = 5
                 OverrideKW = 2
@@ -68,7 +68,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 252
                 ChargeKW = 6
-                ChargePct = MaxFilenameDisplayLength
+                ChargePct = 50
                 BattkW = 6
                 SupportkW = 5
                 OverrideKW = 3
@@ -100,7 +100,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 252
                 ChargeKW = 6
-                ChargePct = MaxFilenameDisplayLength
+                ChargePct = 50
                 BattkW = 6
                 SupportkW = 5
                 OverrideKW = 3
@@ -116,7 +116,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 63
                 ChargeKW = 3.3
-                ChargePct = GenZ_MaxDevices
+                ChargePct = 100
                 BattkW = 3.3
                 SupportkW = 3
                 OverrideKW = 1
@@ -124,7 +124,7 @@ Partial Public Class EasyStart
                 Voltage = 51.8
                 Capacity = 63
                 ChargeKW = 3.3
-                ChargePct = GenZ_MaxDevices
+                ChargePct = 100
                 BattkW = 3.3
                 SupportkW = 3
                 OverrideKW = 1
@@ -228,7 +228,7 @@ Partial Public Class EasyStart
                 Voltage = 48
                 Capacity = 50
                 ChargeKW = 1.5
-                ChargePct = MaxChargePercentLead
+                ChargePct = 60
                 BattkW = 2.5
                 SupportkW = 2.5
                 OverrideKW = 0.6
@@ -236,7 +236,7 @@ Partial Public Class EasyStart
                 Voltage = 48
                 Capacity = 74
                 ChargeKW = 2.2
-                ChargePct = MaxChargePercentLead
+                ChargePct = 60
                 BattkW = 3.6
                 SupportkW = 3.6
                 OverrideKW = 0.9
@@ -244,7 +244,7 @@ Partial Public Class EasyStart
                 Voltage = 51.2
                 Capacity = 38.4
                 ChargeKW = 0.98
-                ChargePct = MaxFilenameDisplayLength
+                ChargePct = 50
                 BattkW = 2
                 SupportkW = 0.78
                 OverrideKW = 0.5
@@ -252,7 +252,7 @@ Partial Public Class EasyStart
                 Voltage = 51.2
                 Capacity = 57.6
                 ChargeKW = 1.45
-                ChargePct = MaxFilenameDisplayLength
+                ChargePct = 50
                 BattkW = 3
                 SupportkW = 1.18
                 OverrideKW = 1

@@ -426,7 +426,7 @@ Partial Class EasyStart
         Me.cbInverterModels.Items.AddRange(New Object() {"SPLC1200", "SPLC1202", "SPMC1201", "SPMC240", "SPMC241", "SPMC480", "SPMC481", "SPMC482"})
         Me.cbInverterModels.Location = New System.Drawing.Point(116, 156)
         Me.cbInverterModels.Name = "cbInverterModels"
-        Me.cbInverterModels.Size = New System.Drawing.Size(GenZ_MaxDevices, 21)
+        Me.cbInverterModels.Size = New System.Drawing.Size(100, 21)
         Me.cbInverterModels.TabIndex = 7
         Me.cbInverterModels.Text = ComboSelectText
         '
@@ -455,7 +455,7 @@ Partial Class EasyStart
         Me.gbMultiPhase.Controls.Add(Me.rbMultiPhase)
         Me.gbMultiPhase.Controls.Add(Me.rbSingle)
         Me.gbMultiPhase.Controls.Add(Me.cbMultiPhase)
-        Me.gbMultiPhase.Location = New System.Drawing.Point(10, GenZ_MaxDevices)
+        Me.gbMultiPhase.Location = New System.Drawing.Point(10, 100)
         Me.gbMultiPhase.Name = "gbMultiPhase"
         Me.gbMultiPhase.Size = New System.Drawing.Size(380, 125)
         Me.gbMultiPhase.TabIndex = 13
@@ -627,7 +627,7 @@ Partial Class EasyStart
         Me.nudSupportSoC.Name = "nudSupportSoC"
         Me.nudSupportSoC.Size = New System.Drawing.Size(54, 20)
         Me.nudSupportSoC.TabIndex = 1
-        Me.nudSupportSoC.Value = New Decimal(New Integer() {MaxChargePercentLead, 0, 0, 0})
+        Me.nudSupportSoC.Value = New Decimal(New Integer() {60, 0, 0, 0})
         '
         'Label31
         '
@@ -641,7 +641,7 @@ Partial Class EasyStart
         'nudShutdownSoC
         '
         Me.nudShutdownSoC.Location = New System.Drawing.Point(38, 88)
-        Me.nudShutdownSoC.Maximum = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
+        Me.nudShutdownSoC.Maximum = New Decimal(New Integer() {50, 0, 0, 0})
         Me.nudShutdownSoC.Minimum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.nudShutdownSoC.Name = "nudShutdownSoC"
         Me.nudShutdownSoC.Size = New System.Drawing.Size(54, 20)
@@ -678,7 +678,7 @@ Partial Class EasyStart
         '
         'nudBatteryCount
         '
-        Me.nudBatteryCount.Location = New System.Drawing.Point(328, MaxFilenameDisplayLength)
+        Me.nudBatteryCount.Location = New System.Drawing.Point(328, 50)
         Me.nudBatteryCount.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.nudBatteryCount.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudBatteryCount.Name = "nudBatteryCount"
@@ -813,7 +813,7 @@ Partial Class EasyStart
         'lblMaxChargeA
         '
         Me.lblMaxChargeA.AutoSize = True
-        Me.lblMaxChargeA.Location = New System.Drawing.Point(3, MaxFilenameDisplayLength)
+        Me.lblMaxChargeA.Location = New System.Drawing.Point(3, 50)
         Me.lblMaxChargeA.Name = "lblMaxChargeA"
         Me.lblMaxChargeA.Size = New System.Drawing.Size(101, 13)
         Me.lblMaxChargeA.TabIndex = 3
@@ -1063,7 +1063,7 @@ Partial Class EasyStart
         Me.nudDCShuntAmps.Name = "nudDCShuntAmps"
         Me.nudDCShuntAmps.Size = New System.Drawing.Size(54, 20)
         Me.nudDCShuntAmps.TabIndex = 3
-        Me.nudDCShuntAmps.Value = New Decimal(New Integer() {MaxChargePercentLithium, 0, 0, 0})
+        Me.nudDCShuntAmps.Value = New Decimal(New Integer() {200, 0, 0, 0})
         '
         'rbNoRenew
         '
@@ -1116,7 +1116,7 @@ Partial Class EasyStart
         Me.lblMaxGeneric.ForeColor = System.Drawing.Color.Blue
         Me.lblMaxGeneric.Location = New System.Drawing.Point(26, 135)
         Me.lblMaxGeneric.Name = "lblMaxGeneric"
-        Me.lblMaxGeneric.Size = New System.Drawing.Size(353, MaxFilenameDisplayLength)
+        Me.lblMaxGeneric.Size = New System.Drawing.Size(353, 50)
         Me.lblMaxGeneric.TabIndex = 3
         Me.lblMaxGeneric.Text = "The total rated AC power output of these inverters must not exceed xx kW." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "(Limited by)"
         Me.lblMaxGeneric.Visible = False
@@ -1469,7 +1469,7 @@ Partial Class EasyStart
         Me.rbSelfConsume.AutoSize = True
         Me.rbSelfConsume.Checked = True
         Me.rbSelfConsume.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.rbSelfConsume.Location = New System.Drawing.Point(10, MaxChargePercentLead)
+        Me.rbSelfConsume.Location = New System.Drawing.Point(10, 60)
         Me.rbSelfConsume.Name = "rbSelfConsume"
         Me.rbSelfConsume.Size = New System.Drawing.Size(205, 17)
         Me.rbSelfConsume.TabIndex = 0
@@ -1614,7 +1614,7 @@ Partial Class EasyStart
         Me.lblAdvancedSite.AutoSize = True
         Me.lblAdvancedSite.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblAdvancedSite.ForeColor = System.Drawing.SystemColors.Highlight
-        Me.lblAdvancedSite.Location = New System.Drawing.Point(10, GenZ_MaxDevices)
+        Me.lblAdvancedSite.Location = New System.Drawing.Point(10, 100)
         Me.lblAdvancedSite.Name = "lblAdvancedSite"
         Me.lblAdvancedSite.Size = New System.Drawing.Size(173, 16)
         Me.lblAdvancedSite.TabIndex = 2
@@ -1711,7 +1711,7 @@ Partial Class EasyStart
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(30, 75)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(MaxChargePercentLithium, 13)
+        Me.Label2.Size = New System.Drawing.Size(200, 13)
         Me.Label2.TabIndex = 7
         Me.Label2.Text = "This will open in advanced configuration."
         '
@@ -1808,7 +1808,7 @@ Partial Class EasyStart
         '
         Me.lblSaveSite.AutoSize = True
         Me.lblSaveSite.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSaveSite.Location = New System.Drawing.Point(13, MaxChargePercentLead)
+        Me.lblSaveSite.Location = New System.Drawing.Point(13, 60)
         Me.lblSaveSite.Name = "lblSaveSite"
         Me.lblSaveSite.Size = New System.Drawing.Size(170, 13)
         Me.lblSaveSite.TabIndex = 3
@@ -1923,7 +1923,7 @@ Partial Class EasyStart
         'cbUSBDevicesFU
         '
         Me.cbUSBDevicesFU.FormattingEnabled = True
-        Me.cbUSBDevicesFU.Location = New System.Drawing.Point(36, GenZ_MaxDevices)
+        Me.cbUSBDevicesFU.Location = New System.Drawing.Point(36, 100)
         Me.cbUSBDevicesFU.Name = "cbUSBDevicesFU"
         Me.cbUSBDevicesFU.Size = New System.Drawing.Size(223, 21)
         Me.cbUSBDevicesFU.TabIndex = 11
@@ -1980,7 +1980,7 @@ Partial Class EasyStart
         '
         Me.Label25.AutoSize = True
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label25.Location = New System.Drawing.Point(13, MaxChargePercentLead)
+        Me.Label25.Location = New System.Drawing.Point(13, 60)
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(120, 13)
         Me.Label25.TabIndex = 3
@@ -2278,11 +2278,11 @@ Partial Class EasyStart
         '
         Me.nudExtCTRatio.Location = New System.Drawing.Point(165, 131)
         Me.nudExtCTRatio.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
-        Me.nudExtCTRatio.Minimum = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
+        Me.nudExtCTRatio.Minimum = New Decimal(New Integer() {50, 0, 0, 0})
         Me.nudExtCTRatio.Name = "nudExtCTRatio"
         Me.nudExtCTRatio.Size = New System.Drawing.Size(54, 20)
         Me.nudExtCTRatio.TabIndex = 8
-        Me.nudExtCTRatio.Value = New Decimal(New Integer() {MaxChargePercentLithium, 0, 0, 0})
+        Me.nudExtCTRatio.Value = New Decimal(New Integer() {200, 0, 0, 0})
         '
         'lblMaxGridDesc
         '
@@ -2314,7 +2314,7 @@ Partial Class EasyStart
         'lblGFGB
         '
         Me.lblGFGB.AutoSize = True
-        Me.lblGFGB.Location = New System.Drawing.Point(29, MaxChargePercentLithium)
+        Me.lblGFGB.Location = New System.Drawing.Point(29, 200)
         Me.lblGFGB.Name = "lblGFGB"
         Me.lblGFGB.Size = New System.Drawing.Size(300, 39)
         Me.lblGFGB.TabIndex = 12
@@ -2346,7 +2346,7 @@ Partial Class EasyStart
         'Label33
         '
         Me.Label33.AutoSize = True
-        Me.Label33.Location = New System.Drawing.Point(10, MaxFilenameDisplayLength)
+        Me.Label33.Location = New System.Drawing.Point(10, 50)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(228, 13)
         Me.Label33.TabIndex = 12
@@ -2405,7 +2405,7 @@ Partial Class EasyStart
         Me.nudGenStartSoC.Name = "nudGenStartSoC"
         Me.nudGenStartSoC.Size = New System.Drawing.Size(54, 20)
         Me.nudGenStartSoC.TabIndex = 9
-        Me.nudGenStartSoC.Value = New Decimal(New Integer() {MaxChargePercentLead, 0, 0, 0})
+        Me.nudGenStartSoC.Value = New Decimal(New Integer() {60, 0, 0, 0})
         '
         'nudGenStopSoC
         '
@@ -2544,7 +2544,7 @@ Partial Class EasyStart
         Me.nudGen_LowBatteryToStartGenNoLoad.Name = "nudGen_LowBatteryToStartGenNoLoad"
         Me.nudGen_LowBatteryToStartGenNoLoad.Size = New System.Drawing.Size(54, 20)
         Me.nudGen_LowBatteryToStartGenNoLoad.TabIndex = 9
-        Me.nudGen_LowBatteryToStartGenNoLoad.Value = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
+        Me.nudGen_LowBatteryToStartGenNoLoad.Value = New Decimal(New Integer() {50, 0, 0, 0})
         '
         'nudGenLockoutOverrideStopSoC
         '
@@ -2553,7 +2553,7 @@ Partial Class EasyStart
         Me.nudGenLockoutOverrideStopSoC.Name = "nudGenLockoutOverrideStopSoC"
         Me.nudGenLockoutOverrideStopSoC.Size = New System.Drawing.Size(54, 20)
         Me.nudGenLockoutOverrideStopSoC.TabIndex = 9
-        Me.nudGenLockoutOverrideStopSoC.Value = New Decimal(New Integer() {MaxFilenameDisplayLength, 0, 0, 0})
+        Me.nudGenLockoutOverrideStopSoC.Value = New Decimal(New Integer() {50, 0, 0, 0})
         '
         'Label43
         '
@@ -2731,7 +2731,7 @@ Partial Class EasyStart
         'Label84
         '
         Me.Label84.AutoSize = True
-        Me.Label84.Location = New System.Drawing.Point(10, MaxFilenameDisplayLength)
+        Me.Label84.Location = New System.Drawing.Point(10, 50)
         Me.Label84.Name = "Label84"
         Me.Label84.Size = New System.Drawing.Size(213, 13)
         Me.Label84.TabIndex = 12

@@ -25,9 +25,9 @@ Partial Public Class EasyStart
         End If
 
 
-        ' This truncates to one decimal place only while BatteryCRatingLead is 10, because the
-        ' divisor is a fixed 10. Changing that constant also changes this voltage.
-        Volts = Int(Volts * BatteryCRatingLead) / 10
+        ' This truncates to one decimal place.
+        Volts = Int(Volts * 10) / 10
+
 
         MaxACSolar = GetInvertersMaxACSolar(cbInverterModels.Text)  'Max solar that can be connected to this inverter
         Max25Rating = GetInverters25DegPowerRatingInkW(cbInverterModels.Text) 'Get 25 deg power rating kW.
