@@ -42,10 +42,10 @@ Partial Friend Class fclsMain
 
         Try
 
-            ' Set this to the maximum amount of retries we will allow ( default to FTDI_RetryWait)
-            MaxNumberOfMessagesAllowedInSystem = FTDI_RetryWait
+            ' Set this to the maximum amount of retries we will allow ( default to 10)
+            MaxNumberOfMessagesAllowedInSystem = 10
 
-            ' MaxNumberOfMessagesAllowedInSystem starts at FTDI_RetryWait for every type. Only
+            ' MaxNumberOfMessagesAllowedInSystem starts at 10 for every type. Only
             ' Arvio and SelectLive override it, along with MultiPhaseSplinkTimeout.
             Select Case ConnectionType
                 Case enConnectionType.Network
@@ -55,12 +55,12 @@ Partial Friend Class fclsMain
                     MaxNumberOfMessagesAllowedInSystem = 3
                     MultiPhaseSplinkTimeout = 10000
                 Case enConnectionType.SelectLive
-                    MaxCommAttempts = FTDI_RetryWait
+                    MaxCommAttempts = 10
                     MaxNumberOfMessagesAllowedInSystem = 2
                     MultiPhaseSplinkTimeout = 10000
 
                 Case Else
-                    MaxCommAttempts = FTDI_RetryWait
+                    MaxCommAttempts = 10
             End Select
 
             If UseFTDI_USB Then
@@ -265,7 +265,7 @@ Partial Friend Class fclsMain
                     If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
 
                     ' Calculate the number of bits per byte
-                    NumberOfBitsPerByte = FTDI_RetryWait
+                    NumberOfBitsPerByte = 10
                     NumberOfBitsPerByte = NumberOfBitsPerByte + 1
 
                 Catch ex As Exception
@@ -300,7 +300,7 @@ Partial Friend Class fclsMain
                 ' matching message.
                 Select Case SerialPort_Open(MyForm, UseSplashScreen, 20)
                     Case 0
-                    Case 11, FTDI_RetryWait
+                    Case 11, 10
                         MyForm.ReportConnectFailure("Error: Cannot establish a connection to Select.live server." & vbCrLf & vbCrLf & "A Username or Password was not provided.", UseSplashScreen)
                         subDisConnect(False, False)
                         Return False

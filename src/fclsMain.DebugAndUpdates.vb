@@ -603,10 +603,10 @@ Partial Class fclsMain
                     'set the timeout waiting for response
                     Try
                         ' The dialog wait is the number of CR-separated change lines plus 2
-                        ' seconds, capped at the retry wait. For example, 4 CRs make 5 lines, so 7
+                        ' seconds, capped at 10. For example, 4 CRs make 5 lines, so 7
                         ' s, or 126 ticks.
                         MaxWaitSec = CShort(LatestWebChanges.Split(Chr(13)).Length + 2)
-                        If MaxWaitSec > FTDI_RetryWait Then MaxWaitSec = FTDI_RetryWait
+                        If MaxWaitSec > 10 Then MaxWaitSec = 10
                     Catch ex As Exception
                         MaxWaitSec = 2
                     End Try

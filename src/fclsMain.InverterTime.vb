@@ -323,30 +323,30 @@ Partial Friend Class fclsMain
             ' the even ones stay zero.
             ReDim sendBytes(13)
 
-            ' Each field is split into a quotient and a remainder by FTDI_RetryWait. The quotient
+            ' Each field is split into a quotient and a remainder by 10. The quotient
             ' goes in the high nibble and the remainder in the low nibble. The result stays a
             ' Byte, so only the low four bits of the quotient survive the shift.
-            Dim lSec2 As Byte = lDatetime.Second \ FTDI_RetryWait
-            Dim lSec1 As Byte = lDatetime.Second Mod FTDI_RetryWait
+            Dim lSec2 As Byte = lDatetime.Second \ 10
+            Dim lSec1 As Byte = lDatetime.Second Mod 10
             sendBytes(1) = lSec2 << 4 Or lSec1
 
-            Dim lMin2 As Byte = lDatetime.Minute \ FTDI_RetryWait
-            Dim lMin1 As Byte = lDatetime.Minute Mod FTDI_RetryWait
+            Dim lMin2 As Byte = lDatetime.Minute \ 10
+            Dim lMin1 As Byte = lDatetime.Minute Mod 10
             sendBytes(3) = lMin2 << 4 Or lMin1
 
-            Dim lHour2 As Byte = lDatetime.Hour \ FTDI_RetryWait
-            Dim lHour1 As Byte = lDatetime.Hour Mod FTDI_RetryWait
+            Dim lHour2 As Byte = lDatetime.Hour \ 10
+            Dim lHour1 As Byte = lDatetime.Hour Mod 10
             sendBytes(5) = lHour2 << 4 Or lHour1
 
             ' DayOfWeek is sent as its raw value, 0 for Sunday to 6 for Saturday, not split like
             ' the other fields.
             sendBytes(7) = lDatetime.DayOfWeek
-            Dim lDay2 As Byte = lDatetime.Day \ FTDI_RetryWait
-            Dim lDay1 As Byte = lDatetime.Day Mod FTDI_RetryWait
+            Dim lDay2 As Byte = lDatetime.Day \ 10
+            Dim lDay1 As Byte = lDatetime.Day Mod 10
             sendBytes(9) = lDay2 << 4 Or lDay1
 
-            Dim lMonth2 As Byte = lDatetime.Month \ FTDI_RetryWait
-            Dim lMonth1 As Byte = lDatetime.Month Mod FTDI_RetryWait
+            Dim lMonth2 As Byte = lDatetime.Month \ 10
+            Dim lMonth1 As Byte = lDatetime.Month Mod 10
             ' This takes the hundreds digit of the year, for example 2024 gives 0. Shifting a Byte
             ' left by 7 keeps only its lowest bit, so bit 7 of this byte holds just that bit, with
             ' the month packed below it.
@@ -354,10 +354,10 @@ Partial Friend Class fclsMain
             If lintYear > 100 Then lintYear = 100
             sendBytes(11) = lintYear << 7 Or lMonth2 << 4 Or lMonth1
 
-            Dim lYear2 As Byte = (lDatetime.Year Mod 100) \ FTDI_RetryWait
+            Dim lYear2 As Byte = (lDatetime.Year Mod 100) \ 10
             ' The year's low digits are split the same way as the other fields. Example: 2024 Mod
             ' 100 gives 24 for the quotient step.
-            Dim lYear1 As Byte = lDatetime.Year Mod FTDI_RetryWait
+            Dim lYear1 As Byte = lDatetime.Year Mod 10
             If lintYear = 100 And lYear2 > 20 Then lYear2 = 20
             sendBytes(13) = lYear2 << 4 Or lYear1
             ' Only L1 is targeted. The byte array is converted to unsigned 16-bit words in

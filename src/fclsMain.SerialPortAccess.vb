@@ -369,13 +369,13 @@ Partial Friend Class fclsMain
         Else
             If GetCurrentConnectionType() = enConnectionType.SelectLive Then
                 If tbSelectLiveUsername.Text = "" Then Return 11
-                ' An empty password returns the value of FTDI_RetryWait, so callers cannot tell it
+                ' An empty password returns 10, so callers cannot tell it
                 ' apart from a login that returns that status.
-                If tbSelectLivePassword.Text = "" Then Return FTDI_RetryWait
+                If tbSelectLivePassword.Text = "" Then Return 10
                 count = 2
-                NumberOfBitsPerByte = FTDI_RetryWait
+                NumberOfBitsPerByte = 10
                 SplashConnecting.ReportConnectProgress("Contacting Select.live...", UseSplashScreen, UserReadingTimeinMs)
-                ' At most two login attempts are made. Statuses 0, 7, 8, 9, 11 and FTDI_RetryWait
+                ' At most two login attempts are made. Statuses 0, 7, 8, 9, 11 and 10
                 ' return at once, any other status is tried once more, and the last status is
                 ' returned.
                 While count > 0
@@ -387,8 +387,8 @@ Partial Friend Class fclsMain
                             Return (9)
                         Case 11
                             Return (11)
-                        Case FTDI_RetryWait
-                            Return (FTDI_RetryWait)
+                        Case 10
+                            Return (10)
                         Case 7
                             Return (7)
                         Case 8
@@ -405,7 +405,7 @@ Partial Friend Class fclsMain
                 Return (ConnectStatus)
             Else
                 count = 1
-                NumberOfBitsPerByte = FTDI_RetryWait
+                NumberOfBitsPerByte = 10
                 SplashConnecting.ReportConnectProgress("Contacting network location...", UseSplashScreen, UserReadingTimeinMs)
                 DemoTCPIP = Nothing
                 ' count = 1 allows a single connect attempt. Any exception inside leaves DemoTCPIP

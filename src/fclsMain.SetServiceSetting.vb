@@ -621,11 +621,11 @@ Bump:
         If ((tbSysRegActiveSchedule.Text.Contains("Priority")) And RAndDModeEnabled) Then
             MainTabControl.SelectTab(1)
             tabcontSettings.SelectTab(4)
-            ' The character position is FTDI_RetryWait, which is 10. For text such as "Priority
+            ' The character position is 10. For text such as "Priority
             ' 3", character 10 is "3", which selects schedule tab index 2. Any other character
             ' there makes CInt throw, so this only works when the text starts with "Priority "
             ' followed by one digit.
-            tabcontrolSystemSchedule.SelectTab(CInt(Mid(tbSysRegActiveSchedule.Text, FTDI_RetryWait, 1)) - 1)
+            tabcontrolSystemSchedule.SelectTab(CInt(Mid(tbSysRegActiveSchedule.Text, 10, 1)) - 1)
         End If
     End Sub
 
