@@ -4,7 +4,7 @@ Partial Module mConfig
     ''' Loads one full set of common settings into the main form's controls. Row 0 of the array
     ''' holds the main unit's values and feeds the unsuffixed controls. Rows 1, 2 and 3 feed the
     ''' _L2, _L3 and _L4 controls. The column is the setting's index, and each value is a UInt16 (0
-    ''' to 65535). Columns up to 171 (plus BatteryVolts120) are read at every settings version. The
+    ''' to 65535). Columns up to 171 are read at every settings version. The
     ''' version-gated blocks read up to column 207, so from version 38 the array must have at least
     ''' 208 columns. It also needs four rows whenever any per-phase block runs, or the read is out
     ''' of range. InvModel is only used when ArraySource is Defaults. HighLightChanges goes to every
@@ -177,9 +177,7 @@ Partial Module mConfig
         subUpdateNumericalSetting(lclsMain.nudMidPointRange, ArrayOfCommonValues(0, 117), HighLightChanges) 'MidPoint Range (V)
         subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxCurrent, ArrayOfCommonValues(0, 118), HighLightChanges) 'Scaling Shunt 1 Max Current (ADC)
         subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxVoltage, ArrayOfCommonValues(0, 119), HighLightChanges) 'Scaling Shunt 1 Max Voltage (VDC)
-        ' The column index here is the named constant BatteryVolts120 rather than a literal. The
-        ' _L2, _L3 and _L4 copies use the same constant, so keep them in step if it changes.
-        subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent, ArrayOfCommonValues(0, BatteryVolts120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
+        subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent, ArrayOfCommonValues(0, 120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
         subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxVoltage, ArrayOfCommonValues(0, 121), HighLightChanges) 'Scaling Shunt 2 Max Voltage (VDC)
         subUpdateLogicalSetting(lclsMain.cbACInputLockout, ArrayOfCommonValues(0, 122), HighLightChanges) 'AC Input Lockout
         subUpdateTimeSetting(lclsMain.dtpACInputStartTime, ArrayOfCommonValues(0, 123), HighLightChanges) 'AC Input Start Time
@@ -436,7 +434,7 @@ Partial Module mConfig
             subUpdateTimeSetting(lclsMain.dtpTimeSchedule4DeassertTime_L2, ArrayOfCommonValues(1, 90), HighLightChanges) 'Time Schedule 4 Deassert Time
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxCurrent_L2, ArrayOfCommonValues(1, 118), HighLightChanges) 'Scaling Shunt 1 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxVoltage_L2, ArrayOfCommonValues(1, 119), HighLightChanges) 'Scaling Shunt 1 Max Voltage (VDC)
-            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L2, ArrayOfCommonValues(1, BatteryVolts120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
+            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L2, ArrayOfCommonValues(1, 120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxVoltage_L2, ArrayOfCommonValues(1, 121), HighLightChanges) 'Scaling Shunt 2 Max Voltage (VDC)
         Else
             ' Reached when the version is below 38, or when L2 was not marked in use on a read
@@ -540,7 +538,7 @@ Partial Module mConfig
             subUpdateTimeSetting(lclsMain.dtpTimeSchedule4DeassertTime_L3, ArrayOfCommonValues(2, 90), HighLightChanges) 'Time Schedule 4 Deassert Time
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxCurrent_L3, ArrayOfCommonValues(2, 118), HighLightChanges) 'Scaling Shunt 1 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxVoltage_L3, ArrayOfCommonValues(2, 119), HighLightChanges) 'Scaling Shunt 1 Max Voltage (VDC)
-            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L3, ArrayOfCommonValues(2, BatteryVolts120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
+            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L3, ArrayOfCommonValues(2, 120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxVoltage_L3, ArrayOfCommonValues(2, 121), HighLightChanges) 'Scaling Shunt 2 Max Voltage (VDC)
         Else
             ' Same rule as for L2. Reached below version 38, or when L3 is not in use on a read
@@ -642,7 +640,7 @@ Partial Module mConfig
             subUpdateTimeSetting(lclsMain.dtpTimeSchedule4DeassertTime_L4, ArrayOfCommonValues(3, 90), HighLightChanges) 'Time Schedule 4 Deassert Time
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxCurrent_L4, ArrayOfCommonValues(3, 118), HighLightChanges) 'Scaling Shunt 1 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt1MaxVoltage_L4, ArrayOfCommonValues(3, 119), HighLightChanges) 'Scaling Shunt 1 Max Voltage (VDC)
-            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L4, ArrayOfCommonValues(3, BatteryVolts120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
+            subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxCurrent_L4, ArrayOfCommonValues(3, 120), HighLightChanges) 'Scaling Shunt 2 Max Current (ADC)
             subUpdateNumericalSetting(lclsMain.nudScalingShunt2MaxVoltage_L4, ArrayOfCommonValues(3, 121), HighLightChanges) 'Scaling Shunt 2 Max Voltage (VDC)
         Else
             ' Same rule as for L2 and L3. Reached below version 38, or when L4 is not in use on a

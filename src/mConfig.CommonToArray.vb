@@ -150,10 +150,7 @@ Partial Module mConfig
         u16arrValueArray(0, 117) = fnGetNumericalValue(fclsSelectedForm.nudMidPointRange)
         u16arrValueArray(0, 118) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxCurrent)
         u16arrValueArray(0, 119) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxVoltage)
-        ' This slot is addressed by the named constant BatteryVolts120, not a literal. The
-        ' per-phase shunt 2 current lines use the same constant, so each layer writes the same
-        ' slot.
-        u16arrValueArray(0, BatteryVolts120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent)
+        u16arrValueArray(0, 120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent)
         u16arrValueArray(0, 121) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxVoltage)
         u16arrValueArray(0, 122) = fnGetComboBoxValue(fclsSelectedForm.cbACInputLockout)
         u16arrValueArray(0, 123) = fnGetTimeValue(fclsSelectedForm.dtpACInputStartTime)
@@ -507,7 +504,7 @@ Partial Module mConfig
 
         ' SHUNT 1 CURRENT SCALING
         u16arrValueArray(1, 118) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxCurrent_L2)
-        ' Shunt scaling (118, 119, BatteryVolts120, 121) is per phase and uses the plain numeric
+        ' Shunt scaling (118, 119, 120, 121) is per phase and uses the plain numeric
         ' reader in every layer, matching the layer 0 lines.
         u16arrValueArray(2, 118) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxCurrent_L3)
         u16arrValueArray(3, 118) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxCurrent_L4)
@@ -518,9 +515,9 @@ Partial Module mConfig
         u16arrValueArray(3, 119) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt1MaxVoltage_L4)
 
         ' SHUNT 2 CURRENT SCALING
-        u16arrValueArray(1, BatteryVolts120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L2)
-        u16arrValueArray(2, BatteryVolts120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L3)
-        u16arrValueArray(3, BatteryVolts120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L4)
+        u16arrValueArray(1, 120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L2)
+        u16arrValueArray(2, 120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L3)
+        u16arrValueArray(3, 120) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxCurrent_L4)
 
         ' SHUNT 2 VOLTAGE SCALING
         u16arrValueArray(1, 121) = fnGetNumericalValue(fclsSelectedForm.nudScalingShunt2MaxVoltage_L2)

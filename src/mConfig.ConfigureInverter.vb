@@ -391,7 +391,7 @@ Partial Module mConfig
             SourceConfigurationSpace_Common = Get1DimConfigArrayFrom2DimConfigArray(SourceConfig2, Phase)
         End If
         'Force the size of this settings array to a specific size, if this is not done the Config will not be programmed onto the SP PRO
-        ReDim Preserve SourceConfigurationSpace_Common(BatteryVolts120 - 1) 'Force this to be always 120 items.
+        ReDim Preserve SourceConfigurationSpace_Common(NumberOfApplicationConfigSettings - 1) 'Force this to be always 120 items.
         InverterConfigurationSettingsTXMessage_AppType.SetWithCreatedWriteRequest(&HC100, SourceConfigurationSpace_Common, enFrom.Write_ConfigTab_AppTypeConfigSettings)
 
         Dim SourceConfig3 As UInt16(,) = fnLoadSettingsToArray_BattType(fclsMain.cbInverterModel.Text)
