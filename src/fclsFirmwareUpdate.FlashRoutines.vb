@@ -159,7 +159,6 @@ Partial Public Class fclsFirmwareUpdate
     ''' </summary>
     Public Function BlankFlash(ByVal Target As UInt16) As Boolean
         Dim FlashEraseAddress As UInteger
-        Dim FlashEraseStatusRegister As UInteger
 
         Dim WriteData(0) As UInt16
         WriteData(0) = 43981 'This is the bit mask for the "erase user code" operation
@@ -170,12 +169,10 @@ Partial Public Class fclsFirmwareUpdate
         Select Case Target
             Case 0 'SP PRO
                 FlashEraseAddress = 41981 'Erase Address
-                FlashEraseStatusRegister = 41977 'Erase Status Reg
                 lblFirmwareStatus.Text = "Erasing SP PRO Firmware Buffer"
 
             Case 1 'Comms Card
                 FlashEraseAddress = 57341       'Erase Address
-                FlashEraseStatusRegister = 57337 'Erase Status Reg
                 lblFirmwareStatus.Text = "Erasing Comms Card Firmware Buffer"
                 ' Stops the keep-alive timer and waits one full interval, so no keep-alive is in
                 ' progress while the erase runs. It is re-enabled only on the success path at the

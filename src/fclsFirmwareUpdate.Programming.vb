@@ -771,7 +771,7 @@ Partial Public Class fclsFirmwareUpdate
     ''' </summary>
     Private Sub btnProgramZmodem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProgramZmodem.Click
         '
-        If File.Exists(Path.Combine(Application.StartupPath, "ZModem.dll")) = False Then
+        If File.Exists(Path.Combine(Application.StartupPath, Zmodem_dll)) = False Then
             MessageBox.Show("ZModem.dll is missing." & vbCrLf & "Please reinstall SP LINK.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If

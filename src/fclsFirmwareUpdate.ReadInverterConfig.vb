@@ -94,7 +94,7 @@ Partial Public Class fclsFirmwareUpdate
             ' afterwards.
             EnableZmodemIfAllowed()
 
-            If NewMinimumSPPROFWVersionNumberRequired >= 815 And CurrentVersionNumber >= 815 Then
+            If NewMinimumSPPROFWVersionNumberRequired >= SPPROFirmwareVersionNumberThatRequiresStringInverterSupport And CurrentVersionNumber >= SPPROFirmwareVersionNumberThatRequiresStringInverterSupport Then
                 ' This is a bitwise test: it warns only when the new and current support masks
                 ' differ and share no bit.
                 If (BinaryAsUShorts(7) And CurrentStringInverterSupport) = 0 And BinaryAsUShorts(7) <> CurrentStringInverterSupport Then
@@ -105,7 +105,7 @@ Partial Public Class fclsFirmwareUpdate
                 End If
             End If
 
-            If CurrentVersionNumber < 620 And NewMinimumSPPROFWVersionNumberRequired >= 620 Then
+            If CurrentVersionNumber < SPPROFirmwareVersionNumberThatAllowsSystemScheduler And NewMinimumSPPROFWVersionNumberRequired >= SPPROFirmwareVersionNumberThatAllowsSystemScheduler Then
                 ' Gated on the button, so no warning appears when the match check already refused
                 ' the firmware.
                 If btnProgramSPPRO.Enabled = True Then
@@ -118,7 +118,7 @@ Partial Public Class fclsFirmwareUpdate
             End If
 
             If CurrentStringInverterInConfig = 1 Or CurrentStringInverterInConfig = 2 Then
-                If CurrentVersionNumber < 708 And NewMinimumSPPROFWVersionNumberRequired >= 708 Then
+                If CurrentVersionNumber < SPPROFirmwareVersionNumberThatRemovesRS232 And NewMinimumSPPROFWVersionNumberRequired >= SPPROFirmwareVersionNumberThatRemovesRS232 Then
                     If btnProgramSPPRO.Enabled Then
                         If Not SupressPopups Then
                             MsgBox("WARNING: The new firmware removes support for Managed AC Coupling of single Powador inverters over RS232 connections. " & vbCrLf & vbCrLf & _
@@ -129,7 +129,7 @@ Partial Public Class fclsFirmwareUpdate
             End If
 
             If LegacyEconoModeSetting > 0 Then
-                If CurrentVersionNumber < 1115 And NewMinimumSPPROFWVersionNumberRequired >= 1115 Then
+                If CurrentVersionNumber < SPPROFirmwareVersionNumberThatRemovesEconoMode And NewMinimumSPPROFWVersionNumberRequired >= SPPROFirmwareVersionNumberThatRemovesEconoMode Then
                     If btnProgramSPPRO.Enabled = True Then
                         If Not SupressPopups Then
                             MsgBox("WARNING: The new firmware removes support for Econo Mode, which is currently configured. " & vbCrLf & vbCrLf & _
@@ -143,10 +143,10 @@ Partial Public Class fclsFirmwareUpdate
             ' blocked. In R&D mode it only warns; otherwise the downgrade is blocked.
             If (ActualSP_PROFactoryBatterylessEnabled = TriBool.StateTrue) Or (ActualSP_PROFactoryExportLimitValue <> "") Then
                 'DONT remove factory batteryless mode, as it would reduce grid stabilisation reliability
-                If (NewMinimumSPPROFWVersionNumberRequired < 707) Then
+                If (NewMinimumSPPROFWVersionNumberRequired < SPPROFirmwareVersionNumberThatAllowsFactoryExportLimitOrBatteryless) Then
                     If RAndDModeEnabled Then
                         If Not SupressPopups Then
-                            MsgBox("RED FACE WARNING: Downgrading firmware to version below " & fnConvertSoftwareVersionNumberValueToString(707, 2) & ", the minimum this model supports.", MsgBoxStyle.Exclamation, "Factory Mode Message")
+                            MsgBox("RED FACE WARNING: Downgrading firmware to version below " & fnConvertSoftwareVersionNumberValueToString(SPPROFirmwareVersionNumberThatAllowsFactoryExportLimitOrBatteryless, 2) & ", the minimum this model supports.", MsgBoxStyle.Exclamation, "Factory Mode Message")
                         End If
                     Else
                         btnProgramZmodem.Enabled = False
@@ -156,7 +156,7 @@ Partial Public Class fclsFirmwareUpdate
 
                         If Not SupressPopups Then
                             MsgBox("The connected SP PRO has one or more Factory set limits that are not compatible with the selected firmware." & vbCrLf & vbCrLf & _
-                                    "Downgrading to a firmware version lower than " & fnConvertSoftwareVersionNumberValueToString(707, 2) & " has been prevented as it would cause the SP PRO to fail its startup tests.", MsgBoxStyle.Critical)
+                                    "Downgrading to a firmware version lower than " & fnConvertSoftwareVersionNumberValueToString(SPPROFirmwareVersionNumberThatAllowsFactoryExportLimitOrBatteryless, 2) & " has been prevented as it would cause the SP PRO to fail its startup tests.", MsgBoxStyle.Critical)
                         End If
                     End If
                 End If
@@ -178,7 +178,7 @@ Partial Public Class fclsFirmwareUpdate
 
             'for Ricochet comms cards
             If InverterCommsCardAttached >= 1 Then
-                If NewMinimumSPPROFWVersionNumberRequired < 911 Then
+                If NewMinimumSPPROFWVersionNumberRequired < SPPROFirmwareVersionNumberThatAllowsACC Then
                     If btnProgramSPPRO.Enabled Then
                         btnProgramZmodem.Enabled = False
                         btnProgramSPPRO.Enabled = False
@@ -196,14 +196,14 @@ Partial Public Class fclsFirmwareUpdate
             ' Gated on AllowProgramSPPRO rather than the button, and btnProgramZmodem is left
             ' unchanged here.
             If ActualSP_PROMultiPhaseStructure > 0 Then
-                If NewMinimumSPPROFWVersionNumberRequired < 1100 Then
+                If NewMinimumSPPROFWVersionNumberRequired < SPPROFirmwareVersionNumberThatAllowsAMP Then
                     If AllowProgramSPPRO Then
                         btnProgramSPPRO.Enabled = False
                         chkAutoReset.Enabled = False
                         AllowProgramSPPRO = False
 
                         If Not SupressPopups Then
-                            MsgBox("Downgrading to firmware lower than V" & fnConvertSoftwareVersionNumberValueToString(1100, 2) & " has been prevented as it does not support Advanced Multiphase.", MsgBoxStyle.Critical)
+                            MsgBox("Downgrading to firmware lower than V" & fnConvertSoftwareVersionNumberValueToString(SPPROFirmwareVersionNumberThatAllowsAMP, 2) & " has been prevented as it does not support Advanced Multiphase.", MsgBoxStyle.Critical)
                         End If
 
                     End If
