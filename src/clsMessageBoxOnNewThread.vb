@@ -4,42 +4,34 @@ Imports System.Threading
 ''' </summary>
 Public Class clsMessageBoxOnNewThread
 
-#Region "Variables"
-
-    Private textToBeDisplayedInMessageBox As String
-
-#End Region
-
     Public Sub show(ByVal TextToDisp As String, Optional ByVal MessageBoxIcon As MessageBoxIcon = MessageBoxIcon.Exclamation)
 
-        ' The started thread shows its own copy of the text, so a later call on the same instance
-        ' does not change the text shown.
-        textToBeDisplayedInMessageBox = TextToDisp
-        Dim textForThisBox As String = TextToDisp
+        ' The started thread is handed the text when it starts, so a later call on the same
+        ' instance does not change the text shown.
 
         Dim MyNewMessageBoxTimer As Thread
         ' Asterisk shows an information box. Every other icon shows Exclamation.
         Select Case MessageBoxIcon
 
             Case MessageBoxIcon.Asterisk
-                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)))
+                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxInformation)
             Case MessageBoxIcon.Exclamation
-                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
+                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxWarning)
             Case Else
-                MyNewMessageBoxTimer = New Thread(New ThreadStart(Sub() MessageBox.Show(textForThisBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
+                MyNewMessageBoxTimer = New Thread(AddressOf subLowLevelShowMessageBoxExclamation)
         End Select
         ' This is a foreground thread, so the process stays alive until the box is closed.
-        MyNewMessageBoxTimer.Start()
+        MyNewMessageBoxTimer.Start(TextToDisp)
 
     End Sub
-    Public Sub subLowLevelShowMessageBoxExclamation()
-        MessageBox.Show(textToBeDisplayedInMessageBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    Public Sub subLowLevelShowMessageBoxExclamation(ByVal TextToDisp As Object)
+        MessageBox.Show(CStr(TextToDisp), "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
-    Public Sub subLowLevelShowMessageBoxInformation()
-        MessageBox.Show(textToBeDisplayedInMessageBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+    Public Sub subLowLevelShowMessageBoxInformation(ByVal TextToDisp As Object)
+        MessageBox.Show(CStr(TextToDisp), "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
     End Sub
-    Public Sub subLowLevelShowMessageBoxWarning()
-        MessageBox.Show(textToBeDisplayedInMessageBox, "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+    Public Sub subLowLevelShowMessageBoxWarning(ByVal TextToDisp As Object)
+        MessageBox.Show(CStr(TextToDisp), "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
     End Sub
 
 End Class
