@@ -247,8 +247,8 @@ Module mSelectLive
             If bytesread = 0 Then Exit Do
 
             Dim BytesAsChars(Utf8Decoder.GetCharCount(bytes, 0, bytesread) - 1) As Char
-
             Utf8Decoder.GetChars(bytes, 0, bytesread, BytesAsChars, 0)
+
             totalbytes.Append(BytesAsChars)
 
             TotalMessage = totalbytes.ToString
