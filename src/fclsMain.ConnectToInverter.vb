@@ -239,30 +239,30 @@ Partial Friend Class fclsMain
                     End If
 
                     FT_Status = FT_ResetDevice(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
 
                     FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
                     '// Configure the device.
 
                     FT_Status = FT_SetBaudRate(FT_Handle, Baudrate)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
                     ' // Data format = 8 bits, 1 stop, no parity bit
                     FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
                     ' // No handshaking
                     FT_Status = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, FT_Current_XOn_Char, FT_Current_XOff_Char)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
                     ' // Set RTS.
                     FT_Status = FT_SetRts(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
                     ' // Set DTR.
                     FT_Status = FT_SetDtr(FT_Handle)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
 
                     ' Set the read/write time-outs.
                     FT_Status = FT_SetTimeouts(FT_Handle, 5000, 2000)
-                    If Not (FT_Status = FT_OK) Then MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen) : subDisConnect(False, False) : Return False
+                    If Not (FT_Status = FT_OK) Then Return fnUsbSetupFailed(MyForm, UseSplashScreen)
 
                     ' Calculate the number of bits per byte
                     NumberOfBitsPerByte = 10
@@ -1778,5 +1778,14 @@ Partial Friend Class fclsMain
 
     End Function
 
+    ''' <summary>
+    ''' Reports a USB setup step's error status and closes the device that was opened, so the next
+    ''' connect can open it again. Always False, for the caller to return.
+    ''' </summary>
+    Private Function fnUsbSetupFailed(ByVal MyForm As splashShowProgress, ByVal UseSplashScreen As Boolean) As Boolean
+        MyForm.ReportConnectFailure("Error: The USB device returned error " & FT_Status, UseSplashScreen)
+        subDisConnect(False, False)
+        Return False
+    End Function
 
 End Class
