@@ -28,7 +28,6 @@ Partial Public Class EasyStart
         ' This truncates to one decimal place.
         Volts = Int(Volts * 10) / 10
 
-
         MaxACSolar = GetInvertersMaxACSolar(cbInverterModels.Text)  'Max solar that can be connected to this inverter
         Max25Rating = GetInverters25DegPowerRatingInkW(cbInverterModels.Text) 'Get 25 deg power rating kW.
         Max40Rating = GetInverters40DegPowerRatingInKW(cbInverterModels.Text) 'Get 40 deg power rating kW.

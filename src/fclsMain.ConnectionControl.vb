@@ -718,7 +718,6 @@ Partial Friend Class fclsMain
                 MsgBox("Comms Lost due to exception: " + ex.ToString)
             End If
             Select Case StatusBeforeDisconnect
-
                 Case enConnectionStatus.Connected
                     MessageBox.Show("There was an error accessing the communications port." & vbCrLf & "The Connection has been lost" & vbCrLf & "Please check all connections and try connecting again.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Case Else

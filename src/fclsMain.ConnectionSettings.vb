@@ -658,7 +658,6 @@ Partial Friend Class fclsMain
         End Try
     End Sub
 
-
     Private Sub btnConvertSiteToOldSpPro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConvertSiteToOldSpPro.Click
         'Mark the Card as an AE-30 Which Basically Old SpPro for the Time Being
         InverterHardwareRevision = enSpProFrontPanelType.AE30

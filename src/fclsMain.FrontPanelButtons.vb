@@ -350,7 +350,6 @@ Partial Friend Class fclsMain
         If Round(Val(splashScreen.tbPassword.Text)) < 0 Or Round(Val(splashScreen.tbPassword.Text)) > UShort.MaxValue Then
             PasscodeWasCorrect = False
             splashScreen.ReportConfigOrServiceSettingFailure("Incorrect passcode", "Please try again")
-
             If ConnectionStatus = enConnectionStatus.Connected_BusyDownloading Then
                 Call ChangeConnectionStatus(enConnectionStatus.Connected)
             End If

@@ -76,7 +76,6 @@ Partial Class fclsMain
             ElseIf tbNewPasscode.Text <> tbNewPasscodeReTyped.Text Then
                 ' The two boxes must match exactly as text before the value is converted with Val
                 ' and CType to UShort.
-
                 MessageBox.Show("The entered passcodes do not match." & ControlChars.CrLf & "Please re-enter passcodes.", "SP LINK", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
 

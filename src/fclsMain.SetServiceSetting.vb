@@ -277,7 +277,6 @@ Bump:
     End Sub
 
     Friend Sub RestartInverterAndDisconnect()
-
         fclsFirmwareUpdate.ResetInverterNow(True)
     End Sub
 
@@ -513,7 +512,6 @@ Bump:
         RestoreAfterMpptIdWrite(PasscodeRequired)
 
         ProgressReportForm.Close()
-
 
     End Sub
 

@@ -417,7 +417,6 @@ Partial Friend Class fclsMain
         MustUpdateFirmware = False
 
     End Sub
-
 #Region " Get New Configuration "
     ''' <summary>
     ''' A right click opens help. Any other button reloads.

@@ -1214,7 +1214,6 @@ Module mMultiPhase
 
             'Password:
             If fclsMain.fnAskForAndVerifyPasscode(ShowProgress) = False Then Return False
-
             message = New clsMessage
 
 

@@ -248,7 +248,6 @@ Module mSelectLive
 
             Dim BytesAsChars(Utf8Decoder.GetCharCount(bytes, 0, bytesread) - 1) As Char
             Utf8Decoder.GetChars(bytes, 0, bytesread, BytesAsChars, 0)
-
             totalbytes.Append(BytesAsChars)
 
             TotalMessage = totalbytes.ToString

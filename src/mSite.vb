@@ -1256,7 +1256,6 @@ Module mSite
             End If
         End Try
 
-
     End Sub
 
     Public Sub SelectSiteImage(ByVal Image As PictureBox, ByVal ImageName As String)

@@ -1122,7 +1122,6 @@ Public NotInheritable Class splashShowProgress
     ''' <summary>
     ''' Waits with no timeout until a flag is set or the window closes, then copies the tick box
     ''' state to CheckBoxIsTicked. The flags are not cleared first.
-
     ''' </summary>
     Friend Sub ReportWebCheckWithOnlyCancel(ByVal LargeLabelText As String, ByVal SmallLabelText As String, ByVal CheckBoxText As String)
         Dim ProgressBarCounter As Integer

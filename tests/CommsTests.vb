@@ -53,7 +53,6 @@ Public Class CommsTests
                 Assert.False(Reading.Visible, Reading.Name & " shows")
             Next
             ' The items follow the link, so a second link is ended the same way.
-
             Assert.True(.mnuConnect.Enabled)
             Connect()
             Assert.False(.mnuConnect.Enabled)
@@ -175,7 +174,6 @@ Public Class CommsTests
         Assert.True(WaitFor(Function() ConnectionStatus = enConnectionStatus.Disconnected, 90), "still " & ConnectionStatus.ToString)
         Assert.Contains(PerformanceLog, Function(Line) Line.Contains((MaxCommAttempts - 1).ToString & "  Re-Req: "))
         Assert.True(WaitFor(Function() LossIsTold, 5), "the lost connection was not told")
-
     End Sub
 
 #End Region

@@ -198,7 +198,6 @@ Public Class ServiceTests
         With MainWindow
             Drop("200001", .ListBoxMultiPhaseDetected, .ListBoxMasterL2)
             Drop("200002", .ListBoxMultiPhaseDetected, .ListBoxMasterL3)
-
             TypePasscodeWhenAsked("1234")
             AnswerWhenAsked("Update Configuration?", "No")
             Assert.True(.btnMultiPhaseSave.Enabled, .lblMultiPhaseError.Text)

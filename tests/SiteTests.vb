@@ -96,7 +96,6 @@ Public Class SiteTests
         Assert.Equal("Jo Smith", MainWindow.tbSiteContact.Text)
     End Sub
 
-
     <Fact>
     Public Sub ConfigurationsAreSavedAndOpenedWithEverySettingAndOlderOnesConverted()
         Using New SiteRegistryKept
