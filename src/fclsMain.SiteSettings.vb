@@ -145,7 +145,6 @@ Partial Friend Class fclsMain
                     ' The load must come before the save so that the saved file holds the selected
                     ' settings, not the current ones.
                     If LoadUserDefinedConfigSettings(newConfigFileAndLoc, True) Then
-                        File.Delete(ConfigFileLocAndName)
                         If subSaveConfigSettingsToFile(ConfigFileLocAndName) Then
                             tbConfigFileWhichIsAssociatedToCurrentSite.Text = ConfigFileLocAndName
                         End If
