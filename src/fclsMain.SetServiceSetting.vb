@@ -100,12 +100,7 @@ Partial Friend Class fclsMain
                         ' The out-of-range flag is cleared after it is reported, so a later
                         ' failure is not misreported as out of range. Without the flag, a failure
                         ' is taken as a lost connection.
-                        If (OneOrMoreServiceSettingWasOutOfRange = True) Then
-                            OneOrMoreServiceSettingWasOutOfRange = False
-                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
-                        Else 'The connection was lost most likely
-                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
-                        End If
+                        ReportServiceSettingFailure(ProgressReportForm, ActionFailed, NotDelayDetail)
                         ' Every exit taken after a write attempt sets TXBuffer.Open back to True.
                         TXBuffer.Open = True
                         Exit Sub
@@ -207,12 +202,7 @@ Bump:
                     If ((SettingSucceeded = True)) Then
                         ProgressReportForm.ReportConfigOrServiceSettingSuccess(ActionSucceeded, "", 1000)
                     Else
-                        If (OneOrMoreServiceSettingWasOutOfRange = True) Then
-                            OneOrMoreServiceSettingWasOutOfRange = False
-                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
-                        Else 'The connection was lost most likely
-                            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
-                        End If
+                        ReportServiceSettingFailure(ProgressReportForm, ActionFailed, NotDelayDetail)
                         RestartRequired = False
                         SettingFailed = True
                     End If
@@ -234,12 +224,7 @@ Bump:
                 Case True
                     ProgressReportForm.ReportConfigOrServiceSettingSuccess("Setting " & Action & " succeeded", "", 1000)
                 Case False
-                    If (OneOrMoreServiceSettingWasOutOfRange = True) Then
-                        OneOrMoreServiceSettingWasOutOfRange = False
-                        ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
-                    Else 'The connection was lost most likely
-                        ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
-                    End If
+                    ReportServiceSettingFailure(ProgressReportForm, ActionFailed, NotDelayDetail)
                     RestartRequired = False
                     SettingFailed = True
             End Select
@@ -274,6 +259,19 @@ Bump:
         End If
 
         If Not SettingFailed Then ProgressReportForm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reports a failed write: out of range when the write said so, which clears the flag so a
+    ''' later failure is not misreported, and otherwise a lost connection.
+    ''' </summary>
+    Private Sub ReportServiceSettingFailure(ByVal ProgressReportForm As splashShowProgress, ByVal ActionFailed As String, ByVal NotDelayDetail As String)
+        If (OneOrMoreServiceSettingWasOutOfRange = True) Then
+            OneOrMoreServiceSettingWasOutOfRange = False
+            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
+        Else 'The connection was lost most likely
+            ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
+        End If
     End Sub
 
     Friend Sub RestartInverterAndDisconnect()
@@ -498,12 +496,7 @@ Bump:
                 End If
 
             Case False
-                If (OneOrMoreServiceSettingWasOutOfRange = True) Then
-                    OneOrMoreServiceSettingWasOutOfRange = False
-                    ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, NotDelayDetail)
-                Else 'The connection was lost most likely
-                    ProgressReportForm.ReportConfigOrServiceSettingFailure(ActionFailed, "The Connection has been lost")
-                End If
+                ReportServiceSettingFailure(ProgressReportForm, ActionFailed, NotDelayDetail)
                 Exit Sub
         End Select
 
