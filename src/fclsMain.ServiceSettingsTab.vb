@@ -225,7 +225,7 @@ Partial Class fclsMain
         Dim PasscodePassed As Boolean
 
         ' RE/Define the entered password as correct if passcode is correct
-        PasscodePassed = (tbInstallerOnlySS.Text = "142857")
+        PasscodePassed = String.Equals(tbInstallerOnlySS.Text, InstallerOnlySS_Code)
         ' The entry is cleared right after the compare, whether or not it matched, so the typed
         ' code never stays in the box.
         tbInstallerOnlySS.Text = ""

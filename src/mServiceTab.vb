@@ -5,7 +5,8 @@ Imports System.Math
 ''' </summary>
 Module mServiceTab
     Friend InstallerOnlySsExpiryDate As Date
-    Friend Const InstallerOnlySS_Code As String = "142857"
+    ' The installer code is a setting of SPLINK.exe.config (src/App.config), not part of the program.
+    Friend ReadOnly InstallerOnlySS_Code As String = System.Configuration.ConfigurationManager.AppSettings("InstallerOnlySS_Code")
     Friend InverterRunHoursForInstallerOnlyServiceSettings As Single = 4
     ''' <summary>
     ''' True when ActualSP_PROMultiPhaseStructure is 0 or CurrentMultiPhaseSplinkGatewayID is 0. The
