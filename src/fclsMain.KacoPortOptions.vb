@@ -306,8 +306,9 @@ Partial Friend Class fclsMain
         End Select
 
         ' This block runs after the multiphase settings at the top, so its enable states for
-        ' the port controls win. The port taken by the solar inverter has its baud rate and
-        ' DTR/DCD locked, with DTR/DCD forced to Enabled.
+        ' the port controls win, but for the Port 2 lock that multiphase needs below it. The
+        ' port taken by the solar inverter has its baud rate and DTR/DCD locked, with DTR/DCD
+        ' forced to Enabled.
         Select Case cbKacoPort.Text
             Case "RS232 Port 1 Powador", "RS485 Port 1 Powador", "ABB Solar on Port 1", "Port 1"
                 lblPort1Baudrate.Enabled = False
@@ -350,6 +351,14 @@ Partial Friend Class fclsMain
                 lblPort2DTRDCD.Enabled = True
                 cbPort2DTRDCD.Enabled = True
         End Select
+
+        ' Multiphase takes Port 2 on hardware revisions below 20, so its settings stay locked.
+        If SP_PROComportForMultiPhase = 2 AndAlso InverterHardwareRevision < 20 Then
+            lblPort2Baudrate.Enabled = False
+            cbPort2Baudrate.Enabled = False
+            lblPort2DTRDCD.Enabled = False
+            cbPort2DTRDCD.Enabled = False
+        End If
 
         ' With settings version 33 or later, an attached comms card and a live connection,
         ' Port 1 is fixed at 57600 and locked. Selections that use Port 1 (values 1, 3, 6) are

@@ -13,6 +13,7 @@ Public Class LayoutTests
         Using Program As TheProgram = TheProgram.Start()
             Program.Run(AddressOf DefaultsShowTheirValues, ConfigFile)
             Program.Run(AddressOf LoadedConfigurationShowsItsValues, ConfigFile)
+            Program.Run(AddressOf MultiphaseHoldsPort2BelowRevision20, ConfigFile)
         End Using
     End Sub
 
@@ -80,6 +81,30 @@ Public Class LayoutTests
             End With
         Finally
             ' Back to the defaults, so the file is not remembered as the current configuration.
+            mConfig.LoadDefaultConfigSettings()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Multiphase takes Port 2 of a unit below hardware revision 20, such as a site converted to
+    ''' the old inverter: Port 2's settings stay locked once a configuration with it on is open,
+    ''' and free again when it is off.
+    ''' </summary>
+    Private Shared Sub MultiphaseHoldsPort2BelowRevision20(ByVal ConfigFile As String)
+        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
+        SetSetting(Lines, "MultiplePhase", 1)
+        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
+        Try
+            With MainWindow
+                ShowPagesOf(.btnConvertSiteToOldSpPro)
+                .btnConvertSiteToOldSpPro.PerformClick()
+                Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
+                Assert.Equal("L1-Primary", .cbMultiplePhase.Text)
+                Assert.False(.cbPort2Baudrate.Enabled Or .cbPort2DTRDCD.Enabled)
+                .cbMultiplePhase.Text = "Disabled"
+                Assert.True(.cbPort2Baudrate.Enabled And .cbPort2DTRDCD.Enabled)
+            End With
+        Finally
             mConfig.LoadDefaultConfigSettings()
         End Try
     End Sub
