@@ -399,12 +399,12 @@ Partial Friend Class fclsMain
         ' skipped too. The thresholds are only raised, never lowered.
         If (cbKacoPort.SelectedIndex > 0) Then
             If cbBatteryType.Text = "Lead Acid Sealed" Or cbBatteryType.Text = "Lead Acid Flooded" Then
-                ' Example: a nominal value of 4 gives an alert of 4 × 13.3333 = 53.3332 and a
-                ' clear of 4 × 13.2 = 52.8.
-                Dim HighDCAlert As Decimal = GetInvertersNominalBatteryVoltage(cbInverterModel.Text) * 13.3333D
-                Dim HighDCClear As Decimal = GetInvertersNominalBatteryVoltage(cbInverterModel.Text) * 13.2D
+                ' Example: a nominal 48 V gives an alert of 48 × 1.3333 = 63.9984 and a clear of
+                ' 48 × 1.32 = 63.36.
+                Dim HighDCAlert As Decimal = GetInvertersNominalBatteryVoltage(cbInverterModel.Text) * 1.3333D
+                Dim HighDCClear As Decimal = GetInvertersNominalBatteryVoltage(cbInverterModel.Text) * 1.32D
                 ' The per-cell value is the threshold / cell count × 1000. With 24 cells,
-                ' 53.3332 gives 2222.2, and Convert.ToUInt16 rounds it to 2222. A cell count
+                ' 63.9984 gives 2666.6, and Convert.ToUInt16 rounds it to 2667. A cell count
                 ' of 0 throws DivideByZeroException, and a result above 65535 throws
                 ' OverflowException.
                 If nudHighDcAlert.Value < HighDCAlert Then subUpdateDCVoltageSetting(nudHighDcAlert, Convert.ToUInt16((HighDCAlert / GetInvertersBatteryCellCount(cbInverterModel.Text)) * 1000D), True)

@@ -13,6 +13,7 @@ Public Class LayoutTests
         Using Program As TheProgram = TheProgram.Start()
             Program.Run(AddressOf DefaultsShowTheirValues, ConfigFile)
             Program.Run(AddressOf LoadedConfigurationShowsItsValues, ConfigFile)
+            Program.Run(AddressOf ASolarInverterRaisesTheHighDcAlert, ConfigFile)
             Program.Run(AddressOf MultiphaseHoldsPort2BelowRevision20, ConfigFile)
         End Using
     End Sub
@@ -86,6 +87,28 @@ Public Class LayoutTests
     End Sub
 
     ''' <summary>
+    ''' A lead-acid configuration with a solar inverter on phase 1 has a lower high DC alert and
+    ''' clear raised to 1.3333 and 1.32 times the nominal battery volts: 64.0 V and 63.4 V at 48 V.
+    ''' </summary>
+    Private Shared Sub ASolarInverterRaisesTheHighDcAlert(ByVal ConfigFile As String)
+        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
+        SetSetting(Lines, "BatteryType", 0)
+        SetSetting(Lines, "KacoModeCommPort", 8)
+        SetSetting(Lines, "HighDcAlert", 2500)
+        SetSetting(Lines, "HighDcAlertClear", 2458)
+        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
+        Try
+            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
+            With MainWindow
+                Assert.Equal("Fronius Primo", .cbKacoPort.Text)
+                Assert.Equal({64D, 63.4D}, {Math.Round(.nudHighDcAlert.Value, 1), Math.Round(.nudHighDcAlertClear.Value, 1)})
+            End With
+        Finally
+            mConfig.LoadDefaultConfigSettings()
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Multiphase takes Port 2 of a unit below hardware revision 20, such as a site converted to
     ''' the old inverter: Port 2's settings stay locked once a configuration with it on is open,
     ''' and free again when it is off.
@@ -93,6 +116,7 @@ Public Class LayoutTests
     Private Shared Sub MultiphaseHoldsPort2BelowRevision20(ByVal ConfigFile As String)
         Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
         SetSetting(Lines, "MultiplePhase", 1)
+        SetSetting(Lines, "KacoModeCommPort", 0)
         File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
         Try
             With MainWindow
