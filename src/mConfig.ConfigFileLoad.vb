@@ -609,8 +609,18 @@ Partial Module mConfig
         Loop
         NewRow += 1
         OldRow += 1
-        ' The last section stops at the end of the shorter array.
+        ' The battery and scheduler sections stop at the end of the shorter array. Where one
+        ' reaches the scheduler label first, the other is moved on to its own, as above.
         Do While (OldRow < OldConfigArray.GetLength(0) And NewRow < NewConfigArray.GetLength(0))
+            If OldConfigArray(OldRow, 0) = SYSTEM_SCHEDULER_SETTINGS Xor NewConfigArray(NewRow, 0) = SYSTEM_SCHEDULER_SETTINGS Then
+                Do Until OldRow = OldConfigArray.GetLength(0) OrElse OldConfigArray(OldRow, 0) = SYSTEM_SCHEDULER_SETTINGS
+                    OldRow += 1
+                Loop
+                Do Until NewConfigArray(NewRow, 0) = SYSTEM_SCHEDULER_SETTINGS
+                    NewRow += 1
+                Loop
+                Continue Do
+            End If
             If OldConfigArray(OldRow, 0) = "" And OldConfigArray(OldRow, 1) = " 0" Then
                 'can end up with any field names blank which are not listed in the .xls file and in the old file version.
                 NewRow += 1

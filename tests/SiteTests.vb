@@ -152,7 +152,7 @@ Public Class SiteTests
             """ApplicationType"",""1""", """BatteryType"",""0""", """BeeperControl"",""0""",
             """APPLICATION TYPE SETTINGS:"",""""", """PeriodicEqualise"",""1""",
             """BATTERY TYPE SETTINGS:"",""""", """LowDcShutDown0PercentLoad"",""1900""",
-            """SYSTEM SCHEDULER SETTINGS:"",""""", ""}))
+            """SYSTEM SCHEDULER SETTINGS:"",""""", """SystemSchedule1Enable"",""1""", ""}))
 
         MainWindow.mnuConfigNew.PerformClick()
         WhenShown("Please Select A Configuration File To Load", Sub(Dialog)
@@ -170,10 +170,12 @@ Public Class SiteTests
         Assert.Equal("0", Value("BeeperControl"))
         Assert.Equal("1", Value("PeriodicEqualise"))
         Assert.Equal("1900", Value("LowDcShutDown0PercentLoad"))
+        Assert.Equal("1", Value("SystemSchedule1Enable"))
         ' Defaults: a common one, a Mobile one (Off Grid: 1) and a sealed one (flooded: 2500).
         Assert.Equal("520", Value("BatterySize"))
         Assert.Equal("0", Value("GeneratorControl"))
         Assert.Equal("2458", Value("HighDcAlert"))
+        Assert.Equal("1833", Value("LowDcShutDown100PercentLoad"))
     End Sub
 
     ''' <summary>
