@@ -591,12 +591,13 @@ Partial Friend Class fclsMain
 
         Dim Encoding As New System.Text.ASCIIEncoding()
 
-        ' PadRight only lengthens the string. A password over 32 characters makes the copy below
-        ' overrun the 48-byte array and throw. Non-ASCII characters are encoded as "?".
+        ' PadRight only lengthens the string, so only its first 32 characters are copied below: the
+        ' inverter keeps no more of a password (ConfigureUserPassword). Non-ASCII characters are
+        ' encoded as "?".
         ByteArrayAsciiPassword = Encoding.GetBytes(strPassword.PadRight(32)) 'Padded to 32 characters
         ' strHash must be 16 bytes. A longer one is partly overwritten by the password copy.
         strHash.CopyTo(ByteArrayFromPasswordPadded, 0) 'Starts at 0, length of 16
-        ByteArrayAsciiPassword.CopyTo(ByteArrayFromPasswordPadded, 16) 'Starts at position 16, length of 32
+        Array.Copy(ByteArrayAsciiPassword, 0, ByteArrayFromPasswordPadded, 16, 32) 'Starts at position 16, length of 32
         Return ByteArrayFromPasswordPadded 'Length = 48
     End Function
 

@@ -138,6 +138,16 @@ Public Class CommsTests
             .tbUserAccessPassword.Text = "open sesame"
             Connect()
             Assert.Equal("123456", .tbSerialNumber.Text)
+
+            ' A new password longer than the 32 characters the unit keeps: the site keeps it whole
+            ' and logs in with it again.
+            .tbNewPassword.Text = "open sesame, said the chief of the forty thieves"
+            ServiceTests.TypePasscodeWhenAsked("1234")
+            WhenShown("SP LINK", Sub(Question) PressButton(Question, "No"))
+            ServiceTests.Press(.btnSetLoginPassword)
+            Assert.Equal(.tbNewPassword.Text, .tbUserAccessPassword.Text)
+            .mnuDisconnect.PerformClick()
+            Connect()
         End With
     End Sub
 

@@ -453,13 +453,13 @@ Public Class ServiceTests
     End Sub
 
     ''' <summary>A left mouse button press on a button the user can reach, as its MouseDown handler takes it.</summary>
-    Private Shared Sub Press(ByVal Button As Control)
+    Friend Shared Sub Press(ByVal Button As Control)
         Assert.True(Button.Enabled, Button.Name & " is disabled")
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Button, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
     ''' <summary>Types the passcode into the program's passcode box once it asks, and presses Ok.</summary>
-    Private Shared Sub TypePasscodeWhenAsked(ByVal Passcode As String)
+    Friend Shared Sub TypePasscodeWhenAsked(ByVal Passcode As String)
         Dim Typist As New Timer With {.Interval = 100}
         AddHandler Typist.Tick, Sub()
                                     For Each Box As splashShowProgress In Application.OpenForms.OfType(Of splashShowProgress)().ToList
