@@ -47,22 +47,10 @@ Public Class LayoutTests
     ''' highlighting walks up from it.
     ''' </summary>
     Private Shared Sub LoadedConfigurationShowsItsValues(ByVal ConfigFile As String)
-        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
-        SetSetting(Lines, "ApplicationType", 2)
-        SetSetting(Lines, "BatteryType", 2)
-        SetSetting(Lines, "GeneratorSchedule1Day", 9)
-        SetSetting(Lines, "GeneratorMinimumRunTime", 45)
-        SetSetting(Lines, "DetailedDataLogInterval", 5)
-        SetSetting(Lines, "MaxPeakACVoltage", 150)
-        SetSetting(Lines, "Shunt1Name", 1)
-        SetSetting(Lines, "AcCoupledFrequencyRampLimit", 515)
-        SetSetting(Lines, "FloatV", 2300)
-        SetSetting(Lines, "LowBatteryToStartGenNoLoad", 1875)
-        SetSetting(Lines, "SystemSchedule3ChargerLockout", 1)
-        SetSetting(Lines, "SystemSchedule3SoCStopCharging", 855)
-        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
         Try
-            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
+            OpenWithSettings(ConfigFile, "ApplicationType", 2, "BatteryType", 2, "GeneratorSchedule1Day", 9, "GeneratorMinimumRunTime", 45,
+                             "DetailedDataLogInterval", 5, "MaxPeakACVoltage", 150, "Shunt1Name", 1, "AcCoupledFrequencyRampLimit", 515,
+                             "FloatV", 2300, "LowBatteryToStartGenNoLoad", 1875, "SystemSchedule3ChargerLockout", 1, "SystemSchedule3SoCStopCharging", 855)
             With MainWindow
                 Assert.Equal("Solar Hybrid (On Grid)", .cbApplicationType.Text)
                 Assert.Equal("Lithium LiFePO4", .cbBatteryType.Text)
@@ -91,14 +79,8 @@ Public Class LayoutTests
     ''' clear raised to 1.3333 and 1.32 times the nominal battery volts: 64.0 V and 63.4 V at 48 V.
     ''' </summary>
     Private Shared Sub ASolarInverterRaisesTheHighDcAlert(ByVal ConfigFile As String)
-        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
-        SetSetting(Lines, "BatteryType", 0)
-        SetSetting(Lines, "KacoModeCommPort", 8)
-        SetSetting(Lines, "HighDcAlert", 2500)
-        SetSetting(Lines, "HighDcAlertClear", 2458)
-        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
         Try
-            Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
+            OpenWithSettings(ConfigFile, "BatteryType", 0, "KacoModeCommPort", 8, "HighDcAlert", 2500, "HighDcAlertClear", 2458)
             With MainWindow
                 Assert.Equal("Fronius Primo", .cbKacoPort.Text)
                 Assert.Equal({64D, 63.4D}, {Math.Round(.nudHighDcAlert.Value, 1), Math.Round(.nudHighDcAlertClear.Value, 1)})
@@ -114,15 +96,11 @@ Public Class LayoutTests
     ''' and free again when it is off.
     ''' </summary>
     Private Shared Sub MultiphaseHoldsPort2BelowRevision20(ByVal ConfigFile As String)
-        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
-        SetSetting(Lines, "MultiplePhase", 1)
-        SetSetting(Lines, "KacoModeCommPort", 0)
-        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
         Try
             With MainWindow
                 ShowPagesOf(.btnConvertSiteToOldSpPro)
                 .btnConvertSiteToOldSpPro.PerformClick()
-                Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
+                OpenWithSettings(ConfigFile, "MultiplePhase", 1, "KacoModeCommPort", 0)
                 Assert.Equal("L1-Primary", .cbMultiplePhase.Text)
                 Assert.False(.cbPort2Baudrate.Enabled Or .cbPort2DTRDCD.Enabled)
                 .cbMultiplePhase.Text = "Disabled"
@@ -131,6 +109,19 @@ Public Class LayoutTests
         Finally
             mConfig.LoadDefaultConfigSettings()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gives settings of the saved configuration new values (a name, then its value, and so on) and
+    ''' opens it as File › Open configuration opens it.
+    ''' </summary>
+    Private Shared Sub OpenWithSettings(ByVal ConfigFile As String, ParamArray NamesAndValues() As Object)
+        Dim Lines As New List(Of String)(File.ReadAllLines(ConfigFile))
+        For Index As Integer = 0 To NamesAndValues.Length - 1 Step 2
+            SetSetting(Lines, CStr(NamesAndValues(Index)), CInt(NamesAndValues(Index + 1)))
+        Next
+        File.WriteAllText(ConfigFile, String.Join(vbCrLf, Lines) & vbCrLf)
+        Assert.True(mConfig.LoadUserDefinedConfigSettings(ConfigFile, True))
     End Sub
 
     ''' <summary>Gives a setting of a saved configuration the same value in its four value sets.</summary>
